@@ -1,0 +1,80 @@
+Partial Public Class ConverterControl
+    Inherits EventArgs
+    Implements IDisposable
+
+#Region "Media Info Translation"
+
+    ''' <summary>
+    ''' Translates the specified total media information into friendly information.
+    ''' </summary>
+    Private Function Translate_FFProbe_Tags(Data As String, DataType As String) As String
+        Try
+            ' Work on a copy so Data stays unchanged for the error path.
+            Dim Translated As String = Data
+            Dim FpsParts() As String
+
+            ' Blank or whitespace-only input is returned as given.
+            If Trim(Translated) = "" Then Return Translated
+
+            'Replace explanation warnings with nothing
+            Translated = Replace(Translated, "(From `fps' option, `r' is preferred To `fps' option form `r' (more accurate))", "")
+
+            'Replace tags based on the type of information being converted
+            Select Case DataType
+                Case ""
+                    Translated = Replace(Translated, "", "")
+                    Translated = Replace(Translated, "", "")
+                    Translated = Replace(Translated, "", "")
+
+                    If MediaTools.GetMediaInfo(Translated, MediaTools.MediaInfoType.START_TIME, "") = "" Then
+                        ' Set only when the lookup comes back empty, so an existing start time is
+                        ' kept.
+                        Translated = MediaTools.SetMediaInfo(Translated, MediaTools.MediaInfoType.START_TIME, "")
+                    End If
+
+                    If MediaTools.GetMediaInfo(Translated, MediaTools.MediaInfoType.LENGTH, "") = "" Then
+                        Translated = MediaTools.SetMediaInfo(Translated, MediaTools.MediaInfoType.LENGTH, "")
+                    End If
+
+                Case "starttime"
+                    ' Replacements run in order, so each one sees the output of the ones above it.
+                    Translated = Replace(Translated, "r_frame_rate", "Video_FPS")
+                    Translated = Replace(Translated, "up saved", "UTC")
+                    Translated = Replace(Translated, "PTS_TIME", "Media_Position")
+                    Translated = Replace(Translated, "", "")
+                    Translated = Replace(Translated, "", "")
+
+                    'For starttime tags, add the start suffix to the end of the result
+                    Translated = Translated & " Start(s)"
+                    Translated = Replace(Translated, "", "")
+
+                Case "label"
+                    Translated = Replace(Translated, "", "")
+                    Translated = Replace(Translated, "File_Duration", "Runtime")
+                    Translated = Replace(Translated, "Creation_Time", "Encoded_On")
+                    Translated = Replace(Translated, "Original_Tape_Medium", "Medium")
+                    Translated = Replace(Translated, "File_Size", "Size")
+                    Translated = Replace(Translated, "Avg_Frame_Rate", "Average_Speed")
+                    Translated = Replace(Translated, "Nb_Programs", "Programs")
+            End Select
+
+            'Convert a fractional frame rate into a decimal value
+            If InStr(MediaTools.GetMediaInfo(Translated, MediaTools.MediaInfoType.VIDEO_FPS, ""), "", CompareMethod.Text) <> 0 Then
+                FpsParts = Split(MediaTools.GetMediaInfo(Translated, MediaTools.MediaInfoType.VIDEO_FPS, ""), "", -1, CompareMethod.Text)
+                ' Division of Doubles does not throw on a zero denominator. It yields Infinity or
+                ' NaN, and that result is stored instead of falling back to the original.
+                Translated = MediaTools.SetMediaInfo(Translated, MediaTools.MediaInfoType.VIDEO_FPS, (CDbl(FpsParts(0)) / CDbl(FpsParts(1))).ToString())
+            End If
+
+            'When the end is reached, send back the translated version
+            Return Translated
+        Catch ex As Exception
+            ' Any exception returns the untouched input, not the partly translated text. This
+            ' includes a frame rate part that CDbl cannot parse, or a value with no second part.
+            Return Data
+        End Try
+    End Function
+
+#End Region
+
+End Class
