@@ -18,7 +18,7 @@ Public Class FrmActivate
         Button_Cancel.Text = GlobalString.FrmActivate_FrmActivateKey_Load_Cancel
 
         Label_ActivationCompleted.Text = GlobalString.FrmActivate_FrmActivateKey_Load_ActivationCompletedSuccessfully
-        Label_Thankyou.Text = GlobalString.FrmActivate_FrmActivateKey_Load_ThankYouForChoosingAProgram4PcApplication
+        Label_Thankyou.Text = GlobalString.FrmActivate_FrmActivateKey_Load_ThankYouForChoosingAEvlaRixApplication
         Label_Activate.Text = GlobalString.FrmActivate_FrmActivateKey_Load_PleaseEnterYourActivationCode
 
     End Sub

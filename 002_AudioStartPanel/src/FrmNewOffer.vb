@@ -22,7 +22,7 @@ Public Class FrmNewOffer
                 My.Computer.Registry.SetValue(My.Settings.RegistryPath, "APP_ID", "0")
             End If
 
-            If Activate.App_IsActivated = Activate.LicenseReportType.Activated Then
+            If AudioStartPanel.Activate.App_IsActivated = AudioStartPanel.Activate.LicenseReportType.Activated Then
                 ActivateStatus = "Activated"
             Else
                 ActivateStatus = "Free Oferta Viewed"
@@ -31,7 +31,7 @@ Public Class FrmNewOffer
             ' Runs only when the link button was never clicked.
             If OffersViewed = False Then
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-                ReportStr = String.Concat(Activate.App_Sign, "<BR>User CHOICE:  Don't Show", ActivateStatus, "<BR>OS:  ", MainModule.Original_OS_Language, "<BR>DATA:  ", (Replace(Replace(APP_LINK, vbCrLf, ""), vbCrLf & vbCrLf, "")))
+                ReportStr = String.Concat(AudioStartPanel.Activate.App_Sign, "<BR>User CHOICE:  Don't Show", ActivateStatus, "<BR>OS:  ", MainModule.Original_OS_Language, "<BR>DATA:  ", (Replace(Replace(APP_LINK, vbCrLf, ""), vbCrLf & vbCrLf, "")))
                 Call New System.Net.WebClient().DownloadString("http://offers.example/REPORT_ID.php?DATA=" & ReportStr)
             End If
         Catch ex As Exception
@@ -71,7 +71,7 @@ Public Class FrmNewOffer
                 End If
             Next
 
-            If Activate.App_IsActivated <> Activate.LicenseReportType.Activated Then
+            If AudioStartPanel.Activate.App_IsActivated <> AudioStartPanel.Activate.LicenseReportType.Activated Then
                 APP_BG = GetTag(GetTagsData, "IDOFFER_" & APP_ID_NO.ToString & "_IMG_" & OffersLng & "=", "")
                 If APP_BG = "" Then
                     Close()
@@ -175,7 +175,7 @@ Public Class FrmNewOffer
     ''' </summary>
     Private Sub Button_Close_Click(sender As Object, e As EventArgs) Handles Button_Link.Click, Button_Close.Click
         Try
-            If Activate.App_IsActivated = Activate.LicenseReportType.Activated Then
+            If AudioStartPanel.Activate.App_IsActivated = AudioStartPanel.Activate.LicenseReportType.Activated Then
                 ActivateStatus = "Activated"
             Else
                 ActivateStatus = "Free Oferta Viewed"
@@ -192,7 +192,7 @@ Public Class FrmNewOffer
                     ' report, so a click is never reported twice.
                     If OffersViewed = False Then
                         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-                        ReportStr = String.Concat(Activate.App_Sign, "|", ActivateStatus, "<BR>OS:  ", MainModule.Original_OS_Language, "<BR>DATA:  ", (Replace(Replace(APP_LINK, vbCrLf, ""), vbCrLf & vbCrLf, "")))
+                        ReportStr = String.Concat(AudioStartPanel.Activate.App_Sign, "|", ActivateStatus, "<BR>OS:  ", MainModule.Original_OS_Language, "<BR>DATA:  ", (Replace(Replace(APP_LINK, vbCrLf, ""), vbCrLf & vbCrLf, "")))
                         Call New System.Net.WebClient().DownloadString("http://offers.example/REPORT_ID.php?DATA=" & ReportStr)
                     End If
                     OffersViewed = True
