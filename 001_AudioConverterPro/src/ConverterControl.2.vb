@@ -347,6 +347,5 @@ Partial Public Class ConverterControl
 
 #End Region
 
-    Public Property ProcessFileName As String
 
 End Class

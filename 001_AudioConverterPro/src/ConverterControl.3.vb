@@ -27,10 +27,6 @@ Partial Public Class ConverterControl
 
     Private _ProcessPriority As ProcessPriorityClass = ProcessPriorityClass.Normal
 
-    ''' <summary>
-    ''' Default until GetProcessParameter picks the program for the input type.
-    ''' </summary>
-    Private _ProcessFileName As String = MEncoder
 
     Private _ProcessResult As String = ""
     Private _ProcessParameters As String = ""
@@ -38,7 +34,6 @@ Partial Public Class ConverterControl
 
     Private _ConvertedFileInfoList As String = ""
     '--------------------------------------------------------------------
-    Private _ConvertPassCurrent As Integer = 0
 
     Private _ConvertPassTotal As Integer = 1
 
@@ -49,41 +44,13 @@ Partial Public Class ConverterControl
     Private _DVD_MovieCount As Integer = -1
 
     '--------------------------------------------------------------------
-    Private _Output_FileName As String = ""
-    Private _Output_FileNameAutoRename As Boolean = True
 
-    Private _Output_FormatTitle As String = ""
-    Private _Output_FormatType As String = ""
-    Private _Output_Format As String = ""
-    Private _Output_AudioCodec As String = ""
-    Private _Output_AudioChannels As String = ""
-    Private _Output_AudioSampleRate As String = ""
-    Private _Output_AudioBitrate As Integer = 0
-    Private _Output_AudioBitSize As Integer = 0
 
-    Private _Output_Merge As Boolean = False
 
-    Private _Output_DVD_Title As String = ""
-    Private _Output_DestFolder As String = ""
     '--------------------------------------------------------------------
-    Private _Input_FileName As String = ""
-    Private _Input_FormatType As InputTypeName = InputTypeName.Undefined
-    Private _Input_DiscTitle As Integer = 1
-    Private _Input_Length As Double = 0.0
 
-    Private _Input_AudioCodec As String = ""
-    Private _Input_AudioChannels As String = ""
-    Private _Input_AudioSampleRate As String = ""
-    Private _Input_AudioBitrate As String = ""
     '--------------------------------------------------------------------
-    Private _Edit_Trim_Start As Double = -1
-    Private _Edit_Trim_Duration As Double = -1
 
-    Private _Edit_Audio_Add As String = ""
-    Private _Edit_Audio_Selected As String = ""
-    Private _Edit_AudioEqualizer As String = ""
-    Private _Edit_Audio_Volume As Integer = 0
-    Private _Edit_Audio_Channels As String = ""
 
     '*************************************************************************************
     '** Constructor
@@ -98,6 +65,7 @@ Partial Public Class ConverterControl
             AddHandler BW.DoWork, AddressOf BW_DoWork
             AddHandler BW.ProgressChanged, AddressOf BW_ProgressChanged
             AddHandler BW.RunWorkerCompleted, AddressOf BW_RunWorkerCompleted
+            ProcessFileName = MEncoder
 
 
             BW2 = New BackgroundWorker

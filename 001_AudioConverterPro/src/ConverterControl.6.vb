@@ -20,7 +20,7 @@ Partial Public Class ConverterControl
         '--MPlayer Info Extraction--
         Select Case InputType
             Case InputTypeName.IsVideo
-                MediaInfo = ConverterControl.Run_PS2(MPlayer, InputHeader.ID_DVDNAV_TITLE & PathStr & InputHeader.IsFormat_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
+                MediaInfo = Run_PS2(MPlayer, InputHeader.ID_DVDNAV_TITLE & PathStr & InputHeader.IsFormat_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
 
                 '------Wait Window Check & Cancel Sub Begin
                 If MediaTools.WaitForm_PushedCancel = True Then Exit Select
@@ -32,19 +32,19 @@ Partial Public Class ConverterControl
                     MediaInfo = ""
 
                     '--FFProbe Info Extraction—
-                    Dim Output_FFProbe_Format As String = ConverterControl.Run_PS2(FFProbe, InputHeader.IsFormat & PathStr & InputHeader.IsFormat_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
+                    Dim Output_FFProbe_Format As String = Run_PS2(FFProbe, InputHeader.IsFormat & PathStr & InputHeader.IsFormat_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
 
                     '------Wait Window Check & Cancel Sub Begin
                     If MediaTools.WaitForm_PushedCancel = True Then Exit Select
                     '------Wait Window Check & Cancel Sub End
 
-                    Dim Output_FFProbe_Chapters As String = ConverterControl.Run_PS2(FFProbe, InputHeader.IsChapters & PathStr & InputHeader.IsStreams_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
+                    Dim Output_FFProbe_Chapters As String = Run_PS2(FFProbe, InputHeader.IsChapters & PathStr & InputHeader.IsStreams_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
 
                     '------Wait Window Check & Cancel Sub Begin
                     If MediaTools.WaitForm_PushedCancel = True Then Exit Select
                     '------Wait Window Check & Cancel Sub End
 
-                    Dim Output_FFProbe_Streams As String = ConverterControl.Run_PS2(FFProbe, InputHeader.IsStreams & PathStr & InputHeader.IsStreams_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
+                    Dim Output_FFProbe_Streams As String = Run_PS2(FFProbe, InputHeader.IsStreams & PathStr & InputHeader.IsStreams_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
 
                     '----Convert FFProbe Tags To Something More Humanly Readable ----
                     Output_FFProbe_Format = Translate_FFProbe_Tags(Output_FFProbe_Format, "FFProbe_Format")
@@ -58,7 +58,7 @@ Partial Public Class ConverterControl
                 End If
 
             Case InputTypeName.IsAudio
-                MediaInfo = ConverterControl.Run_PS2(MPlayer, InputHeader.ID_AUDIO_TITLE & PathStr & InputHeader.IsAudio_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
+                MediaInfo = Run_PS2(MPlayer, InputHeader.ID_AUDIO_TITLE & PathStr & InputHeader.IsAudio_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
 
                 '------Wait Window Check & Cancel Sub Begin
                 If MediaTools.WaitForm_PushedCancel = True Then Exit Select
@@ -71,13 +71,13 @@ Partial Public Class ConverterControl
                     MediaInfo = ""
 
                     '--FFProbe Info Extraction—
-                    Dim Output_FFProbe_Format As String = ConverterControl.Run_PS2(FFProbe, InputHeader.IsAudioFormat & PathStr & InputHeader.IsAudio_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
+                    Dim Output_FFProbe_Format As String = Run_PS2(FFProbe, InputHeader.IsAudioFormat & PathStr & InputHeader.IsAudio_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
 
                     '------Wait Window Check & Cancel Sub Begin
                     If MediaTools.WaitForm_PushedCancel = True Then Exit Select
                     '------Wait Window Check & Cancel Sub End
 
-                    Dim Output_FFProbe_Streams As String = ConverterControl.Run_PS2(FFProbe, InputHeader.IsAudioStreams & PathStr & InputHeader.IsAudioStreams_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
+                    Dim Output_FFProbe_Streams As String = Run_PS2(FFProbe, InputHeader.IsAudioStreams & PathStr & InputHeader.IsAudioStreams_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
 
                     '----Convert FFProbe Tags To Something More Humanly Readable ----
                     Output_FFProbe_Format = Translate_FFProbe_Tags(Output_FFProbe_Format, "FFProbe_Format")
@@ -91,12 +91,12 @@ Partial Public Class ConverterControl
                 ' Replace starts at character 1, replaces every match (count -1) and ignores case.
                 ' ExParam goes between the playlist part and the title end and is empty by
                 ' default.
-                MediaInfo = ConverterControl.Run_PS2(MPlayer, InputHeader.ID_CDROM_MEDIA_DVD & Replace(PathStr, InputHeader.ID_DVD_TITLE_1_ROOT, Addresses.DVD_Root_End, 1, -1, CompareMethod.Text) & Addresses.DVD_Playlists & ExParam & Addresses.DVD_Title_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, True)
+                MediaInfo = Run_PS2(MPlayer, InputHeader.ID_CDROM_MEDIA_DVD & Replace(PathStr, InputHeader.ID_DVD_TITLE_1_ROOT, Addresses.DVD_Root_End, 1, -1, CompareMethod.Text) & Addresses.DVD_Playlists & ExParam & Addresses.DVD_Title_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, True)
 
             Case InputTypeName.IsBluray
                 ' Blu-ray uses its own player path, MPlayerBD. Otherwise it is built like the DVD
                 ' command.
-                MediaInfo = ConverterControl.Run_PS2(MPlayerBD, InputHeader.ID_CDROM_MEDIA_BD & Replace(PathStr, InputHeader.ID_BD_TITLE_1_ROOT, Addresses.BD_Root_End, 1, -1, CompareMethod.Text) & Addresses.BD_StreamMagic_Playlists & ExParam & Addresses.BD_StreamMagic_playlist_00000, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, True)
+                MediaInfo = Run_PS2(MPlayerBD, InputHeader.ID_CDROM_MEDIA_BD & Replace(PathStr, InputHeader.ID_BD_TITLE_1_ROOT, Addresses.BD_Root_End, 1, -1, CompareMethod.Text) & Addresses.BD_StreamMagic_Playlists & ExParam & Addresses.BD_StreamMagic_playlist_00000, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, True)
         End Select
 
         'Nothing could be read from the source

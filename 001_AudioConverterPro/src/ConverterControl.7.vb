@@ -9,7 +9,6 @@ Partial Public Class ConverterControl
 #Region "   Declare Variables and Constants  =============================================================="
 
     '   Public Properties  --------------------------------------------------------------------------------
-    Public Property Output_FileName As String
 
     '   Input Variables  -----------------------------------------------------------------------------------
 

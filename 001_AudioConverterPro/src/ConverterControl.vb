@@ -18,36 +18,36 @@ Partial Public Class ConverterControl
 
 #Region "Properties"
 
-    Public Property Edit_Audio_Selected As String
-    Public Property Edit_Audio_Channels As String
-    Public Property Edit_Audio_Volume As Integer
-    Public Property Edit_Audio_Add As String
-    Public Property Edit_AudioEqualizer As String
-    Public Property Edit_Trim_Duration As Double
-    Public Property Edit_Trim_Start As Double
+    Public Property Edit_Audio_Selected As String = ""
+    Public Property Edit_Audio_Channels As String = ""
+    Public Property Edit_Audio_Volume As Integer = 0
+    Public Property Edit_Audio_Add As String = ""
+    Public Property Edit_AudioEqualizer As String = ""
+    Public Property Edit_Trim_Duration As Double = -1
+    Public Property Edit_Trim_Start As Double = -1
 
-    Public Property Input_AudioBitrate As String
-    Public Property Input_AudioSampleRate As String
-    Public Property Input_AudioChannels As String
-    Public Property Input_AudioCodec As String
-    Public Property Input_Length As Double
-    Public Property Input_DiscTitle As Integer
-    Public Property Input_FormatType As InputTypeName
-    Public Property Input_FileName As String
+    Public Property Input_AudioBitrate As String = ""
+    Public Property Input_AudioSampleRate As String = ""
+    Public Property Input_AudioChannels As String = ""
+    Public Property Input_AudioCodec As String = ""
+    Public Property Input_Length As Double = 0.0
+    Public Property Input_DiscTitle As Integer = 1
+    Public Property Input_FormatType As InputTypeName = InputTypeName.Undefined
+    Public Property Input_FileName As String = ""
 
-    Public Property Output_DestFolder As String
-    Public Property Output_DVD_Title As String
-    Public Property Output_Merge As Boolean
-    Public Property Output_AudioBitSize As Integer
-    Public Property Output_AudioBitrate As Integer
-    Public Property Output_AudioSampleRate As String
-    Public Property Output_AudioChannels As String
-    Public Property Output_AudioCodec As String
-    Public Property Output_FileNameAutoRename As Boolean
-    Public Property Output_FormatTitle As String
-    Public Property Output_FormatType As String
-    Public Property Output_Format As String
-    Public Property Output_FileName As String
+    Public Property Output_DestFolder As String = ""
+    Public Property Output_DVD_Title As String = ""
+    Public Property Output_Merge As Boolean = False
+    Public Property Output_AudioBitSize As Integer = 0
+    Public Property Output_AudioBitrate As Integer = 0
+    Public Property Output_AudioSampleRate As String = ""
+    Public Property Output_AudioChannels As String = ""
+    Public Property Output_AudioCodec As String = ""
+    Public Property Output_FileNameAutoRename As Boolean = True
+    Public Property Output_FormatTitle As String = ""
+    Public Property Output_FormatType As String = ""
+    Public Property Output_Format As String = ""
+    Public Property Output_FileName As String = ""
 
     Public Property ProcessPriority As ProcessPriorityClass
         Get
@@ -66,6 +66,9 @@ Partial Public Class ConverterControl
             End Try
         End Set
     End Property
+    ''' <summary>
+    ''' Default until GetProcessParameter picks the program for the input type.
+    ''' </summary>
     Public Property ProcessFileName As String
     Public Property Paused As Boolean
         Get
@@ -98,9 +101,9 @@ Partial Public Class ConverterControl
             End If
         End Set
     End Property
-    Public Property ConvertPassCurrent As Integer
+    Public Property ConvertPassCurrent As Integer = 0
 
-    Public Property ConvertedFileInfoList(Optional ByVal FileIndex As Long = 0, Optional ByVal TagInfo As String = "") As String
+    Default Public Property ConvertedFileInfoList(ByVal FileIndex As Long, ByVal TagInfo As String) As String
         Get
             Dim Result As String = ""
             ' If several lines match, the last one wins. No match returns an empty string.

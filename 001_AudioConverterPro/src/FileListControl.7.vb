@@ -279,7 +279,7 @@ Partial Public Class FileListControl
     End Function
 
     '---------Set file screenshot----------
-    Public Sub SetScreenShot(RowIndex As Integer, Image As Image, Optional ResizeStyle As ImageSizeStyle = ImageSizeStyle.Fit)
+    Public Sub SetScreenShot(RowIndex As Integer, Image As Image, Optional ResizeStyle As ImageSizeStyle = ImageSizeStyle.AutoResize)
 
         Try
 

@@ -292,7 +292,7 @@ Partial Public Class FrmAudioRecorder
                 ' A cancelled export removes its output file. If the file does not exist,
                 ' DeleteFile throws, and the handler below still sets ExportedFileDone.
                 My.Computer.FileSystem.DeleteFile(ExportedFile)
-                LogsForm_Add("Export WaveEditor Done | " & ExportedFile)
+                LogsForm_Add("Export WaveEditor Done | " & ExportedFile, LogsSection.ConversionLog)
 
             End If
 

@@ -62,7 +62,7 @@ Partial Public Class FrmAudioRecorder
             End If
 
             'Not activated: save at most 60 seconds
-            If Activate.App_IsActivated <> Activate.LicenseReportType.Activated And end_pos - start_pos > 60000 Then
+            If AudioConverterPro.Activate.App_IsActivated <> AudioConverterPro.Activate.LicenseReportType.Activated And end_pos - start_pos > 60000 Then
                 ' Unactivated copies keep the start and cut the length to 60000 ms (60 s). For
                 ' example, a selection of 5000–90000 ms is saved as 5000–65000 ms.
                 end_pos = start_pos + 60000

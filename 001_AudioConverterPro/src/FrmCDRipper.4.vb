@@ -23,7 +23,7 @@ Partial Public Class FrmCDRipper
             ' Both values are read before the thread culture is replaced below, because
             ' My.Application.Culture reflects the current thread's culture and would otherwise
             ' return the user's choice instead of the system's.
-            Original_OS_Language = My.Application.Culture.Parent
+            Original_OS_Language = My.Application.Culture.Parent.Name
 
             Original_OS_LanguageName = Replace(My.Application.Culture.DisplayName, Module1.be(Of String)(2486394406), Module1.be(Of String)(2050157688))
 

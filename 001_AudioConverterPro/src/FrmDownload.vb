@@ -163,7 +163,7 @@ Public Class FrmDownload
 
             ' Not binds tighter than And here. A reminder result other than OK or Cancel lets the
             ' download go ahead unactivated.
-            If Not Activate.App_IsActivated = Activate.LicenseReportType.Activated And StartAt = 0 Then
+            If Not AudioConverterPro.Activate.App_IsActivated = AudioConverterPro.Activate.LicenseReportType.Activated And StartAt = 0 Then
                 Dim TrialStatus As DialogResult = New FrmTrialReminder().ShowDialog(Me)
                 If Not TrialStatus = Windows.Forms.DialogResult.OK Then
                     If TrialStatus = Windows.Forms.DialogResult.Cancel Then
@@ -171,7 +171,7 @@ Public Class FrmDownload
                     End If
                 Else
                     My.Forms.FrmActivate.ShowDialog(Me)
-                    If Not Activate.IsAppActivated() = Activate.LicenseReportType.Activated Then
+                    If Not AudioConverterPro.Activate.IsAppActivated() = AudioConverterPro.Activate.LicenseReportType.Activated Then
                         Exit Sub
                     End If
                 End If

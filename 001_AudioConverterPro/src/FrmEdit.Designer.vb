@@ -96,7 +96,7 @@ Partial Class FrmEdit
         Me.Button_Forward = New System.Windows.Forms.Button()
         Me.Button_PlayPause = New System.Windows.Forms.Button()
         Me.Label_PlayTime = New System.Windows.Forms.Label()
-        Me.DataSet = New System.Data.DataSet()
+        Me.DataSet = New Global.AudioConverterPro.DataSet()
         Me.Panel_TabTrim = New System.Windows.Forms.Panel()
         Me.Panel_TabAudio = New System.Windows.Forms.Panel()
         Me.Panel1 = New System.Windows.Forms.Panel()

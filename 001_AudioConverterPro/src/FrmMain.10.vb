@@ -9,7 +9,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private components As IContainer
 
-    Private Sub ConversionPriority_Highest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConversionPriority_Highest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConversionPriority_Highest.Click, ConversionPriority_AboveNormal.Click, ConversionPriority_Normal.Click, ConversionPriority_BelowNormal.Click
         'RETIRAR VISTO DE TODOS OS MENUS DE PRIORIDADE
         ConversionPriority_Highest.Checked = False
         ConversionPriority_AboveNormal.Checked = False
@@ -37,7 +37,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub ConvertToolStripMenuItem_DropDownOpening(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConvertToolStripMenuItem_DropDownOpening(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertToolStripMenuItem.DropDownOpening
         Try
             ' The last two menu items are left alone. With 5 items, indexes 0 to 2 are enabled.
             ' With fewer than 3 items the loop does not run.
@@ -93,7 +93,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub Timer_Progress_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Progress_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Progress.Tick
         'ADD PERCENTS AUTOMATICALLY WHILE CONVERTING TO ADD PROGRESS TO PROGRESS BAR
         TotalProgreesbar(0, True)
         ' Ticks are fast below 80% and slow after that, so the estimate nears 100% slowly.
@@ -112,7 +112,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub Timer_Elapsed_Tick(ByVal sender As Object,
-                                   ByVal e As EventArgs)
+                                   ByVal e As EventArgs) Handles Timer_Elapsed.Tick
         Try
             ElapsedTime += 1
             Dim Time As TimeSpan = TimeSpan.FromSeconds(ElapsedTime)

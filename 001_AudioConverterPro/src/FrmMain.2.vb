@@ -10,7 +10,7 @@ Imports System.Management
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Try
 
             ' Any thread culture in effect here is overwritten further down by the saved language.
@@ -98,7 +98,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub FrmMain_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub FrmMain_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
 
         PortSize()
 

@@ -49,15 +49,15 @@ Partial Public Class FrmMain
         Form_ElementsStatus()
     End Sub
 
-    Private Sub Panel_FileListMain_Click(sender As Object, e As EventArgs)
+    Private Sub Panel_FileListMain_Click(sender As Object, e As EventArgs) Handles Panel_FileListMain.Click
         FileList.SelectAll(-1)
     End Sub
 
-    Private Sub Panel_FileListMain_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub Panel_FileListMain_MouseLeave(sender As Object, e As EventArgs) Handles Panel_FileListMain.MouseLeave
         FileList.ShowMouseHover(-1)
     End Sub
 
-    Private Sub Panel_FileListMain_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Panel_FileListMain_MouseEnter(sender As Object, e As EventArgs) Handles Panel_FileListMain.MouseEnter
 
         ' Focuses the panel as soon as the pointer enters, without needing a click.
         Panel_FileListMain.Focus()
@@ -68,7 +68,7 @@ Partial Public Class FrmMain
 
 #Region "FileList_RowPulseColor"
 
-    Private Sub Timer_RowPulse_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_RowPulse_Tick(sender As Object, e As EventArgs) Handles Timer_RowPulse.Tick
 
         Try
 
@@ -100,7 +100,7 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Sub StripMenu_Properties_Click(sender As Object, e As EventArgs)
+    Private Sub StripMenu_Properties_Click(sender As Object, e As EventArgs) Handles StripMenu_Play.Click, StripMenu_Edit.Click, StripMenu_Remove.Click, StripMenu_OpenFileLocation.Click, StripMenu_Properties.Click, StripMenu_Duplicate.Click
 
         Try
 
@@ -156,7 +156,7 @@ Partial Public Class FrmMain
 
 #Region "ContextMenu-FileList"
 
-    Private Sub PlayMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PlayMenuItem_Click(sender As Object, e As EventArgs) Handles PlayMenuItem.Click, EditMenuItem.Click, DuplicateMenuItem.Click, RemoveMenuItem.Click, RemoveAllMenuItem.Click, SelectAllMenuItem.Click, SelectNoneMenuItem.Click
 
         Try
 
@@ -221,7 +221,7 @@ Partial Public Class FrmMain
 
 #Region "ContextMenu-FileList_CaseSensitive"
 
-    Private Sub StripMenu_CapitalizeEachWord_Click(sender As Object, e As EventArgs)
+    Private Sub StripMenu_CapitalizeEachWord_Click(sender As Object, e As EventArgs) Handles StripMenu_CapitalizeEachWord.Click, StripMenu_SentenceCase.Click, StripMenu_Lowercase.Click, StripMenu_UPPERCASE.Click, StripMenu_Numbers123.Click, StripMenu_AddBeforeName.Click, StripMenu_AddAfterName.Click, StripMenu_Replace.Click, StripMenu_ResetAll.Click
 
         Try
 
@@ -347,7 +347,7 @@ Partial Public Class FrmMain
 
 #Region "Button_Remove-All"
 
-    Private Sub Button_FileListRemoveAll_Click(sender As Object, e As EventArgs)
+    Private Sub Button_FileListRemoveAll_Click(sender As Object, e As EventArgs) Handles Button_FileListRemoveAll.Click
 
         ' An empty list returns early.
         If FileList.Count() < 1 Then Exit Sub

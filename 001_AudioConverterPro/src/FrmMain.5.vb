@@ -9,7 +9,7 @@ Partial Public Class FrmMain
 
     Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    Private Sub Button_FileListSetting_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Button_FileListSetting_MouseDown(sender As Object, e As MouseEventArgs) Handles Button_FileListSetting.MouseDown
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' Detaches the drop-down from its menu item so it can be shown against the button;
@@ -181,19 +181,19 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub FileToolStripMenuItem_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub FileToolStripMenuItem_MouseEnter(sender As Object, e As EventArgs) Handles FileToolStripMenuItem.MouseEnter
         ' sender is Object, so ForeColor is resolved at run time; a sender without that property
         ' throws.
         sender.ForeColor = Color.Black
     End Sub
-    Private Sub FileToolStripMenuItem_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub FileToolStripMenuItem_MouseLeave(sender As Object, e As EventArgs) Handles FileToolStripMenuItem.MouseLeave
         sender.ForeColor = SkinColors.Color_MenuStripText
     End Sub
 
-    Private Sub Button_AddFiles_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Button_AddFiles_MouseEnter(sender As Object, e As EventArgs) Handles Button_AddFiles.MouseEnter
         sender.Image = MediaTools.ReplaceImageColor(sender.Image, SkinColors.Color_ButtonIcon, Color.White, 50)
     End Sub
-    Private Sub Button_AddFiles_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub Button_AddFiles_MouseLeave(sender As Object, e As EventArgs) Handles Button_AddFiles.MouseLeave
         ' Reverses the swap done on mouse enter, using the same value 50.
         sender.Image = MediaTools.ReplaceImageColor(sender.Image, Color.White, SkinColors.Color_ButtonIcon, 50)
     End Sub

@@ -1,11 +1,11 @@
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub Buttons_ClickAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Buttons_ClickAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_AddFiles.Click, AddVideoMenu.Click, Button_AddMusic.Click, AddAudioMenu.Click, Button_AddDVD.Click, AddDVDMenu.Click, Button_AddURL.Click, AddURLMenu.Click, AddFolderMenu.Click, Button_Twitter.Click, Button_FaceBook.Click, Button_Pause.Click, Button_CompanyLogo.Click, Button_Convert.Click, PropertiesMenu.Click, ExitMenu.Click
         ' Every button shares this handler and is matched by its Name at run time, so renaming a
         ' control makes its clicks do nothing without any error.
         Select Case (CType(sender, Object).Name)
-            Case "Button_AddVideo", "SongModeBasic_Button_AddSuggestedVideo"
+            Case "Button_AddVideo", "SongModeBasic_Button_AddSuggestedVideo", "Button_AddFiles", "AddVideoMenu"
                 Try
                     TrainingMotion.Hide()
                     With New OpenFileDialog
@@ -42,7 +42,7 @@ Partial Public Class FrmMain
                     ' The sender's name is logged so the failing button can be identified.
                     MainModule.LogsForm_Add(ex.Message & My.Resources.GlobalString.View_CrashReportOnLogsSingle & sender.Name, MainModule.LogsSection.ErrorMsg)
                 End Try
-            Case "Button_AddAudio", "SongModeBasic_Button_AddSuggestedAudio"
+            Case "Button_AddAudio", "SongModeBasic_Button_AddSuggestedAudio", "Button_AddMusic", "AddAudioMenu"
                 Try
                     TrainingMotion.Hide()
                     With New OpenFileDialog
@@ -73,7 +73,7 @@ Partial Public Class FrmMain
                 End Try
             ' This name is matched but has no action, so clicks on it do nothing.
             Case "Button_NextInfo"
-            Case "PictureBox_DVD", "SongModeBasic_Button_AddSuggestedDisc"
+            Case "PictureBox_DVD", "SongModeBasic_Button_AddSuggestedDisc", "Button_AddDVD", "AddDVDMenu"
                 TrainingMotion.Hide()
                 Dim FrmBrowseDisc As New FrmBrowseDisc
                 FrmBrowseDisc.Text = My.Resources.GlobalString.FrmMain_Buttons_ClickAction_PleaseChooseDVDSource
@@ -81,7 +81,7 @@ Partial Public Class FrmMain
                 ' A blank or whitespace-only path adds nothing.
                 If Trim(FrmBrowseDisc.SelectedPath) = "" Then Exit Sub
                 MediaTools.AddDVD(FrmBrowseDisc.SelectedPath)
-            Case "Button_WebMusic"
+            Case "Button_WebMusic", "Button_AddURL", "AddURLMenu"
                 TrainingMotion.Hide()
                 ' In admin mode the download window is modeless; otherwise it blocks the main
                 ' window.
@@ -90,7 +90,7 @@ Partial Public Class FrmMain
                 Else
                     FrmDownload.ShowDialog(Me)
                 End If
-            Case "Button_OpenOutput"
+            Case "Button_OpenOutput", "AddFolderMenu"
                 With New FolderBrowserDialog
                     .ShowNewFolderButton = False
                     .SelectedPath = My.Settings.History_OpenFolder
@@ -127,7 +127,7 @@ Partial Public Class FrmMain
                 End With
             Case "Button_Twitter"
                 Process.Start(My.Settings.URL_Twitter)
-            Case "Button_Facebook"
+            Case "Button_Facebook", "Button_FaceBook"
                 Process.Start(My.Settings.URL_Facebook)
             Case "Button_Pause"
                 ' The button image is switched to match the new paused state.
@@ -139,9 +139,9 @@ Partial Public Class FrmMain
                 End If
                 ' Clearing the active control stops the button from keeping keyboard focus.
                 Me.ActiveControl = Nothing
-            Case "Button_VisiteSoft"
+            Case "Button_VisiteSoft", "Button_CompanyLogo"
                 Process.Start(My.Settings.URL_Home)
-            Case "Button_Converter"
+            Case "Button_Converter", "Button_Convert"
                 If Converter.IsBusy() Then
                     ' The flag is set before Cancel so code reacting to the cancellation can tell
                     ' that the user stopped it. When nothing is converting, the click does
@@ -150,14 +150,14 @@ Partial Public Class FrmMain
                     Converter.Cancel(False)
                     MainModule.AllowToAddFile = True
                 End If
-            Case "Button_About"
+            Case "Button_About", "PropertiesMenu"
                 FrmProperties.ShowDialog(Me)
-            Case "Button_Exit"
+            Case "Button_Exit", "ExitMenu"
                 Me.Close()
         End Select
     End Sub
 
-    Private Sub Button_ConvertMore_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button_ConvertMore_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_ConvertMore.MouseDown
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
                 ' Disables every item except the last two. With 7 items, indices 0 to 4 are
@@ -182,19 +182,19 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub HelpMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HelpMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpMenu.Click, ContactSupportMenu.Click, EvlaRixMoreProductMenu.Click, CheckForUpdatesMenu.Click, PreferencesMenu.Click, FeedbackMenu.Click, AboutMenu.Click
         Try
             Select Case sender.Name
-                Case "View_Help"
+                Case "View_Help", "HelpMenu"
                     Process.Start(My.Settings.URL_Help)
-                Case "View_Support"
+                Case "View_Support", "ContactSupportMenu"
                     Process.Start(My.Settings.URL_Support)
-                Case "ToolStripMenuItem_MoreSofts"
+                Case "ToolStripMenuItem_MoreSofts", "EvlaRixMoreProductMenu"
                     Process.Start(My.Settings.URL_MoreProduct)
-                Case "Activate"
+                Case "Activate", "CheckForUpdatesMenu"
                     TrainingMotion.Hide()
                     AudioConverterPro.Activate.CheckUpdate(True)
-                Case "ConvertToolStripMenuItem"
+                Case "ConvertToolStripMenuItem", "PreferencesMenu"
                     TrainingMotion.Hide()
                     FrmPreferences.ShowDialog()
                     ' Data dictionaries and control texts are reloaded after the preferences
@@ -210,10 +210,10 @@ Partial Public Class FrmMain
                         Me.Text = My.Settings.App_Activated_Title & " - Non Activated" & My.Resources.GlobalString.AppNonActivated & ""
                         ActivateToolStripMenuItem.Enabled = True
                     End If
-                Case "FeedbackToolStripMenuItem"
+                Case "FeedbackToolStripMenuItem", "FeedbackMenu"
                     TrainingMotion.Hide()
                     FrmFeedback.ShowDialog()
-                Case "frmAboutOption"
+                Case "frmAboutOption", "AboutMenu"
                     TrainingMotion.Hide()
                     frmAbout.ShowDialog()
             End Select
@@ -222,7 +222,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub ActivateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActivateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActivateToolStripMenuItem.Click
         TrainingMotion.Hide()
         FrmActivate.ShowDialog(Me)
     End Sub

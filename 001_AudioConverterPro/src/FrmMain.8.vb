@@ -7,15 +7,15 @@ Partial Public Class FrmMain
     'BurnAudioLib'
     ' ------------
 
-    Private Sub Button_Output1_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Button_Output1_MouseEnter(sender As Object, e As EventArgs) Handles Button_Output1.MouseEnter, Button_Output2.MouseEnter, Button_Output3.MouseEnter, Button_Output4.MouseEnter, Button_Output5.MouseEnter, Button_Output6.MouseEnter, Button_Output7.MouseEnter, Button_Output8.MouseEnter, Button_Output9.MouseEnter, Button_Search.MouseEnter
         OutputButtons(sender.Name, OutButtonEvent.MouseEnter)
     End Sub
 
-    Private Sub Button_Output1_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub Button_Output1_MouseLeave(sender As Object, e As EventArgs) Handles Button_Output1.MouseLeave, Button_Output2.MouseLeave, Button_Output3.MouseLeave, Button_Output4.MouseLeave, Button_Output5.MouseLeave, Button_Output6.MouseLeave, Button_Output7.MouseLeave, Button_Output8.MouseLeave, Button_Output9.MouseLeave, Button_Search.MouseLeave
         OutputButtons(sender.Name, OutButtonEvent.MouseLeave)
     End Sub
 
-    Private Sub Button_Output1_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Output1_Click(sender As Object, e As EventArgs) Handles Button_Output1.Click, Button_Output2.Click, Button_Output3.Click, Button_Output4.Click, Button_Output5.Click, Button_Output6.Click, Button_Output7.Click, Button_Output8.Click, Button_Output9.Click, Button_Search.Click, ToMP3Menu.Click, ToWAVMenu.Click, ToOGGMenu.Click, ToWMAMenu.Click, ToM4AMenu.Click, ToAACMenu.Click, ToFLACMenu.Click, ToPLAYERMenu.Click, MoreMenu.Click, SearchMenu.Click
         Try
             TrainingMotion.Hide()
 
@@ -46,7 +46,7 @@ Partial Public Class FrmMain
 
             ' For a custom pick, the preset comes from the search dialog. The Select Case below
             ' matches no custom name, so these values reach the settings dialog unchanged.
-            If sender.Name = "Button_Output_Custom" Or sender.Name = "Label_Output_Custom" Then
+            If sender.Name = "Button_Output_Custom" Or sender.Name = "Label_Output_Custom" Or sender.Name = "Button_Search" Or sender.Name = "SearchMenu" Then
 
                 OutputButtons("Button_Output_Custom", OutButtonEvent.Selected)
 
@@ -77,39 +77,39 @@ Partial Public Class FrmMain
 
             Select Case sender.Name
 
-                Case "Button_Output_MP3", "Label_Output_MP3"
+                Case "Button_Output_MP3", "Label_Output_MP3", "Button_Output1", "ToMP3Menu"
                     frm.SettingValues = OutputFormatSetting_MP3
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
-                Case "Button_Output_WAV", "Label_Output_WAV"
+                Case "Button_Output_WAV", "Label_Output_WAV", "Button_Output2", "ToWAVMenu"
                     frm.SettingValues = OutputFormatSetting_WAV
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
-                Case "Button_Output_OGG", "Label_Output_OGG"
+                Case "Button_Output_OGG", "Label_Output_OGG", "Button_Output3", "ToOGGMenu"
                     frm.SettingValues = OutputFormatSetting_OGG
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
-                Case "Button_Output_WMA", "Label_Output_WMA"
+                Case "Button_Output_WMA", "Label_Output_WMA", "Button_Output4", "ToWMAMenu"
                     frm.SettingValues = OutputFormatSetting_WMA
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
-                Case "Button_Output_M4A", "Label_Output_M4A"
+                Case "Button_Output_M4A", "Label_Output_M4A", "Button_Output5", "ToM4AMenu"
                     frm.SettingValues = OutputFormatSetting_M4A
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
-                Case "Button_Output_AAC", "Label_Output_AAC"
+                Case "Button_Output_AAC", "Label_Output_AAC", "Button_Output6", "ToAACMenu"
                     frm.SettingValues = OutputFormatSetting_AAC
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
-                Case "Button_Output_MKA", "Label_Output_MKA"
+                Case "Button_Output_MKA", "Label_Output_MKA", "Button_Output7", "ToPLAYERMenu"
                     frm.SettingValues = OutputFormatSetting_PLAYER
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
-                Case "Button_Output_FLAC", "Label_Output_FLAC"
+                Case "Button_Output_FLAC", "Label_Output_FLAC", "Button_Output9", "ToFLACMenu"
                     frm.SettingValues = OutputFormatSetting_FLAC
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
-                Case "Button_Output_MoreFormat", "Label_Output_MoreFormat"
+                Case "Button_Output_MoreFormat", "Label_Output_MoreFormat", "Button_Output8", "MoreMenu"
                     frm.SettingValues = OutputFormatSetting_MORE
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
@@ -206,7 +206,7 @@ Partial Public Class FrmMain
     End Sub
 
     'Check for updates from Internet'
-    Private Sub Timer_CheckUpdate_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_CheckUpdate_Tick(sender As Object, e As EventArgs) Handles Timer_CheckUpdate.Tick
         ' The timer is disabled first so the update check runs only once.
         Timer_CheckUpdate.Enabled = False
         AudioConverterPro.Activate.CheckUpdate(False)

@@ -215,7 +215,7 @@ Partial Public Class FrmMain
     ''' selected. sender is used late-bound, so this handler works for any of the four menu items
     ''' wired to it.
     ''' </summary>
-    Private Sub FinalAction_DoNothing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FinalAction_DoNothing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FinalAction_DoNothing.Click, FinalAction_CloseApp.Click, FinalAction_PlaySound.Click, FinalAction_Shutdown.Click
         FinalAction_DoNothing.Checked = False
         FinalAction_CloseApp.Checked = False
         FinalAction_PlaySound.Checked = False

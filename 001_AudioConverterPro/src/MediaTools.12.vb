@@ -150,13 +150,6 @@ Partial Module MediaTools
 
     End Enum
 
-    Public Enum AspectShow
-
-        ClassicNo
-        ModernNo
-        FullDescription
-
-    End Enum
 
     ''' <summary>
     ''' Returns the total time in milliseconds. For example, "01:02:03" gives 3600000 + 120000 +

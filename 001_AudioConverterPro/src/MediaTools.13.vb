@@ -92,6 +92,10 @@ Partial Module MediaTools
         EDIT_SUBTITLE_FONT_NAME
         EDIT_SUBTITLE_FONT_SIZE
         EDIT_SUBTITLE_FONT_POS
+        EDIT_TRIM_END
+        EDIT_CUE_START
+        EDIT_CUE_DURATION
+        EDIT_CUE_END
     End Enum
     ''' <summary>
     ''' Implicit values run from 0 (PRESET_ID) to 25 (PRESET_DVD_DRIVE_NAME), so member order sets

@@ -6,7 +6,7 @@ Partial Module MediaTools
     ''' has that prefix, nothing is added and the text comes back with the same lines. Only the one
     ''' prefix picked by InfType is tested on each line.
     ''' </summary>
-    Public Function SetMediaInfo(DataStr As String, InfType As MediaInfoType, NewValue As String) As String
+    Public Function SetMediaInfo(DataStr As String, InfType As MediaInfoType, Optional NewValue As String = "") As String
         Try
             ' Only CRLF splits lines, and the result is joined back with CRLF.
             Dim values() As String = Split(DataStr, vbCrLf)

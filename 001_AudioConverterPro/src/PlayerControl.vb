@@ -94,6 +94,8 @@ Public Class PlayerControl
         Paused
         ''' <summary>Status stopped</summary>
         Stopped
+        ''' <summary>No media open</summary>
+        Closed
     End Enum
 
 

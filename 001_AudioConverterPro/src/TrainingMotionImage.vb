@@ -46,7 +46,7 @@ Public Class TrainingMotionImage
             Movement_Size = MovementSize
             Start_X = CanvasName.Margin.Left
             Start_Y = CanvasName.Margin.Top
-            CurrentPos = CanvasName.Margin
+            CurrentPos = New Point(Start_X, Start_Y)
             MoveDirection = MovementDirection
             Animation_Delay = AnimationDelay
 
@@ -93,7 +93,7 @@ Public Class TrainingMotionImage
                 Case Else
             End Select
 
-            Canvas.Margin = CurrentPos
+            Canvas.Margin = New Padding(CurrentPos.X, CurrentPos.Y, 0, 0)
 
             ' Bounds are tested after the move. With Start_Y 10, size 5 and DownUp, Y falls to 5,
             ' reverses, and then travels between 5 and 15.

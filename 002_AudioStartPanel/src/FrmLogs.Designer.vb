@@ -44,6 +44,15 @@ Partial Class FrmLogs
     Me.ErrorMsg = New System.Windows.Forms.TabPage
     Me.TextBox_ErrorMsg = New System.Windows.Forms.TextBox
     Me.TabControl1 = New System.Windows.Forms.TabControl
+    Me.TabPage_FileInfo = New System.Windows.Forms.TabPage
+    Me.TextBox_FileInfo = New System.Windows.Forms.TextBox
+    Me.TabPage_ConversionLog = New System.Windows.Forms.TabPage
+    Me.TextBox_ConversionLog = New System.Windows.Forms.TextBox
+    Me.CheckBox_DoNotClearLog = New System.Windows.Forms.CheckBox
+    Me.TabPage_DownloadLog = New System.Windows.Forms.TabPage
+    Me.TextBox_DownloadLog = New System.Windows.Forms.TextBox
+    Me.TabPage_InputLog = New System.Windows.Forms.TabPage
+    Me.TextBox_InputLog = New System.Windows.Forms.TextBox
     Me.Skin.SuspendLayout
     Me.ErrorMsg.SuspendLayout
     Me.TabControl1.SuspendLayout
@@ -270,6 +279,94 @@ Partial Class FrmLogs
     Me.TextBox_ErrorMsg.TabIndex = 2
     Me.TextBox_ErrorMsg.WordWrap = false
     '
+    'TabPage_FileInfo
+    '
+    Me.TabPage_FileInfo.Controls.Add(Me.TextBox_FileInfo)
+    Me.TabPage_FileInfo.Location = New System.Drawing.Point(4, 24)
+    Me.TabPage_FileInfo.Name = "TabPage_FileInfo"
+    Me.TabPage_FileInfo.Size = New System.Drawing.Size(961, 555)
+    Me.TabPage_FileInfo.TabIndex = 6
+    Me.TabPage_FileInfo.Text = "File Info"
+    Me.TabPage_FileInfo.UseVisualStyleBackColor = true
+    '
+    'TextBox_FileInfo
+    '
+    Me.TextBox_FileInfo.Dock = System.Windows.Forms.DockStyle.Fill
+    Me.TextBox_FileInfo.Font = New System.Drawing.Font("Lucida Console", 9!)
+    Me.TextBox_FileInfo.Multiline = true
+    Me.TextBox_FileInfo.Name = "TextBox_FileInfo"
+    Me.TextBox_FileInfo.ScrollBars = System.Windows.Forms.ScrollBars.Both
+    Me.TextBox_FileInfo.TabIndex = 0
+    Me.TextBox_FileInfo.WordWrap = false
+    '
+    'TabPage_ConversionLog
+    '
+    Me.TabPage_ConversionLog.Controls.Add(Me.TextBox_ConversionLog)
+    Me.TabPage_ConversionLog.Controls.Add(Me.CheckBox_DoNotClearLog)
+    Me.TabPage_ConversionLog.Location = New System.Drawing.Point(4, 24)
+    Me.TabPage_ConversionLog.Name = "TabPage_ConversionLog"
+    Me.TabPage_ConversionLog.Size = New System.Drawing.Size(961, 555)
+    Me.TabPage_ConversionLog.TabIndex = 7
+    Me.TabPage_ConversionLog.Text = "Conversion Log"
+    Me.TabPage_ConversionLog.UseVisualStyleBackColor = true
+    '
+    'TextBox_ConversionLog
+    '
+    Me.TextBox_ConversionLog.Dock = System.Windows.Forms.DockStyle.Fill
+    Me.TextBox_ConversionLog.Font = New System.Drawing.Font("Lucida Console", 9!)
+    Me.TextBox_ConversionLog.Multiline = true
+    Me.TextBox_ConversionLog.Name = "TextBox_ConversionLog"
+    Me.TextBox_ConversionLog.ScrollBars = System.Windows.Forms.ScrollBars.Both
+    Me.TextBox_ConversionLog.TabIndex = 0
+    Me.TextBox_ConversionLog.WordWrap = false
+    '
+    'CheckBox_DoNotClearLog (checked: conversion entries are appended instead of replacing the log)
+    '
+    Me.CheckBox_DoNotClearLog.Dock = System.Windows.Forms.DockStyle.Top
+    Me.CheckBox_DoNotClearLog.Name = "CheckBox_DoNotClearLog"
+    Me.CheckBox_DoNotClearLog.TabIndex = 1
+    Me.CheckBox_DoNotClearLog.Text = "Do not clear log"
+    '
+    'TabPage_DownloadLog
+    '
+    Me.TabPage_DownloadLog.Controls.Add(Me.TextBox_DownloadLog)
+    Me.TabPage_DownloadLog.Location = New System.Drawing.Point(4, 24)
+    Me.TabPage_DownloadLog.Name = "TabPage_DownloadLog"
+    Me.TabPage_DownloadLog.Size = New System.Drawing.Size(961, 555)
+    Me.TabPage_DownloadLog.TabIndex = 8
+    Me.TabPage_DownloadLog.Text = "Download Log"
+    Me.TabPage_DownloadLog.UseVisualStyleBackColor = true
+    '
+    'TextBox_DownloadLog
+    '
+    Me.TextBox_DownloadLog.Dock = System.Windows.Forms.DockStyle.Fill
+    Me.TextBox_DownloadLog.Font = New System.Drawing.Font("Lucida Console", 9!)
+    Me.TextBox_DownloadLog.Multiline = true
+    Me.TextBox_DownloadLog.Name = "TextBox_DownloadLog"
+    Me.TextBox_DownloadLog.ScrollBars = System.Windows.Forms.ScrollBars.Both
+    Me.TextBox_DownloadLog.TabIndex = 0
+    Me.TextBox_DownloadLog.WordWrap = false
+    '
+    'TabPage_InputLog
+    '
+    Me.TabPage_InputLog.Controls.Add(Me.TextBox_InputLog)
+    Me.TabPage_InputLog.Location = New System.Drawing.Point(4, 24)
+    Me.TabPage_InputLog.Name = "TabPage_InputLog"
+    Me.TabPage_InputLog.Size = New System.Drawing.Size(961, 555)
+    Me.TabPage_InputLog.TabIndex = 9
+    Me.TabPage_InputLog.Text = "Input Log"
+    Me.TabPage_InputLog.UseVisualStyleBackColor = true
+    '
+    'TextBox_InputLog
+    '
+    Me.TextBox_InputLog.Dock = System.Windows.Forms.DockStyle.Fill
+    Me.TextBox_InputLog.Font = New System.Drawing.Font("Lucida Console", 9!)
+    Me.TextBox_InputLog.Multiline = true
+    Me.TextBox_InputLog.Name = "TextBox_InputLog"
+    Me.TextBox_InputLog.ScrollBars = System.Windows.Forms.ScrollBars.Both
+    Me.TextBox_InputLog.TabIndex = 0
+    Me.TextBox_InputLog.WordWrap = false
+    '
     'TabControl1
     '
     Me.TabControl1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top  _
@@ -278,6 +375,10 @@ Partial Class FrmLogs
                 Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
     Me.TabControl1.Controls.Add(Me.ErrorMsg)
     Me.TabControl1.Controls.Add(Me.Skin)
+    Me.TabControl1.Controls.Add(Me.TabPage_FileInfo)
+    Me.TabControl1.Controls.Add(Me.TabPage_ConversionLog)
+    Me.TabControl1.Controls.Add(Me.TabPage_DownloadLog)
+    Me.TabControl1.Controls.Add(Me.TabPage_InputLog)
     Me.TabControl1.Location = New System.Drawing.Point(9, 12)
     Me.TabControl1.Name = "TabControl1"
     Me.TabControl1.SelectedIndex = 0
@@ -324,4 +425,13 @@ End Sub
     Friend WithEvents ErrorMsg As System.Windows.Forms.TabPage
     Friend WithEvents TextBox_ErrorMsg As System.Windows.Forms.TextBox
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_FileInfo As System.Windows.Forms.TabPage
+    Friend WithEvents TextBox_FileInfo As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage_ConversionLog As System.Windows.Forms.TabPage
+    Friend WithEvents TextBox_ConversionLog As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox_DoNotClearLog As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPage_DownloadLog As System.Windows.Forms.TabPage
+    Friend WithEvents TextBox_DownloadLog As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage_InputLog As System.Windows.Forms.TabPage
+    Friend WithEvents TextBox_InputLog As System.Windows.Forms.TextBox
 End Class

@@ -14,6 +14,8 @@ Friend Module ProgramStart
         Dim main As Form = mainForm.GetValue(app)
         main.Show()
         Application.DoEvents()
+        ' Under Xvfb no window manager activates the window, so the test raises Activated as one would.
+        GetType(Form).GetMethod("OnActivated", flags).Invoke(main, {EventArgs.Empty})
         Return main
     End Function
 

@@ -3916,5 +3916,371 @@ Namespace My.Resources
                 Return ResourceManager.GetString("WaitForm_Show_PleaseWait", resourceCulture)
             End Get
         End Property
+
+        Friend Shared ReadOnly Property _ModuleLine() As String
+            Get
+                Return ResourceManager.GetString("_ModuleLine", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property AddFile_AddFilesFilecount() As String
+            Get
+                Return ResourceManager.GetString("AddFile_AddFilesFilecount", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property AddFile_Fileand() As String
+            Get
+                Return ResourceManager.GetString("AddFile_Fileand", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property AddFile_FileOpeningItem() As String
+            Get
+                Return ResourceManager.GetString("AddFile_FileOpeningItem", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property AddFile_StackTrace() As String
+            Get
+                Return ResourceManager.GetString("AddFile_StackTrace", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property AddFile_ToolBitsSCannotDetermineTheFilesFormatCheckTheFileToboxItMayBeCorruptedMkv() As String
+            Get
+                Return ResourceManager.GetString("AddFile_ToolBitsSCannotDetermineTheFilesFormatCheckTheFileToboxItMayBeCorruptedMkv", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property AddFolder_AnErrorOccurredThisWasAddFileFolderVB() As String
+            Get
+                Return ResourceManager.GetString("AddFolder_AnErrorOccurredThisWasAddFileFolderVB", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property AddFolder_FilesAdded() As String
+            Get
+                Return ResourceManager.GetString("AddFolder_FilesAdded", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property AddFolder_Paren() As String
+            Get
+                Return ResourceManager.GetString("AddFolder_Paren", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Antivirus() As String
+            Get
+                Return ResourceManager.GetString("Antivirus", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property App_Language() As String
+            Get
+                Return ResourceManager.GetString("App_Language", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property ApplicationActivated() As String
+            Get
+                Return ResourceManager.GetString("ApplicationActivated", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property ApplicationVersion() As String
+            Get
+                Return ResourceManager.GetString("ApplicationVersion", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property ConvertProgress_Timer_Tick_Line_Error_2() As String
+            Get
+                Return ResourceManager.GetString("ConvertProgress_Timer_Tick_Line_Error_2", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property EmailAddress2fc() As String
+            Get
+                Return ResourceManager.GetString("EmailAddress2fc", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Firewall() As String
+            Get
+                Return ResourceManager.GetString("Firewall", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property frmAudioRecorder_ComboBox_InputChannels_SelectedIndexChanged_InputSourceSelection() As String
+            Get
+                Return ResourceManager.GetString("frmAudioRecorder_ComboBox_InputChannels_SelectedIndexChanged_InputSourceSelection", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property frmAudioRecorder_ComboBox_InputDevices_SelectedIndexChanged_InputSelected() As String
+            Get
+                Return ResourceManager.GetString("frmAudioRecorder_ComboBox_InputDevices_SelectedIndexChanged_InputSelected", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmAudioRecorder_CreateSpectrumBand_CreateSpectrumBandFailure() As String
+            Get
+                Return ResourceManager.GetString("FrmAudioRecorder_CreateSpectrumBand_CreateSpectrumBandFailure", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmAudioRecorder_SetupRecorder() As String
+            Get
+                Return ResourceManager.GetString("FrmAudioRecorder_SetupRecorder", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmAudioRecorder_Timer_CheckChannelNumber() As String
+            Get
+                Return ResourceManager.GetString("FrmAudioRecorder_Timer_CheckChannelNumber", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmAudioRecorder_Timer_RecorderReady_Tick() As String
+            Get
+                Return ResourceManager.GetString("FrmAudioRecorder_Timer_RecorderReady_Tick", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmAudioRecorder_TrackBar_Volume_Scroll() As String
+            Get
+                Return ResourceManager.GetString("FrmAudioRecorder_TrackBar_Volume_Scroll", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmAudioRecorder_UpdateInputChannels() As String
+            Get
+                Return ResourceManager.GetString("FrmAudioRecorder_UpdateInputChannels", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmAudioRecorder_UpdateInputFormats() As String
+            Get
+                Return ResourceManager.GetString("FrmAudioRecorder_UpdateInputFormats", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property frmDVDFormatSetting_Button_OpenOutput_Click_Exception() As String
+            Get
+                Return ResourceManager.GetString("frmDVDFormatSetting_Button_OpenOutput_Click_Exception", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property frmDVDFormatSetting_GetCurrentPresetSettingData_Exception() As String
+            Get
+                Return ResourceManager.GetString("frmDVDFormatSetting_GetCurrentPresetSettingData_Exception", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmFormatSetting_Button_ConvertAudio_Click_CanNotCreateOutputFolder() As String
+            Get
+                Return ResourceManager.GetString("FrmFormatSetting_Button_ConvertAudio_Click_CanNotCreateOutputFolder", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmFormatSetting_FrmVideoFormatSetting_FormClosing_Exception() As String
+            Get
+                Return ResourceManager.GetString("FrmFormatSetting_FrmVideoFormatSetting_FormClosing_Exception", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmMain_WaveEdit() As String
+            Get
+                Return ResourceManager.GetString("FrmMain_WaveEdit", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmSearch_AddItem_ex() As String
+            Get
+                Return ResourceManager.GetString("FrmSearch_AddItem_ex", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmSearch_AddItem_ex1() As String
+            Get
+                Return ResourceManager.GetString("FrmSearch_AddItem_ex1", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmSearch_DT_Load_PresButGetParamFromDB_NewDeviceID_Name() As String
+            Get
+                Return ResourceManager.GetString("FrmSearch_DT_Load_PresButGetParamFromDB_NewDeviceID_Name", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmSearch_FlowLayoutPanel_Childs_Click_ex() As String
+            Get
+                Return ResourceManager.GetString("FrmSearch_FlowLayoutPanel_Childs_Click_ex", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmSearch_FrmSearch_Activated_ex() As String
+            Get
+                Return ResourceManager.GetString("FrmSearch_FrmSearch_Activated_ex", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmSearch_SearchDB_ex() As String
+            Get
+                Return ResourceManager.GetString("FrmSearch_SearchDB_ex", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property LCase_FeedBack() As String
+            Get
+                Return ResourceManager.GetString("LCase_FeedBack", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property LicenseInfo() As String
+            Get
+                Return ResourceManager.GetString("LicenseInfo", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property NameEmail() As String
+            Get
+                Return ResourceManager.GetString("NameEmail", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property OperatingSystem() As String
+            Get
+                Return ResourceManager.GetString("OperatingSystem", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property OS_Language() As String
+            Get
+                Return ResourceManager.GetString("OS_Language", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property ProcessorName() As String
+            Get
+                Return ResourceManager.GetString("ProcessorName", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property ProcessorNumCores() As String
+            Get
+                Return ResourceManager.GetString("ProcessorNumCores", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property ProcessorSpeed() As String
+            Get
+                Return ResourceManager.GetString("ProcessorSpeed", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property req() As String
+            Get
+                Return ResourceManager.GetString("req", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property ScreenColorDepth() As String
+            Get
+                Return ResourceManager.GetString("ScreenColorDepth", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Sub_MainForm_Shown_WDFWEFV_xCvqe_EmptyErrorMessageLirarasyRegTool() As String
+            Get
+                Return ResourceManager.GetString("Sub_MainForm_Shown_WDFWEFV_xCvqe_EmptyErrorMessageLirarasyRegTool", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Sub_MainForm_Shown_WDFWEFV_xCvqe_SystemDriveDetails17zu() As String
+            Get
+                Return ResourceManager.GetString("Sub_MainForm_Shown_WDFWEFV_xCvqe_SystemDriveDetails17zu", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Sub_uConvert_MP3_Tags_Load_WGWerGer1e1orrerTryAgain() As String
+            Get
+                Return ResourceManager.GetString("Sub_uConvert_MP3_Tags_Load_WGWerGer1e1orrerTryAgain", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Text_FrmEditAudio_AddMakerError() As String
+            Get
+                Return ResourceManager.GetString("Text_FrmEditAudio_AddMakerError", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Text_FrmEditAudio_ConvertFilesError() As String
+            Get
+                Return ResourceManager.GetString("Text_FrmEditAudio_ConvertFilesError", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Text_FrmEditAudio_ExceptionMessage() As String
+            Get
+                Return ResourceManager.GetString("Text_FrmEditAudio_ExceptionMessage", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Text_FrmEditAudio_NoPresetForThisTypeError() As String
+            Get
+                Return ResourceManager.GetString("Text_FrmEditAudio_NoPresetForThisTypeError", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Text_FrmEditAudio_SetFormToCenterError() As String
+            Get
+                Return ResourceManager.GetString("Text_FrmEditAudio_SetFormToCenterError", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Text_FrmEditVideo_InPresetIndex() As String
+            Get
+                Return ResourceManager.GetString("Text_FrmEditVideo_InPresetIndex", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Text_FrmEditVideo_ProblemMeasuringItem() As String
+            Get
+                Return ResourceManager.GetString("Text_FrmEditVideo_ProblemMeasuringItem", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property TheyDisLikedIt() As String
+            Get
+                Return ResourceManager.GetString("TheyDisLikedIt", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property TheyLikedIt() As String
+            Get
+                Return ResourceManager.GetString("TheyLikedIt", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property TotalRAM() As String
+            Get
+                Return ResourceManager.GetString("TotalRAM", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property View_CrashReportOnLogsSingle() As String
+            Get
+                Return ResourceManager.GetString("View_CrashReportOnLogsSingle", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property xvvxbnSC() As String
+            Get
+                Return ResourceManager.GetString("xvvxbnSC", resourceCulture)
+            End Get
+        End Property
     End Class
 End Namespace

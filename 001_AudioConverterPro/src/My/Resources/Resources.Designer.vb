@@ -2221,5 +2221,14 @@ Namespace My.Resources
                 Return ResourceManager.GetString(Module1.bi(Of String)(CType(1796817002,UInteger)), resourceCulture)
             End Get
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Public ReadOnly Property error_opening_menustrip() As String
+            Get
+                Return ResourceManager.GetString("error_opening_menustrip", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
