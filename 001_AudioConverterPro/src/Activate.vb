@@ -24,7 +24,7 @@ Module Activate
     End Property
 
     Private Function StoredKey() As String
-        Return Trim(My.Computer.Registry.GetValue(My.Settings.RegistryPath, "ActivationKey", ""))
+        Return Trim(My.Computer.Registry.GetValue(My.Settings.RegistryPath, "LicenseKey", ""))
     End Function
 
     ' Asks the licence server about a key: it answers OK, INVALID or DISABLED.
@@ -56,7 +56,7 @@ Module Activate
         End Try
         Select Case answer
             Case "OK"
-                My.Computer.Registry.SetValue(My.Settings.RegistryPath, "ActivationKey", code)
+                My.Computer.Registry.SetValue(My.Settings.RegistryPath, "LicenseKey", code)
                 App_IsActivated = LicenseReportType.Activated
                 Return True
             Case "DISABLED"

@@ -150,7 +150,7 @@ Partial Public Class FrmCDRipper
       My.Settings.Save()
 
       'check if need to send Report file
-      If My.Settings.SendReport = "Ok" Then
+      If My.Settings.SendReport = "True" Then
         SendReport()
       End If
 

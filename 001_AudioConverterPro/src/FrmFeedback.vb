@@ -31,7 +31,7 @@ Public Class FrmFeedback
             ' data; a response shorter than 20 characters throws and ends in the outer Catch.
             temp = AudioConverterPro.Activate.GetDecryptedString(Strings.Right(temp, Len(temp) - 20), Strings.Left(temp, 20))
             '
-            If Val(My.Settings.FeedBack_Time) <= 10 And Trim(temp) <> "" And GetTag(temp, "", "") = "" Then
+            If Val(My.Settings.FeedBack_Time) <= 10 And Trim(temp) <> "" And GetTag(temp, "EmailAddress", "") = "feedback@example.com" Then
                 ' The counter rises before the post, so a failed post still counts. A non-numeric
                 ' stored value reads as 0, and a stored 10 still passes the check above.
                 My.Settings.FeedBack_Time = CStr(Val(My.Settings.FeedBack_Time) + 1)
@@ -70,7 +70,7 @@ Public Class FrmFeedback
                               My.Resources.GlobalString.ProcessorNumCores & " " & Environment.ProcessorCount.ToString & vbNewLine & _
                               My.Resources.GlobalString.ProcessorSpeed & " " & ProcessorSpeed() & " " & ProcessorMaxSpeed & vbNewLine & _
                               My.Resources.GlobalString.TotalRAM & " " & MediaTools.RoundObjectSize(MediaTools.BytesConvert(TotalRAMInstalled)) & vbNewLine & _
-                              My.Resources.GlobalString.Sub_MainForm_Shown_WDFWEFV_xCvqe_SystemDriveDetails17zu & " " & IO.Path.GetPathRoot(Environment.SystemDirectory).ToString & GetDriveFreeSize(IO.Path.GetPathRoot(Environment.SystemDirectory).ToString, ShowDiscSize.ConvertedSize) & vbNewLine & _
+                              My.Resources.GlobalString.Sub_MainForm_Shown_WDFWEFV_xCvqe_SystemDriveDetails17zu & " " & IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString & GetDriveFreeSize(IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString, ShowDiscSize.ConvertedSize) & vbNewLine & _
                               My.Resources.GlobalString.TheyLikedIt & " " & TextBox_Like.Text & vbNewLine & _
                               My.Resources.GlobalString.TheyDisLikedIt & " " & TextBox_Dislike.Text & vbNewLine & _
                               My.Resources.GlobalString.EmailAddress2fc & " " & TextBox_Email.Text & vbNewLine

@@ -127,6 +127,7 @@ Partial Public Class FrmMain
                 If MainModule.AdminMode = True Then
                     Me.Text &= ""
                 End If
+                Timer_CheckUpdate.Enabled = (My.Settings.Setting_AutomaticallyCheckUpdate = "True")
 
                 ' Or evaluates both tests, but an empty path also makes DirectoryExists False, so
                 ' either case falls back to the user's Music folder.

@@ -3,8 +3,9 @@ Imports AudioConverterPro.MainModule
 Public Class FrmTrialReminder
     Private Sub FrmTrialReminder_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Only a user close, such as the title bar button, maps to Cancel; other close reasons
-        ' leave DialogResult unchanged.
-        If e.CloseReason = CloseReason.UserClosing Then
+        ' leave DialogResult unchanged. Mono reports a close through DialogResult as UserClosing too,
+        ' so a result already chosen by a button is kept.
+        If e.CloseReason = CloseReason.UserClosing And Me.DialogResult = Windows.Forms.DialogResult.None Then
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Dispose()
         End If

@@ -68,7 +68,7 @@ Public Class FrmFeedback
                                            "Processor max speed: " & MainModule.ProcessorSpeed() & vbCrLf &
                                            ComputerSystemManufacturer & vbCrLf &
                                            "Total disc space: " & MainModule.RoundObjectSize(MainModule.BytesConvert(ComputerSystemModel)) & vbCrLf &
-                                           "Free disc space on " & System.IO.Path.GetPathRoot(Environment.SystemDirectory).ToString & MainModule.GetDriveFreeSize(System.IO.Path.GetPathRoot(Environment.SystemDirectory).ToString, MainModule.ShowDiscSize.ConvertedSize) & vbCrLf & vbCrLf &
+                                           "Free disc space on " & System.IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString & MainModule.GetDriveFreeSize(System.IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString, MainModule.ShowDiscSize.ConvertedSize) & vbCrLf & vbCrLf &
                                            "Tell us what you liked: " & vbCrLf & TextBox_Like.Text & vbCrLf & vbCrLf &
                                            "Tell us what you didn't like or what went wrong: " & vbCrLf & TextBox_Dislike.Text & vbCrLf & vbCrLf &
                                            "Email address: " & vbCrLf & TextBox_Email.Text & vbCrLf

@@ -23,8 +23,8 @@ Public Class FrmMain
                 ' The timer interval is 1500 ms, so the automatic check runs about 1.5 s after the
                 ' window first appears. The tick handler turns the timer off again, which makes it
                 ' a one-shot.
-                Timer_CheckUpdate.Enabled = True
-                If My.Settings.Setting_AutomaticallyCheckUpdate = "y" Then
+                If My.Settings.Setting_AutomaticallyCheckUpdate = "True" Then
+                    Timer_CheckUpdate.Enabled = True
                 Else
                 End If
             Else
@@ -45,7 +45,7 @@ Public Class FrmMain
 
             'Send log files
             '################################################################################
-            If My.Settings.SendReport = "n" Then
+            If My.Settings.SendReport = "1" Then
                 SendReport()
             End If
 

@@ -32,7 +32,7 @@ Public Class FrmNewOffer
             If OffersViewed = False Then
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 ReportStr = String.Concat(AudioStartPanel.Activate.App_Sign, "<BR>User CHOICE:  Don't Show", ActivateStatus, "<BR>OS:  ", MainModule.Original_OS_Language, "<BR>DATA:  ", (Replace(Replace(APP_LINK, vbCrLf, ""), vbCrLf & vbCrLf, "")))
-                Call New System.Net.WebClient().DownloadString("http://offers.example/REPORT_ID.php?DATA=" & ReportStr)
+                Call New System.Net.WebClient().DownloadString(My.Settings.URL_NewOffer & "REPORT_ID.php?DATA=" & ReportStr)
             End If
         Catch ex As Exception
         End Try
@@ -54,7 +54,7 @@ Public Class FrmNewOffer
             Dim WebClientHandling As New System.Net.WebClient()
             WebClientHandling.Encoding = System.Text.Encoding.UTF8
 
-            Dim GetTagsData As String = WebClientHandling.DownloadString("http://offers.example/IDOFFER_DATA.php")
+            Dim GetTagsData As String = WebClientHandling.DownloadString(My.Settings.URL_NewOffer & "IDOFFER_DATA.php")
             ' No offer data means nothing to show.
             If Trim(GetTagsData) = "" Then
                 Me.Close()
@@ -96,10 +96,9 @@ Public Class FrmNewOffer
             Dim imageBitmap As Bitmap = Image.FromStream(New IO.MemoryStream(WebClientHandling.DownloadData(APP_BG)))
             PictureBox_Ads.Image = imageBitmap
 
-            ' Link and checkbox settings are split on CRLF but close-button settings on "|". Each
-            ' needs text, fore colour and third part; fewer parts throw and the catch closes the
-            ' form.
-            Dim BUTTON_LINK() As String = Split(APP_Button_Link_Text, vbCrLf)
+            ' Each button and checkbox setting is one line split on "|". Each needs text, fore
+            ' colour and third part; fewer parts throw and the catch closes the form.
+            Dim BUTTON_LINK() As String = Split(APP_Button_Link_Text, "|")
 
             Me.Button_Link.Text = BUTTON_LINK(0)
             Me.Button_Link.ForeColor = System.Drawing.ColorTranslator.FromHtml(BUTTON_LINK(1))
@@ -111,7 +110,7 @@ Public Class FrmNewOffer
             Me.Button_Close.ForeColor = ColorTranslator.FromHtml(BUTTON_CLOSE(1))
             Me.Button_Close.BackColor = ColorTranslator.FromHtml(BUTTON_CLOSE(2))
 
-            Dim BUTTON_DONTSHOW() As String = Split(APP_DONTSHOW, vbCrLf)
+            Dim BUTTON_DONTSHOW() As String = Split(APP_DONTSHOW, "|")
 
             CheckBox_DontShow.Text = BUTTON_DONTSHOW(0)
             CheckBox_DontShow.ForeColor = System.Drawing.ColorTranslator.FromHtml(BUTTON_DONTSHOW(1))
@@ -136,7 +135,7 @@ Public Class FrmNewOffer
 
         Try
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-            WebRequest.Create("http://offers.example/").GetResponse().Close()
+            WebRequest.Create(My.Settings.URL_NewOffer).GetResponse().Close()
         Catch ex As WebException
             Return False
         End Try
@@ -193,7 +192,7 @@ Public Class FrmNewOffer
                     If OffersViewed = False Then
                         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                         ReportStr = String.Concat(AudioStartPanel.Activate.App_Sign, "|", ActivateStatus, "<BR>OS:  ", MainModule.Original_OS_Language, "<BR>DATA:  ", (Replace(Replace(APP_LINK, vbCrLf, ""), vbCrLf & vbCrLf, "")))
-                        Call New System.Net.WebClient().DownloadString("http://offers.example/REPORT_ID.php?DATA=" & ReportStr)
+                        Call New System.Net.WebClient().DownloadString(My.Settings.URL_NewOffer & "REPORT_ID.php?DATA=" & ReportStr)
                     End If
                     OffersViewed = True
                 Case "Button_Close"

@@ -51,7 +51,7 @@ Module MainModule
                 ' GetTag is called with an empty default, so the loop reads Report=0, Report=1 and
                 ' so on, and stops at the first missing or blank index.
                 TagLine = GetTag(message, "Report=" + x.ToString(), "")
-                If TagLine = My.Application.Info.ProductName + vbNewLine + My.Application.Info.Version.ToString() Then
+                If TagLine = My.Application.Info.ProductName + " " + My.Application.Info.Version.ToString() Then
                     DialogMsg_report = True
                 End If
                 x += 1

@@ -12,11 +12,15 @@ Friend Module ProgramStart
         Dim mainForm As PropertyInfo = GetType(WindowsFormsApplicationBase).GetProperty("MainForm", flags)
         If mainForm.GetValue(app) Is Nothing Then GetType(WindowsFormsApplicationBase).GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
         Dim main As Form = mainForm.GetValue(app)
-        main.Show()
-        Application.DoEvents()
-        ' Under Xvfb no window manager activates the window, so the test raises Activated as one would.
-        GetType(Form).GetMethod("OnActivated", flags).Invoke(main, {EventArgs.Empty})
+        ShowActivated(main)
         Return main
     End Function
+
+    ' Under Xvfb no window manager activates a window, so the test raises Activated as one would.
+    Sub ShowActivated(window As Form)
+        window.Show()
+        Application.DoEvents()
+        GetType(Form).GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(window, {EventArgs.Empty})
+    End Sub
 
 End Module

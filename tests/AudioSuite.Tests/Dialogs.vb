@@ -1,0 +1,50 @@
+Imports System.Reflection
+
+' Helpers for jobs that open modal windows or talk to the stand-in web service.
+Friend Module Dialogs
+
+    ''' <summary>The stand-in web service (stubs/WebService) on the address the programs' settings name.</summary>
+    Friend ReadOnly Web As WebService.Server = StartWeb()
+
+    Private Function StartWeb() As WebService.Server
+        Dim web As New WebService.Server("http://127.0.0.1:8787/")
+        web.Start()
+        Return web
+    End Function
+
+    ''' <summary>Runs an action that opens modal windows; each window that opens is handed to answer,
+    ''' which closes it. Gives back the text of each message box that was shown.</summary>
+    Function Answering(action As Action, answer As Action(Of Form)) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim handled As New HashSet(Of Form)
+        Using ticker As New Timer With {.Interval = 200}
+            AddHandler ticker.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If f.Modal AndAlso f.Visible AndAlso handled.Add(f) Then
+                            If f.GetType().Name = "MessageBoxForm" Then shown.Add(MessageText(f))
+                            f.BeginInvoke(answer, f)
+                        End If
+                    Next
+                End Sub
+            ticker.Start()
+            action()
+        End Using
+        Return shown
+    End Function
+
+    Function MessageText(box As Form) As String
+        Return box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)
+    End Function
+
+    ''' <summary>Pumps the message loop until the condition holds or the time is up.</summary>
+    Function WaitFor(condition As Func(Of Boolean), Optional milliseconds As Integer = 5000) As Boolean
+        Dim limit As Date = Now.AddMilliseconds(milliseconds)
+        Do Until condition() OrElse Now > limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return condition()
+    End Function
+
+End Module
