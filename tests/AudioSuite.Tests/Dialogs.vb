@@ -1,9 +1,8 @@
 Imports System.Reflection
 
-' Helpers for jobs that open modal windows or talk to the stand-in web service.
-Friend Module Dialogs
+' The stand-in web service (stubs/WebService) on the address the programs' settings name.
+Friend Module WebStandIn
 
-    ''' <summary>The stand-in web service (stubs/WebService) on the address the programs' settings name.</summary>
     Friend ReadOnly Web As WebService.Server = StartWeb()
 
     Private Function StartWeb() As WebService.Server
@@ -11,6 +10,11 @@ Friend Module Dialogs
         web.Start()
         Return web
     End Function
+
+End Module
+
+' Helpers for jobs that open modal windows.
+Friend Module Dialogs
 
     ''' <summary>Runs an action that opens modal windows; each window that opens is handed to answer,
     ''' which closes it. Gives back the text of each message box that was shown.</summary>

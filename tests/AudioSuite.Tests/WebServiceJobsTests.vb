@@ -2,6 +2,8 @@
 ' against the stand-in web service.
 Public Class WebServiceJobsTests
 
+    Private Shared ReadOnly Service As WebService.Server = Web ' started before any window asks for it
+
     Private Shared Function Count(start As String) As Integer
         SyncLock Web.Requests
             Return Web.Requests.Where(Function(r) r.StartsWith(start)).Count()
