@@ -201,8 +201,9 @@ Partial Public Class ConverterControl
 
                 Try
                     ' FFmpeg output is read from standard output; all other tools are read from
-                    ' standard error.
-                    If PS2.StartInfo.FileName = FFmpeg Then
+                    ' standard error, unless it is not redirected (MPlayer/FFProbe media info
+                    ' print to standard output).
+                    If PS2.StartInfo.FileName = FFmpeg Or PS2.StartInfo.RedirectStandardError = False Then
                         DataOutPut_StreamReader = PS2.StandardOutput
                         Select Case PS2_ReadMethod
                             Case ProcessReadLineMethod.ReadLine
@@ -226,7 +227,8 @@ Partial Public Class ConverterControl
 
                     End If
 
-                    PS2_DataString = ReadLineResult
+                    ' A read after the end of the output gives nothing and keeps what was read.
+                    If ReadLineResult <> "" Then PS2_DataString = ReadLineResult
 
                 Catch ex As Exception
                     PS2_DataString = ""
@@ -316,7 +318,7 @@ Partial Public Class ConverterControl
                 MediaTools.WaitForm_Hide()
             End If
 
-            Run_PS2 = Trim(PS2_DataString)
+            Run_PS2 = Trim(Replace(Replace(PS2_DataString, vbCrLf, vbLf), vbLf, vbCrLf))
 
         Catch ex As Exception
             MainModule.LogsForm_Add(ex.Message & " Error Running Command: """ & ArgumentsStr & """", MainModule.LogsSection.ErrorMsg)

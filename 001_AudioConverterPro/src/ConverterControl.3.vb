@@ -7,12 +7,12 @@ Partial Public Class ConverterControl
     Inherits EventArgs
     Implements IDisposable
 
-    Private MPlayer As String = My.Application.Info.DirectoryPath & "MPlayer.exe"
-    Private MPlayerBD As String = My.Application.Info.DirectoryPath & "MPlayerBD.exe"
-    Private MEncoder As String = My.Application.Info.DirectoryPath & "MEncoder.exe"
-    Private MEncoderBD As String = My.Application.Info.DirectoryPath & "MEncoderBD.exe"
-    Private FFmpeg As String = My.Application.Info.DirectoryPath & "ffmpeg.exe"
-    Private FFProbe As String = My.Application.Info.DirectoryPath & "FFProbe.exe"
+    Private MPlayer As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "MPlayer.exe")
+    Private MPlayerBD As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "MPlayerBD.exe")
+    Private MEncoder As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "MEncoder.exe")
+    Private MEncoderBD As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "MEncoderBD.exe")
+    Private FFmpeg As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "ffmpeg.exe")
+    Private FFProbe As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "FFProbe.exe")
     '---------------------------------------------------------------------------------------------
 
 
@@ -217,6 +217,12 @@ Partial Public Class ConverterControl
             ' Stops any earlier run before PS is reused for this one; Cancel returns at once when
             ' nothing is busy.
             Cancel(False)
+
+            ' Trial: at most 30% of every file is converted (FrmTrialReminder). Later disc passes read
+            ' the shortened pass-1 file.
+            If Activate.App_IsActivated <> Activate.LicenseReportType.Activated And _ConvertPassCurrent = 1 Then
+                _Edit_Trim_Duration = If(_Edit_Trim_Duration > 0, _Edit_Trim_Duration, Input_Length - Math.Max(0, _Edit_Trim_Start)) * 0.3
+            End If
 
             ' --------------------------------------------------------------------------------------------
             PS.StartInfo.Arguments = GetProcessParameter()

@@ -44,7 +44,7 @@ Partial Public Class ConverterControl
             Select Case PathName
                 Case InputTypeName.IsVideo
                     FileName = IO.Path.Combine(TempFolder, MakeRandomeName(10) & ".jpg")
-                    Run_PS2(FFmpeg, "-y" & " -i " & """" & PathStr & "" & Convert_TimeSecToHHMMSS(FrameSecond, False) & "" & TotalFrame.ToString & "" & FileName & """", ProcessReadLineMethod.ReadLine, False, True)
+                    Run_PS2(FFmpeg, "-y" & " -i " & """" & PathStr & """ -ss " & Convert_TimeSecToHHMMSS(FrameSecond, False) & " -vframes " & TotalFrame.ToString & " """ & FileName & """", ProcessReadLineMethod.ReadLine, False, True)
 
                 Case InputTypeName.IsAudio
                     FileName = IO.Path.Combine(TempFolder, MakeRandomeName(10) & ".jpg")
@@ -178,20 +178,21 @@ Partial Public Class ConverterControl
                                Optional ByVal DeleteInputFile As Boolean = False) As String
 
         Try
-            Dim TempOutputFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(OutputFileName), IO.Path.GetFileNameWithoutExtension(OutputFileName) & "" & IO.Path.GetExtension(OutputFileName))
+            Dim TempOutputFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(OutputFileName), IO.Path.GetFileNameWithoutExtension(OutputFileName) & ".merge" & IO.Path.GetExtension(OutputFileName))
 
-            Dim ListFile As String = IO.Path.Combine(IO.Path.GetTempPath(), My.Settings.TempFolder & "" & MakeRandomeName(10).ToString & "")
+            Dim ListFile As String = IO.Path.Combine(IO.Path.GetTempPath(), My.Settings.TempFolder & IO.Path.DirectorySeparatorChar & MakeRandomeName(10).ToString & ".txt")
 
+            ' ffmpeg's list must not start with a byte-order mark (Mono's Encoding.Default writes one).
             ' The writer below opens in append mode, so any file of the same name is removed first
             ' to keep stale lines out of the list.
             If My.Computer.FileSystem.FileExists(ListFile) Then My.Computer.FileSystem.DeleteFile(ListFile)
 
-            Dim Writer As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ListFile, True, Encoding.Default)
-            Writer.WriteLine("" & InputFile_1 & "")
-            Writer.WriteLine("" & InputFile_2 & "")
+            Dim Writer As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ListFile, True, New UTF8Encoding(False))
+            Writer.WriteLine("file '" & InputFile_1 & "'")
+            Writer.WriteLine("file '" & InputFile_2 & "'")
             Writer.Close()
 
-            Run_PS2(FFmpeg, "" & ListFile & "" & TempOutputFile & """", ProcessReadLineMethod.ReadLine, False, True)
+            Run_PS2(FFmpeg, "-y -nostats -loglevel error -f concat -safe 0 -i """ & ListFile & """ -c copy """ & TempOutputFile & """", ProcessReadLineMethod.ReadLine, False, True)
 
             ' Inputs are deleted before the output is checked, so with DeleteInputFile set they
             ' are removed whatever the merge result.

@@ -21,9 +21,9 @@ Partial Public Class ConverterControl
 
             'Replace tags based on the type of information being converted
             Select Case DataType
-                Case ""
-                    Translated = Replace(Translated, "", "")
-                    Translated = Replace(Translated, "", "")
+                Case "FFProbe_Format"
+                    Translated = Replace(Translated, "start_time=", "Start=")
+                    Translated = Replace(Translated, "duration=", "Length=")
                     Translated = Replace(Translated, "", "")
 
                     If MediaTools.GetMediaInfo(Translated, MediaTools.MediaInfoType.START_TIME, "") = "" Then
@@ -35,6 +35,14 @@ Partial Public Class ConverterControl
                     If MediaTools.GetMediaInfo(Translated, MediaTools.MediaInfoType.LENGTH, "") = "" Then
                         Translated = MediaTools.SetMediaInfo(Translated, MediaTools.MediaInfoType.LENGTH, "")
                     End If
+
+                Case "FFProbe_Streams"
+                    ' The keys MediaTools.GetMediaInfo reads for the audio stream.
+                    Translated = Replace(Translated, "codec_name=", "ACodec=")
+                    Translated = Replace(Translated, "codec_long_name=", "AFormat=")
+                    Translated = Replace(Translated, "sample_rate=", "ARate=")
+                    Translated = Replace(Translated, "channels=", "NCh=")
+                    Translated = Replace(Translated, "bit_rate=", "ABitrate=")
 
                 Case "starttime"
                     ' Replacements run in order, so each one sees the output of the ones above it.

@@ -91,7 +91,15 @@ Partial Public Class ConverterControl
                 ' Replace starts at character 1, replaces every match (count -1) and ignores case.
                 ' ExParam goes between the playlist part and the title end and is empty by
                 ' default.
-                MediaInfo = Run_PS2(MPlayer, InputHeader.ID_CDROM_MEDIA_DVD & Replace(PathStr, InputHeader.ID_DVD_TITLE_1_ROOT, Addresses.DVD_Root_End, 1, -1, CompareMethod.Text) & Addresses.DVD_Playlists & ExParam & Addresses.DVD_Title_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, True)
+                MediaInfo = Run_PS2(MPlayer, InputHeader.ID_CDROM_MEDIA_DVD & Replace(PathStr, InputHeader.ID_DVD_TITLE_1_ROOT, Addresses.DVD_Root_End, 1, -1, CompareMethod.Text) & Addresses.DVD_Playlists & ExParam & Addresses.DVD_Title_End, ConverterControl.ProcessReadLineMethod.ReadToEnd, False, False)
+                ' MPlayer prints its ID_ lines on standard output (read when standard error is not
+                ' redirected); here they get the names MediaTools.GetMediaInfo reads.
+                MediaInfo = Text.RegularExpressions.Regex.Replace(MediaInfo, "ID_DVD_TITLE_(\d+)_LENGTH=", "#Title=$1, Length=")
+                Dim Tags() As String = {"ID_DVD_TITLES=", "DVD_Titles=", "ID_DVD_CURRENT_TITLE=", "DVD_Title=", "ID_DVD_VOLUME_ID=", "DVD_VOLUME_ID=", "ID_AUDIO_FORMAT=", "AFormat=", "ID_AUDIO_CODEC=", "ACodec=",
+                                        "ID_AUDIO_BITRATE=", "ABitrate=", "ID_AUDIO_RATE=", "ARate=", "ID_AUDIO_NCH=", "NCh=", "ID_START_TIME=", "Start=", "ID_LENGTH=", "Length="}
+                For i As Integer = 0 To Tags.Length - 1 Step 2
+                    MediaInfo = Replace(MediaInfo, Tags(i), Tags(i + 1))
+                Next
 
             Case InputTypeName.IsBluray
                 ' Blu-ray uses its own player path, MPlayerBD. Otherwise it is built like the DVD

@@ -2,7 +2,8 @@ Imports System.ComponentModel
 
 ''' <summary>
 ''' The preset tables, read and written as XML by DataMod.OpenPreset/SavePreset. All columns hold
-''' text (default ""). Preset: format presets (FrmFormatSetting). DeviceList: devices (FrmSearch).
+''' text (default ""). Preset: format presets (FrmFormatSetting). DeviceList: devices and formats
+''' (FrmSearch), each with the Maker, DeviceType and format (FormatImage) of its presets.
 ''' AudioEQ: equalizer presets (FrmEdit); its ten band columns, in the order of TrackBar_EQ_1..10,
 ''' are read as numbers through the typed rows, DataSet.AudioEQ(i).EQ1 .. EQ10.
 ''' </summary>
@@ -15,7 +16,7 @@ Public Class DataSet
         Tables.Add(NewTable(New DataTable("Preset"), "Title", "FormatImage", "Maker", "DeviceType", "FileExtension", "Codec", "Channel",
                             "SampleRate", "BitRateAmplifier", "BitRate", "BitSize", "Vidcodec", "Width", "Height", "fps", "SizeMB",
                             "Image", "ID", "Priority", "Display", "Original", "Custom"))
-        Tables.Add(NewTable(New DataTable("DeviceList"), "DeviceID", "Name", "DeviceIcon", "SearchData"))
+        Tables.Add(NewTable(New DataTable("DeviceList"), "DeviceID", "Name", "DeviceIcon", "SearchData", "Maker", "DeviceType", "FormatImage"))
         Tables.Add(New AudioEQDataTable())
     End Sub
 

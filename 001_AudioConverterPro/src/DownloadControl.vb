@@ -21,7 +21,7 @@ Public Class DownloadControl
     Public Event Download_Completed As EventHandler
     Public Event Download_Log(ByVal Log As String)
 
-    Private YoutubeDownloader As String = My.Application.Info.DirectoryPath & "\ffmpeg\youtube-dl\youtube-dl.exe"
+    Private YoutubeDownloader As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "ffmpeg", "youtube-dl", "youtube-dl.exe")
 
     Private BW As System.ComponentModel.BackgroundWorker
     Private PS As System.Diagnostics.Process

@@ -91,6 +91,8 @@ Partial Public Class FileListControl
                 .Visible = False
             End With
             FilePanelRow(Row).Controls.Add(FilePanelCenterSide(Row))
+            ' In front once it has a parent, so the fill is laid out after the docked sides.
+            FilePanelCenterSide(Row).BringToFront()
 
             FilePanelData.Add()
             With FilePanelData(Row)
@@ -268,7 +270,7 @@ Partial Public Class FileListControl
                         .Items.Add(New MyList(Item, SubtitleIDs(.Items.Count).ToString))
                         ' After the add, Items.Count is one past the new item. This test therefore
                         ' reads the following ID, and a match selects that following index.
-                        If SubtitleIDs(.Items.Count).ToString = ItemNA Then
+                        If .Items.Count < SubtitleIDs.Length AndAlso SubtitleIDs(.Items.Count).ToString = ItemNA Then
                             SelectedSubtitle = .Items.Count
                         End If
                     ' Blank names are dropped while the list holds fewer than two items and use up
@@ -312,6 +314,8 @@ Partial Public Class FileListControl
                         .Items.Add(New MyList(Item, AudioIDs(.Items.Count).ToString))
                     End If
                 Next
+                ' The entry FrmMain's audio handler opens its file picker for; added tracks go before it.
+                .Items.Add(New MyList("Browse...", AudioTrack_Remove))
                 .SelectedIndex = 0
                 .DropDownStyle = ComboBoxStyle.DropDownList
                 .Tag = Row

@@ -149,12 +149,12 @@ Partial Public Class FileListControl
     Private Sub FilePanelRemove_MouseEnter(sender As System.Object, e As System.EventArgs)
         ' Ignores events from an icon whose index lies past the last row. For example, with
         ' Count() = 3, an icon with index 3 is skipped.
-        If CanvasIsLock Or Count() = 0 Or Val(CStr(sender.index)) > (Count() - 1) Then Exit Sub
+        If CanvasIsLock Or Count() = 0 Or Val(CStr(sender.Tag)) > (Count() - 1) Then Exit Sub
         Try
-            ShowMouseHover(CInt(sender.index))
-            FilePanelRemove(CInt(sender.index)).Image = My.Resources.row_remove_hover
+            ShowMouseHover(CInt(sender.Tag))
+            FilePanelRemove(CInt(sender.Tag)).Image = My.Resources.row_remove_hover
         Catch ex As Exception
-            LogsForm_Add(ex.Message & "FilePanelRemove_MouseEnter(" & sender.index & "), count=" & Count().ToString() & " failed!", LogsSection.ErrorMsg)
+            LogsForm_Add(ex.Message & "FilePanelRemove_MouseEnter(" & sender.Tag & "), count=" & Count().ToString() & " failed!", LogsSection.ErrorMsg)
         End Try
     End Sub
 
@@ -162,8 +162,8 @@ Partial Public Class FileListControl
         If CanvasIsLock Then Exit Sub
         Try
             ' Bounded by the number of remove icons rather than Count().
-            If (FilePanelRemove.Count - 1) >= Val(CStr(sender.index)) Then
-                FilePanelRemove(CInt(sender.index)).Image = My.Resources.row_remove
+            If (FilePanelRemove.Count - 1) >= Val(CStr(sender.Tag)) Then
+                FilePanelRemove(CInt(sender.Tag)).Image = My.Resources.row_remove
             End If
         Catch ex As Exception
             LogsForm_Add(ex.Message & "FilePanelRemove_MouseLeave(" & sender.tag & "), count=" & Count().ToString() & " failed!", LogsSection.ErrorMsg)
@@ -182,15 +182,15 @@ Partial Public Class FileListControl
             ' With one row or none there is nothing to move down to, so the plain cursor is shown
             ' and the hover image is not.
             If FilePanelRow.Count <= 1 Then
-                FilePanelMoveDown(CInt(sender.index)).Cursor = Cursors.Default
+                FilePanelMoveDown(CInt(sender.Tag)).Cursor = Cursors.Default
                 Exit Sub
             End If
 
-            ShowMouseHover(CInt(sender.index))
-            FilePanelMoveDown(CInt(sender.index)).Cursor = Cursors.Hand
-            FilePanelMoveDown(CInt(sender.index)).Image = My.Resources.row_move_down_hover
+            ShowMouseHover(CInt(sender.Tag))
+            FilePanelMoveDown(CInt(sender.Tag)).Cursor = Cursors.Hand
+            FilePanelMoveDown(CInt(sender.Tag)).Image = My.Resources.row_move_down_hover
         Catch ex As Exception
-            LogsForm_Add(ex.Message & "FilePanelMoveDown_MouseEnter(" & sender.index & "), count=" & Count().ToString() & " failed!", LogsSection.ErrorMsg)
+            LogsForm_Add(ex.Message & "FilePanelMoveDown_MouseEnter(" & sender.Tag & "), count=" & Count().ToString() & " failed!", LogsSection.ErrorMsg)
         End Try
     End Sub
 
@@ -198,11 +198,11 @@ Partial Public Class FileListControl
         If CanvasIsLock Then Exit Sub
         Try
             If FilePanelRow.Count <= 1 Then
-                FilePanelMoveDown(CInt(sender.index)).Cursor = Cursors.Default
+                FilePanelMoveDown(CInt(sender.Tag)).Cursor = Cursors.Default
                 Exit Sub
             End If
 
-            FilePanelMoveDown(CInt(sender.index)).Image = My.Resources.row_move_down
+            FilePanelMoveDown(CInt(sender.Tag)).Image = My.Resources.row_move_down
         Catch ex As Exception
             LogsForm_Add(ex.Message & "FilePanelMoveDown_MouseLeave(" & sender.tag & "), count=" & Count().ToString() & " failed!", LogsSection.ErrorMsg)
         End Try

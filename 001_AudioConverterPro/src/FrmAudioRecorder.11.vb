@@ -3,9 +3,6 @@ Imports System.Management
 Partial Public Class FrmAudioRecorder
     Inherits Form
 
-    ' Created in FrmAudioRecorder.Designer.vb (Help menu); the declaration was missing.
-    Friend WithEvents Program4PcMoreProductMenu As ToolStripMenuItem
-
     Private Function MsgBoxE(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon) As DialogResult
         Return MessageBox.Show(Me, text, caption, buttons, icon)
     End Function

@@ -8,7 +8,7 @@ Partial Public Class FrmAudioRecorder
 
 #End Region
 
-    Private Sub FrmAudioRecorder_Activated(sender As Object, e As EventArgs)
+    Private Sub FrmAudioRecorder_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
 
             If FormIsLoaded = False Then
@@ -81,18 +81,18 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub FrmAudioRecorder_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub FrmAudioRecorder_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' The logs window opens with F12 only in AdminMode.
         If e.KeyCode = Keys.F12 And AdminMode = True Then
             FrmLogs.Show() : FrmLogs.BringToFront()
         End If
     End Sub
 
-    Private Sub FrmAudioRecorder_Resize(sender As Object, e As EventArgs)
+    Private Sub FrmAudioRecorder_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
     End Sub
 
-    Private Sub FrmAudioRecorder_Load(sender As Object, e As EventArgs)
+    Private Sub FrmAudioRecorder_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             Original_OS_Language = My.Application.Culture.ToString
             Original_OS_LanguageName = Replace(My.Application.Culture.EnglishName, " ", "")
@@ -137,7 +137,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub FrmAudioRecorder_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub FrmAudioRecorder_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
 
             ' A minimized form is maximized first so the save prompt is shown over a visible

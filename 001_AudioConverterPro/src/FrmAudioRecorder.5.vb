@@ -5,7 +5,7 @@ Partial Public Class FrmAudioRecorder
 
 #Region "Timers"
 
-    Private Sub Timer_Blink_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Blink_Tick(sender As Object, e As EventArgs) Handles Timer_Blink.Tick
 
         ' Each tick flips the state, so the Record button alternates between the record colour and
         ' the normal skin colour.
@@ -21,7 +21,7 @@ Partial Public Class FrmAudioRecorder
     End Sub
 #End Region
 
-    Private Sub Button_Help_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Button_Help_MouseDown(sender As Object, e As MouseEventArgs) Handles Button_Help.MouseDown
 
         Try
 
@@ -41,7 +41,7 @@ Partial Public Class FrmAudioRecorder
     End Sub
 
     ''' <summary>Menu buttons handler</summary>
-    Private Sub HelpMenu_Click(sender As Object, e As EventArgs)
+    Private Sub HelpMenu_Click(sender As Object, e As EventArgs) Handles HelpMenu.Click, ContactSupportMenu.Click, EvlaRixMoreProductMenu.Click, CheckForUpdatesMenu.Click, FeedbackMenu.Click, AboutMenu.Click
         Try
 
             ' One handler serves every help menu item and picks the action by the sender's control
@@ -138,7 +138,7 @@ Partial Public Class FrmAudioRecorder
 
 #Region "Record"
     ''' <summary>Start/Pause/Resume/Stop the recorder or open its preferences</summary>
-    Private Sub Button_Rec_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Rec_Click(sender As Object, e As EventArgs) Handles Button_Rec.Click, Button_Setting.Click, Button_Stop.Click
         Dim FrmNewWave_Instance As FrmNewWave
         Dim rs As DialogResult
         Try
@@ -277,7 +277,7 @@ Partial Public Class FrmAudioRecorder
 
         End Try
     End Sub
-    Private Sub Button_Rec_Options_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Button_Rec_Options_MouseDown(sender As Object, e As MouseEventArgs) Handles Button_Rec_Options.MouseDown
         Try
 
 
@@ -293,7 +293,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Record_MenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub Record_MenuItem1_Click(sender As Object, e As EventArgs) Handles Record_MenuItem1.Click, Record_MenuItem2.Click
 
         ' Both items share this handler and act as a pair of radio options, so exactly one stays
         ' checked.

@@ -39,7 +39,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Function
 
-    Private Sub ComboBox_InputDevices_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_InputDevices_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_InputDevices.SelectedIndexChanged
         Dim SelectedInputDevice As Integer
 
         Try
@@ -60,7 +60,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub ComboBox_InputChannels_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_InputChannels_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_InputChannels.SelectedIndexChanged
         Dim VolumeLevel As Integer
 
         Try
@@ -80,7 +80,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Timer_GetStatus_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_GetStatus_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_GetStatus.Tick
         Dim VolumeLevel As Integer
 
         Try
@@ -98,7 +98,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Timer_CheckInputDevices_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_CheckInputDevices_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_CheckInputDevices.Tick
         Dim WmiObjectsProcessorQuery As ManagementObjectCollection
 
         Try
@@ -124,7 +124,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub ComboBox_InputFormats_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_InputFormats_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox_InputFormats.SelectedIndexChanged
         Dim SampleRate As Integer
         Dim RSComPro As Integer
         Dim RSa As Integer
@@ -152,7 +152,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub TrackBar_Volume_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar_Volume_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar_Volume.Scroll
         Try
             AudioRecorder.SetInputVolume(REC_CurrentInputDevice, REC_CurrentInputChannel, TrackBar_Volume.Value)
         Catch ex As Exception
@@ -307,7 +307,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Timer_RecorderReady_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_RecorderReady_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_RecorderReady.Tick
         Try
             ' Waits until the recorder leaves the Closed state, then lists the formats once and
             ' stops this timer.

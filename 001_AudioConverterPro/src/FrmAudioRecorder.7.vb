@@ -30,6 +30,7 @@ Partial Public Class FrmAudioRecorder
         Button_Play.Enabled = True
         Button_Rec.Text = Lang.t(LangKey.Rec_Start)
         Button_Rec.Image = My.Resources.Resources.record_rec
+        Button_Rec.Tag = "Record"
 
         Button_Delete.Enabled = False
 
@@ -111,14 +112,14 @@ Partial Public Class FrmAudioRecorder
 
 #Region "WaveEditor"
 
-    Private Sub Timer_SetupRecorder_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_SetupRecorder_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_SetupRecorder.Tick
         ' The timer switches itself off before the setup call, so SetupRecorder runs once even if
         ' it throws or outlasts the interval.
         Timer_SetupRecorder.Enabled = False
         SetupRecorder()
     End Sub
 
-    Private Sub Panel_Wave_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Panel_Wave_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel_Wave.Resize
         Try
             ' Resize events that arrive before the editor exists are ignored.
             If WaveEditor_Current Is Nothing Then Exit Sub

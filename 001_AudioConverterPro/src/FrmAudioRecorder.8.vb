@@ -26,26 +26,26 @@ Partial Public Class FrmAudioRecorder
 #Region "Wave Editor"
 #Region "Tab1"
 
-    Private Sub Button_Wave_Edit_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Wave_Edit_Click(sender As Object, e As EventArgs) Handles Button_Delete.Click, Button_SelectAll.Click, Button_RemoveSelection.Click, Button_Copy.Click, Button_Paste.Click, Button_RemoveSilence.Click, Button_Undo.Click, Button_Amplify.Click
         Try
             ' Buttons are matched by their designer Name through late binding, so renaming a
             ' button in the designer silently disables its command.
             Dim CurrentButton = sender.Name
-            If CurrentButton = "Button_Wave_Edit_Funk_1" Then
+            If CurrentButton = "Button_Delete" Then
                 WaveEdit(EditType.edit_DeleteSelection)
-            ElseIf CurrentButton = "Button_Wave_Edit_Funk_15" Then
+            ElseIf CurrentButton = "Button_SelectAll" Then
                 WaveEdit(EditType.edit_SelectAll)
-            ElseIf CurrentButton = "Button_Wave_Edit_Funk_4" Then
+            ElseIf CurrentButton = "Button_RemoveSelection" Then
                 WaveEdit(EditType.edit_DeSelect)
-            ElseIf CurrentButton = "Button_Wave_Edit_Funk_3" Then
+            ElseIf CurrentButton = "Button_Copy" Then
                 WaveEdit(EditType.edit_Copy)
-            ElseIf CurrentButton = "Button_Wave_Edit_Funk_2" Then
+            ElseIf CurrentButton = "Button_Paste" Then
                 WaveEdit(EditType.edit_PasteInsert)
-            ElseIf CurrentButton = "Button_Wave_Edit_Funk_9" Then
+            ElseIf CurrentButton = "Button_RemoveSilence" Then
                 RemoveSilence()
-            ElseIf CurrentButton = "Button_Wave_Edit_Funk_14" Then
+            ElseIf CurrentButton = "Button_Undo" Then
                 WaveEdit(EditType.edit_Undo)
-            ElseIf CurrentButton = "Button_Wave_Edit_Funk_17" Then
+            ElseIf CurrentButton = "Button_Amplify" Then
                 Dim TempForm As New FrmAmplify
                 If ShowForm(TempForm, Me) = DialogResult.Cancel Then
                     TempForm.Dispose()
@@ -73,7 +73,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Button_Open_Recording_ControlPanel_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Open_Recording_ControlPanel_Click(sender As Object, e As EventArgs) Handles Button_Open_Recording_ControlPanel.Click
         OpenMicrophoneSettings(AudioRecorder.CoreAudioDevices, "")
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Label_Time_Click(sender As Object, e As EventArgs)
+    Private Sub Label_Time_Click(sender As Object, e As EventArgs) Handles Label_SelectionStart.Click, Label_SelectionEnd.Click
         If Not IsPlaying(WaveEditor_Current) Then
 
             Dim randomString As String = ""
@@ -168,7 +168,7 @@ Partial Public Class FrmAudioRecorder
             End If
 
             ' Get the text of the tag
-            Dim Tag = sender.Tag
+            Dim Tag = sender.Name
             ' Tag must hold the exact label name. A label with any other Tag is only hidden and
             ' gets no edit box.
             If Tag = "Label_SelectionStart" Then
@@ -190,23 +190,23 @@ Partial Public Class FrmAudioRecorder
         End If
     End Sub
 
-    Private Sub Label_Time_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Label_Time_MouseEnter(sender As Object, e As EventArgs) Handles Label_SelectionStart.MouseEnter, Label_SelectionEnd.MouseEnter
         sender.BackColor = Color.Black
         sender.ForeColor = Color.White
     End Sub
 
-    Private Sub Label_Time_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub Label_Time_MouseLeave(sender As Object, e As EventArgs) Handles Label_SelectionStart.MouseLeave, Label_SelectionEnd.MouseLeave
         sender.ForeColor = SkinColors.Color_ButtonText
         sender.BackColor = SkinColors.Color_FileList_BackColor
     End Sub
 
-    Private Sub Edit_Time_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Edit_Time_LostFocus(sender As Object, e As EventArgs) Handles Edit_SelectionStart.LostFocus, Edit_SelectionEnd.LostFocus
         sender.Visible = False
         SetVisible(Label_SelectionStart, True)
         SetVisible(Label_SelectionEnd, True)
     End Sub
 
-    Private Sub Edit_Time_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Edit_Time_KeyDown(sender As Object, e As KeyEventArgs) Handles Edit_SelectionStart.KeyDown, Edit_SelectionEnd.KeyDown
         If e.KeyCode = Keys.Enter Then
             Dim AudioLength As Long
             Dim ViewStartIndex As Integer = 0
@@ -276,7 +276,7 @@ Partial Public Class FrmAudioRecorder
         End If
     End Sub
 
-    Private Sub Button_Save_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Save_Click(sender As Object, e As EventArgs) Handles Button_Save.Click
         SaveFile(SaveType.SaveAs, True)
     End Sub
 #End Region

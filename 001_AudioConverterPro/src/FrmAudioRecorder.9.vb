@@ -168,7 +168,7 @@ Partial Public Class FrmAudioRecorder
     ''' Polled by a timer to keep buttons in step with the recorder state. Exceptions are swallowed,
     ''' so a failing tick skips the rest of the update and the next tick tries again.
     ''' </summary>
-    Private Sub Timer_EnDis_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_EnDis_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_EnDis.Tick
         Dim HasSelection As Boolean
         Dim st As Integer, en As Integer
         Try

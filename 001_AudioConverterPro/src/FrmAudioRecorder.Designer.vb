@@ -60,7 +60,7 @@ Partial Class FrmAudioRecorder
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.ContactSupportMenu = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Program4PcMoreProductMenu = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EvlaRixMoreProductMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpMenuSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.FeedbackMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
@@ -229,7 +229,7 @@ Partial Class FrmAudioRecorder
         Me.Panel_WaveControl.Name = "Panel_WaveControl"
         Me.Panel_WaveControl.Size = New System.Drawing.Size(673, 244)
         Me.Panel_WaveControl.TabIndex = 13
-        Me.Panel_WaveControl.Visible = False
+        Me.Panel_WaveControl.Visible = True
         '
         'Button_Amplify
         '
@@ -477,6 +477,7 @@ Partial Class FrmAudioRecorder
         Me.Button_Rec.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Rec.Location = New System.Drawing.Point(25, 357)
         Me.Button_Rec.Name = "Button_Rec"
+        Me.Button_Rec.Tag = "Record"
         Me.Button_Rec.Size = New System.Drawing.Size(92, 42)
         Me.Button_Rec.TabIndex = 19
         Me.Button_Rec.TextAlign = System.Drawing.ContentAlignment.BottomCenter
@@ -609,7 +610,7 @@ Partial Class FrmAudioRecorder
         '
         'HelpToolStripMenuItem
         '
-        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenu, Me.ContactSupportMenu, Me.Program4PcMoreProductMenu, Me.HelpMenuSeparator1, Me.FeedbackMenu, Me.ToolStripSeparator4, Me.CheckForUpdatesMenu, Me.AboutMenu})
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenu, Me.ContactSupportMenu, Me.EvlaRixMoreProductMenu, Me.HelpMenuSeparator1, Me.FeedbackMenu, Me.ToolStripSeparator4, Me.CheckForUpdatesMenu, Me.AboutMenu})
         Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
         Me.HelpToolStripMenuItem.Text = "Help"
@@ -627,11 +628,11 @@ Partial Class FrmAudioRecorder
         Me.ContactSupportMenu.Size = New System.Drawing.Size(249, 22)
         Me.ContactSupportMenu.Text = "Help"
         '
-        'Program4PcMoreProductMenu
+        'EvlaRixMoreProductMenu
         '
-        Me.Program4PcMoreProductMenu.Name = "Program4PcMoreProductMenu"
-        Me.Program4PcMoreProductMenu.Size = New System.Drawing.Size(249, 22)
-        Me.Program4PcMoreProductMenu.Text = "melvoRix More Products"
+        Me.EvlaRixMoreProductMenu.Name = "EvlaRixMoreProductMenu"
+        Me.EvlaRixMoreProductMenu.Size = New System.Drawing.Size(249, 22)
+        Me.EvlaRixMoreProductMenu.Text = "melvoRix More Products"
         '
         'HelpMenuSeparator1
         '

@@ -69,7 +69,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Timer_PlaybackPosition_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_PlaybackPosition_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_PlaybackPosition.Tick
         Try
             ' Because And does not short-circuit, both properties are read on every tick.
             If WaveEditor_Current.WavePlayer_IsActive = False And WaveEditor_Current.Wave_Length > 0 Then
@@ -82,7 +82,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Timer_RefreshWave_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_RefreshWave_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_RefreshWave.Tick
         Try
             ' The timer is one-shot, and any exception here is discarded.
             Me.Timer_RefreshWave.Enabled = False
@@ -90,7 +90,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Timer_Reload_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Reload_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_Reload.Tick
         Try
             ' The timer disables itself first so each Enabled = True produces one reload.
             Me.Timer_Reload.Enabled = False
@@ -289,7 +289,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Button_Play_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button_Play_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Play.Click
         Me.WaveEditorPlayer(PlayType.Play, False)
     End Sub
 

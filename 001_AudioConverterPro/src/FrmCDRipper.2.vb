@@ -178,6 +178,7 @@ Partial Public Class FrmCDRipper
         Me.Button_Setting.Padding = New System.Windows.Forms.Padding(0, 0, 2, 2)
         Me.Button_Setting.Size = New System.Drawing.Size(30, 28)
         Me.Button_Setting.TabIndex = 14
+        Me.Button_Setting.Tag = "selectoutput"
         Me.Button_Setting.UseVisualStyleBackColor = False
         '
         'Panel_2
@@ -324,6 +325,7 @@ Partial Public Class FrmCDRipper
         Me.Button_Eject.Name = "Button_Eject"
         Me.Button_Eject.Size = New System.Drawing.Size(48, 25)
         Me.Button_Eject.TabIndex = 23
+        Me.Button_Eject.Tag = "lock"
         Me.Button_Eject.UseVisualStyleBackColor = True
         '
         'Label_Drive
@@ -379,6 +381,7 @@ Partial Public Class FrmCDRipper
         Me.Button_OpenOutput.Name = "Button_OpenOutput"
         Me.Button_OpenOutput.Size = New System.Drawing.Size(108, 27)
         Me.Button_OpenOutput.TabIndex = 46
+        Me.Button_OpenOutput.Tag = "open"
         Me.Button_OpenOutput.Text = "Open Output"
         Me.Button_OpenOutput.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.Button_OpenOutput.UseVisualStyleBackColor = True
@@ -405,6 +408,7 @@ Partial Public Class FrmCDRipper
         Me.Button_OutputBrowse.Name = "Button_OutputBrowse"
         Me.Button_OutputBrowse.Size = New System.Drawing.Size(27, 27)
         Me.Button_OutputBrowse.TabIndex = 44
+        Me.Button_OutputBrowse.Tag = "Saveto"
         Me.Button_OutputBrowse.Text = "..."
         Me.Button_OutputBrowse.UseVisualStyleBackColor = True
         '
@@ -425,6 +429,7 @@ Partial Public Class FrmCDRipper
         'ListView_CdTracks
         '
         Me.ListView_CdTracks.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListView_CdTracks.CheckBoxes = True
         Me.ListView_CdTracks.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.columnIndex1, Me.columnDuration1, Me.columnTitle1})
         Me.ListView_CdTracks.Dock = System.Windows.Forms.DockStyle.Top
         Me.ListView_CdTracks.FullRowSelect = True
@@ -506,6 +511,7 @@ Partial Public Class FrmCDRipper
         Me.Button_Stop.Padding = New System.Windows.Forms.Padding(9, 0, 0, 0)
         Me.Button_Stop.Size = New System.Drawing.Size(140, 48)
         Me.Button_Stop.TabIndex = 105
+        Me.Button_Stop.Tag = "stop"
         Me.Button_Stop.Text = "Stop"
         Me.Button_Stop.UseVisualStyleBackColor = True
         '
@@ -523,6 +529,7 @@ Partial Public Class FrmCDRipper
         Me.Button_Convert.Padding = New System.Windows.Forms.Padding(5, 0, 0, 0)
         Me.Button_Convert.Size = New System.Drawing.Size(168, 48)
         Me.Button_Convert.TabIndex = 104
+        Me.Button_Convert.Tag = "start"
         Me.Button_Convert.Text = "Rip Audio"
         Me.Button_Convert.UseVisualStyleBackColor = True
         '

@@ -53,7 +53,7 @@ Partial Public Class FrmCDRipper
 
 #Region "Minimize Weird Behavior"
 
-  Private Sub FrmCDRipper_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub FrmCDRipper_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
     Try
       If FormIsLoaded = False Then
 
@@ -129,7 +129,7 @@ Partial Public Class FrmCDRipper
     End Try
   End Sub
 
-  Private Sub FrmCDRipper_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+  Private Sub FrmCDRipper_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     Try
       'Teste if an encoding thread is running
       If CD_RippingStatus = RippingStatus.RippingStarted Then
@@ -159,7 +159,7 @@ Partial Public Class FrmCDRipper
     End Try
   End Sub
 
-  Private Sub FrmCDRipper_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+  Private Sub FrmCDRipper_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     ' F12 opens the logs only in admin mode; BringToFront raises the log window if it is already
     ' open.
     If ((e.KeyCode = Keys.F12) And AdminMode = True) Then

@@ -16,7 +16,7 @@ Partial Public Class FrmCDRipper
 
 #Region "Constructor"
 
-    Private Sub FrmCDRipper_Load(ByVal sender As Object, ByVal e As EventArgs) 'Do stuff on form loading
+    Private Sub FrmCDRipper_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load 'Do stuff on form loading
 
         Try
 
@@ -94,14 +94,6 @@ Partial Public Class FrmCDRipper
 
             End Select
 
-            ' The UI culture and the formatting culture are both set before SetFormCtrlText so the
-            ' control texts load in the chosen language. If CultureInfo rejects the name, the
-            ' Catch only logs it: the recorder is then never added and no events are wired.
-            Thread.CurrentThread.CurrentUICulture = New CultureInfo(set_language)
-            Thread.CurrentThread.CurrentCulture = New CultureInfo(set_language)
-
-            SetFormCtrlText()
-
             Controls.Add(AudioSoundRecorder1)
 
             AddHandler AudioSoundRecorder1.CdPlayerStatusChanged, AddressOf AudioSoundRecorder1_CdPlayerStatusChanged
@@ -114,6 +106,14 @@ Partial Public Class FrmCDRipper
             AddHandler AudioSoundRecorder1.CdRippingEncodePercentage, AddressOf AudioSoundRecorder1_CdRippingEncodePercentage
             AddHandler AudioSoundRecorder1.CdRippingStarted, AddressOf AudioSoundRecorder1_CdRippingStarted
             AddHandler AudioSoundRecorder1.CdRippingStopped, AddressOf AudioSoundRecorder1_CdRippingStopped
+
+            ' The UI culture and the formatting culture are both set before SetFormCtrlText so the
+            ' control texts load in the chosen language. If CultureInfo rejects the name, the
+            ' Catch only logs it; the recorder is already added and its events wired.
+            Thread.CurrentThread.CurrentUICulture = New CultureInfo(set_language)
+            Thread.CurrentThread.CurrentCulture = New CultureInfo(set_language)
+
+            SetFormCtrlText()
 
         Catch ex As Exception
 
@@ -217,7 +217,7 @@ Partial Public Class FrmCDRipper
 
     End Sub
 
-    Private Sub Button_Help_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub Button_Help_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Button_Help.MouseDown
 
         Try
 

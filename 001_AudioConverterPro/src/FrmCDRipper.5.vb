@@ -4,7 +4,7 @@ Imports System.Drawing.Imaging
 Partial Public Class FrmCDRipper
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button_Setting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Setting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Setting.Click, Button_Eject.Click, Button_OutputBrowse.Click, Button_OpenOutput.Click, Button_Stop.Click, Button_Convert.Click
         Try
 
             Select Case sender.Tag

@@ -209,7 +209,7 @@ Partial Public Class FrmCDRipper
     ''' The disc info and flag are cleared first, and pending messages are processed, so the cleared
     ''' view is handled before the track reads and the new database lookup.
     ''' </summary>
-    Private Sub ComboBox_CDROM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_CDROM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_CDROM.SelectedIndexChanged
         Try
             'remove cddb info
             ShowDiscInfo(DiscInfoType.Disc_Empty)
@@ -226,7 +226,7 @@ Partial Public Class FrmCDRipper
         End Try
     End Sub
 
-    Private Sub ListView_CdTracks_ColumnClick(ByVal sender As System.Object, ByVal e As ColumnClickEventArgs)
+    Private Sub ListView_CdTracks_ColumnClick(ByVal sender As System.Object, ByVal e As ColumnClickEventArgs) Handles ListView_CdTracks.ColumnClick
         Try
             If e.Column <> 0 Then Return
 

@@ -15,9 +15,9 @@ Partial Public Class FrmCDRipper
                 CD_RippingStatus = RippingStatus.RippingCompleted
                 CurrentTrackRipping += 1
                 If CurrentTrackRipping <= Me.TotalTrackSelected Then
-                    Dim getSelectedTrack As String() = Split(Me.TotalTrackSelectedList, ",")
+                    Dim getSelectedTrack As String() = Split(Me.TotalTrackSelectedList, "|")
                     ' After the increment, CurrentTrackRipping - 1 is the zero-based entry of the
-                    ' next track: with list "3,5,7" and a count of 2 it picks "5".
+                    ' next track: with list "3|5|7" and a count of 2 it picks "5".
                     StartRipping(Val(getSelectedTrack(Me.CurrentTrackRipping - 1)))
                 Else
                     Me.Button_Convert.Visible = True
@@ -83,7 +83,7 @@ Partial Public Class FrmCDRipper
     End Sub
 
 
-    Private Sub Timer_Startup_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Startup_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Startup.Tick
         ' Disabled first so setup runs only once.
         Me.Timer_Startup.Enabled = False
         Call SetupRipper()

@@ -4,12 +4,12 @@ Partial Public Class FrmCDRipper
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Output folder for ripping: the one saved last time, else the one in the text box, else the
-    ''' user's music folder.
+    ''' Output folder for ripping: the one in the text box (chosen or typed), else the one saved last
+    ''' time, else the user's music folder.
     ''' </summary>
     Private Function MySaveDirectoryToAppPath(savedFolder As String, currentFolder As String) As String
-        If Trim(savedFolder) <> "" Then Return savedFolder
         If Trim(currentFolder) <> "" Then Return currentFolder
+        If Trim(savedFolder) <> "" Then Return savedFolder
         Return My.Computer.FileSystem.SpecialDirectories.MyMusic
     End Function
 

@@ -137,7 +137,9 @@ Public Class FrmDownload
                     Download.Cancel(False)
                     FormElementsStatus(FormStatus.Idle)
                     ' Disposing closes the dialog; a later Download_Completed with Cancelled set
-                    ' does nothing.
+                    ' does nothing. (Mono frees the window below a modal dialog only when the dialog
+                    ' is closed, not when it is only disposed.)
+                    Me.Close()
                     Me.Dispose()
             End Select
 
@@ -184,7 +186,8 @@ Public Class FrmDownload
             If PlayList = "" Then
                 FormElementsStatus(FormStatus.Analyzing)
 
-                PlayList = Download.GetInfo(DownloadControl.DownloadInfo.FileName, URL, DownloadSaveTo)
+                ' youtube-dl prints one file name a line; the list below is read as names each ended by "[-]".
+                PlayList = Replace(Download.GetInfo(DownloadControl.DownloadInfo.FileName, URL, DownloadSaveTo), vbLf, "[-]")
                 '------------------------------------------------------------------------------------------
                 Dim SplitPlayList() As String = Split(PlayList, "[-]")
 

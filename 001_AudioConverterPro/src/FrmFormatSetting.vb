@@ -67,7 +67,7 @@ Public Class FrmFormatSetting
                 Else
                     Select Case MediaTools.GetPresetInfo(SettingValues, MediaTools.PresetValue.PRESET_MAKER)
                         Case "WAV"
-                            ' A zero size makes AddMaker hide the maker panel and add no buttons.
+                            ' A zero size makes AddMaker hide the maker panel.
                             AddMaker(FlowLayoutPanel_PresetName, "WAV", MediaTools.GetPresetInfo(SettingValues, MediaTools.PresetValue.PRESET_DEVICE_TYPE), New Size(0, 0), True, False, True)
                             Selected_Device_Type = "Normal"
                         Case "M4A"
@@ -94,7 +94,7 @@ Public Class FrmFormatSetting
                         Case Else
                             If MediaTools.GetPresetInfo(SettingValues, MediaTools.PresetValue.PRESET_DEVICE_TYPE) = "TV" Then
                                 AddMaker(FlowLayoutPanel_PresetName, "Roku,AppleTV,AndroidTV,MicrosoftTV,Samsung TV,OtherTV", MediaTools.GetPresetInfo(SettingValues, MediaTools.PresetValue.PRESET_DEVICE_TYPE), New Size(75, 80), False, True, True)
-                                Selected_Device_Type = "Normal"
+                                Selected_Device_Type = "TV"
                             End If
                     End Select
                 End If
@@ -222,7 +222,7 @@ Public Class FrmFormatSetting
 
         Try
             ' Files are written only after a preset was added or removed. The shipped preset file
-            ' is written in every mode. The per-user file is written only outside AdminMode,
+            ' is written only in AdminMode. Outside it the custom presets go to the per-user file,
             ' matching the file read at load. Errors are only logged, so the form still closes.
             If DataIsChanged = True Then      'If preset is changed.
                 Dim User_Preset_File As String
@@ -231,13 +231,13 @@ Public Class FrmFormatSetting
                 Preset_File = Path.Combine(My.Application.Info.DirectoryPath & "\" & My.Settings.Preset_Folder_Name & "\", My.Settings.Format_Preset_Name)
 
                 'First, Save the preset to the temp preset file
-                DataMod.SavePreset(Me.DataSet, "Preset", "", Preset_File)
+                If MainModule.AdminMode Then DataMod.SavePreset(Me.DataSet, "Preset", "", Preset_File)
 
                 If MainModule.AdminMode = False Then
                     User_Preset_File = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & My.Application.Info.CompanyName & "\" & My.Application.Info.ProductName & "\" & My.Settings.Preset_Folder_Name & "\" & My.Settings.Format_User_Preset_Name
 
                     'Save the information to .xml file
-                    DataMod.SavePreset(Me.DataSet, "Preset", "Preset", User_Preset_File)
+                    DataMod.SavePreset(Me.DataSet, "Preset", "Custom = 'True'", User_Preset_File)
                 End If
             End If
         Catch ex As Exception
@@ -657,8 +657,9 @@ Public Class FrmFormatSetting
             End If
 
             ' With no video codec only the audio part is shown, e.g. "AAC 44kHz (128kbps) Stereo".
-            ' Otherwise the video part comes first, separated by " | ".
-            If VideoCodec = "" Then
+            ' Otherwise the video part comes first, separated by " | ". A preset added here holds
+            ' "NULL", GetPresetInfo's value for an empty field, as its video codec.
+            If VideoCodec = "" Or VideoCodec = "NULL" Then
                 Label_PresetInfo.Text = CodecData + SampleRateStr + BitrateStr + ChannelStr
             Else
                 Label_PresetInfo.Text = VideoCodec + Resolution + Fps + Size + " | " + CodecData + SampleRateStr + BitrateStr + ChannelStr
@@ -676,10 +677,12 @@ Public Class FrmFormatSetting
             PanelName.Controls.Clear()
             PanelName.AutoScroll = AutoScroll
 
-            If ButSize.Width <> 0 And ButSize.Height <> 0 Then
+            ' A zero size hides the maker panel, but its button is still made so that SelectMaker
+            ' finds the maker and lists its presets.
+            If ButSize.Width <> 0 And ButSize.Height <> 0 Or ButtonsName <> "" Then
 
                 'Show the Maker Panel
-                Panel_Maker.Visible = True
+                Panel_Maker.Visible = ButSize.Width <> 0 And ButSize.Height <> 0
 
                 'Get the Button array
                 Dim arrString() As String
@@ -759,9 +762,11 @@ Public Class FrmFormatSetting
                 Panel_Maker.Visible = False
             End If
 
+            ' Without makers the panel shrinks to the preset part; with them it keeps the designer
+            ' height, which holds the maker buttons above the preset list.
+            If ButSize.Width = 0 Or ButSize.Height = 0 Then Panel_Format.Height = Panel_Maker.Height
             ' The form height is the sum of the stacked panels plus 40. With the designer sizes
             ' that is 247 + 105 + 68 + 40 = 460.
-            Panel_Format.Height = Panel_Maker.Height
             Me.Size = New Size(Me.Width, Panel_1.Height + Panel_2.Height + Panel_Buttom.Height + 40)
 
             CenterForm(Me, My.Forms.FrmMain)
@@ -850,26 +855,26 @@ Public Class FrmFormatSetting
                     If ColumnName = "Maker" Then
 
                         'Only replace Maker with Selected String
-                        CurrentProfile = CurrentProfile & ColumnName & "=" & Selected_Maker & ","
+                        CurrentProfile = CurrentProfile & MediaTools.PresetKey(ColumnName) & Selected_Maker & "≥"
 
                     ElseIf ColumnName = "DeviceType" Then
 
-                        CurrentProfile = CurrentProfile & ColumnName & "=" & Selected_Device_Type & ","
+                        CurrentProfile = CurrentProfile & MediaTools.PresetKey(ColumnName) & Selected_Device_Type & "≥"
 
                     ElseIf ColumnName = "Original" Then
 
-                        CurrentProfile = CurrentProfile & ColumnName & "=False,"
+                        CurrentProfile = CurrentProfile & MediaTools.PresetKey(ColumnName) & "False≥"
 
                     ElseIf ColumnName = "Display" Then
 
-                        CurrentProfile = CurrentProfile & ColumnName & "=True,"
+                        CurrentProfile = CurrentProfile & MediaTools.PresetKey(ColumnName) & "True≥"
 
                     Else
-                        CurrentProfile = CStr(CurrentProfile & ColumnName & "=" & foundRows(ComboBox_Preset.SelectedIndex).Item(ColumnName) & ",")
+                        CurrentProfile = CStr(CurrentProfile & MediaTools.PresetKey(ColumnName) & foundRows(ComboBox_Preset.SelectedIndex).Item(ColumnName) & "≥")
                     End If
 
                 Else
-                    CurrentProfile = CurrentProfile & ColumnName & "=,"
+                    CurrentProfile = CurrentProfile & MediaTools.PresetKey(ColumnName) & "≥"
                 End If
             Next
 

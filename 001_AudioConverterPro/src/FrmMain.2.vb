@@ -41,7 +41,7 @@ Partial Public Class FrmMain
             '---------------------
             Dim CultureToLoad As String = "en"
             Dim RegistryPath As String = My.Computer.Registry.GetValue(My.Settings.RegistryPath, "Language", "")
-            Dim LanguageToLoad As String = LCase(RegistryPath)
+            Dim LanguageToLoad As String = LCase(Split(RegistryPath, "-")(0)) ' Preferences write "fr-FR", this reads "fr"
             ' Matching runs on the lower-cased value, so case is ignored; any value not listed,
             ' including an empty one, keeps "en".
             Select Case LanguageToLoad

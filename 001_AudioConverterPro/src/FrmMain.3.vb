@@ -202,15 +202,15 @@ Partial Public Class FrmMain
                         My.Settings.History_OpenAudioFolder = Path.GetDirectoryName(.FileName)
 
                         'Get Audio information then update FileList item
-                        Dim FileInfo As String = FileList.GetFileData(sender.RowIndex)
+                        Dim FileInfo As String = FileList.GetFileData(sender.Tag)
                         ' The stored file data is read, updated with the new audio track and
                         ' written back before the visible row changes. This keeps the data and the
                         ' row text in step.
                         FileInfo = SetMediaInfo(FileInfo, MediaInfoType.EDIT_AUDIO_ADD, .FileName)
-                        FileList.SetFileData(sender.RowIndex, FileInfo)
+                        FileList.SetFileData(sender.Tag, FileInfo)
 
                         'Update FileList Item
-                        FileList.AddAudioTrack(sender.RowIndex, Path.GetFileName(.FileName))
+                        FileList.AddAudioTrack(sender.Tag, Path.GetFileName(.FileName))
                     Else
                         ' On cancel, the selector goes back to its first entry, so "Browse..."
                         ' does not stay selected.
@@ -224,7 +224,7 @@ Partial Public Class FrmMain
             End If
 
             '### Identify that file is edited
-            FileList.EditedTag(sender.RowIndex, IsFileEdited(sender.RowIndex))
+            FileList.EditedTag(sender.Tag, IsFileEdited(sender.Tag))
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -243,7 +243,7 @@ Partial Public Class FrmMain
 
         Try
             'Used for other pro verion
-            FileList_SelectedItemIndex = sender.RowIndex
+            FileList_SelectedItemIndex = sender.Tag
 
             ' Modal, so this handler waits until the player is closed.
             FrmPlayer.ShowDialog(Me)
@@ -251,7 +251,7 @@ Partial Public Class FrmMain
         Catch ex As Exception
             ' The message and "obj " are joined with no separator, so the log reads as one run-on
             ' string followed by the row index.
-            LogsForm_Add(ex.Message & "obj " & sender.RowIndex, LogsSection.ErrorMsg)
+            LogsForm_Add(ex.Message & "obj " & sender.Tag, LogsSection.ErrorMsg)
         End Try
 
     End Sub
@@ -274,12 +274,12 @@ Partial Public Class FrmMain
 
         Try
             'Used for other pro verion
-            FileList_SelectedItemIndex = sender.RowIndex
+            FileList_SelectedItemIndex = sender.Tag
 
             FrmProperties.ShowDialog(Me)
 
         Catch ex As Exception
-            LogsForm_Add(ex.Message & "obj " & sender.RowIndex, LogsSection.ErrorMsg)
+            LogsForm_Add(ex.Message & "obj " & sender.Tag, LogsSection.ErrorMsg)
         End Try
 
     End Sub
@@ -290,7 +290,7 @@ Partial Public Class FrmMain
     Private Sub FileList_Edit_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
         'Used for other pro verion
-        FileList_SelectedItemIndex = sender.RowIndex
+        FileList_SelectedItemIndex = sender.Tag
 
         'Allow user simple edit
         If AdminMode = False Then

@@ -100,18 +100,19 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Sub StripMenu_Properties_Click(sender As Object, e As EventArgs) Handles StripMenu_Play.Click, StripMenu_Edit.Click, StripMenu_Remove.Click, StripMenu_OpenFileLocation.Click, StripMenu_Properties.Click, StripMenu_Duplicate.Click
+    Private Sub StripMenu_Properties_Click(sender As Object, e As EventArgs) Handles StripMenu_Play.Click, StripMenu_Edit.Click, StripMenu_Remove.Click, StripMenu_OpenFileLocation.Click, StripMenu_Properties.Click, StripMenu_Duplicate.Click, StripMenu_Rename.Click
 
         Try
 
             ' The row comes from the Tag of the control that opened the menu, so the action
             ' applies to the row that was right-clicked.
-            Dim FileListFocusedItemRow As String = CType(CType(sender, ToolStripMenuItem).Owner, ContextMenuStrip).SourceControl.Tag
+            ' Mono leaves SourceControl unset for Show(control, point); FileList_Row_Click stored the same Tag just before showing.
+            Dim FileListFocusedItemRow As String = If(CType(CType(sender, ToolStripMenuItem).Owner, ContextMenuStrip).SourceControl?.Tag, FileList_SelectedItemIndex)
 
             FileList_SelectedItemIndex = FileListFocusedItemRow
 
-            ' Menu item Text must match these keys exactly. Any other text does nothing.
-            Select Case sender.Text
+            ' Menu item Name must match these keys exactly (the Text is translated). Any other name does nothing.
+            Select Case sender.Name
 
                 Case "Play_MenuItem"
 
@@ -156,7 +157,7 @@ Partial Public Class FrmMain
 
 #Region "ContextMenu-FileList"
 
-    Private Sub PlayMenuItem_Click(sender As Object, e As EventArgs) Handles PlayMenuItem.Click, EditMenuItem.Click, DuplicateMenuItem.Click, RemoveMenuItem.Click, RemoveAllMenuItem.Click, SelectAllMenuItem.Click, SelectNoneMenuItem.Click
+    Private Sub PlayMenuItem_Click(sender As Object, e As EventArgs) Handles PlayMenuItem.Click, EditMenuItem.Click, DuplicateMenuItem.Click, RemoveMenuItem.Click, RemoveAllMenuItem.Click, SelectAllMenuItem.Click, SelectNoneMenuItem.Click, RenameMenuItem.Click
 
         Try
 
@@ -165,7 +166,7 @@ Partial Public Class FrmMain
 
             Dim FileListFocusedItemRow As String = FileList_SelectedItemIndex
 
-            Select Case sender.Text
+            Select Case sender.Name
 
                 Case "Play_MenuItem"
 
@@ -199,11 +200,12 @@ Partial Public Class FrmMain
 
                 Case "DeSelectAll_MenuItem"
 
-                    FileList.SelectAll(0)
+                    FileList.SelectAll(-1)
 
                 Case "SelectAll_MenuItem"
 
-                    FileList.SelectAll(-1)
+                    ' SelectAll(-1) clears the selection (as a click on the empty list does); any other index selects every row.
+                    FileList.SelectAll(0)
 
                 Case "NewFolder_MenuItem"
 
@@ -225,7 +227,7 @@ Partial Public Class FrmMain
 
         Try
 
-            Select Case sender.Text
+            Select Case sender.Name
 
                 Case "CapitalizeEachWord"
 

@@ -112,11 +112,11 @@ Partial Public Class FrmMain
                         Exit Sub
                     End Try
 
-                    ' Joins the input-format keys, each prefixed with "*". For example, keys "mp3"
-                    ' and "wav" give "*mp3*wav".
+                    ' Joins the input-format keys, each prefixed with "*" and followed by the "|"
+                    ' that AddFolder splits on. For example, keys "mp3" and "wav" give "*mp3|*wav|".
                     Dim Selected_Index As String = ""
                     For Loop_Index = 0 To MediaTools.Dictionary_Input_Format.Count - 1
-                        Selected_Index = Selected_Index & "*" & MediaTools.Dictionary_Input_Format.Keys.ElementAtOrDefault(Loop_Index) & ""
+                        Selected_Index = Selected_Index & "*" & MediaTools.Dictionary_Input_Format.Keys.ElementAtOrDefault(Loop_Index) & "|"
                     Next
                     ' Files are added only when the folder search returns at least one match.
                     Dim ListAddFolder As List(Of String) = MediaTools.AddFolder(.SelectedPath, 500, Selected_Index)

@@ -75,42 +75,44 @@ Partial Public Class FrmMain
 
             End If
 
+            ' Each button opens at its stored preset; while that is still the hidden first value,
+            ' at the button's own maker (ReadablePreset).
             Select Case sender.Name
 
                 Case "Button_Output_MP3", "Label_Output_MP3", "Button_Output1", "ToMP3Menu"
-                    frm.SettingValues = OutputFormatSetting_MP3
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_MP3, "MP3")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
                 Case "Button_Output_WAV", "Label_Output_WAV", "Button_Output2", "ToWAVMenu"
-                    frm.SettingValues = OutputFormatSetting_WAV
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_WAV, "WAV")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
                 Case "Button_Output_OGG", "Label_Output_OGG", "Button_Output3", "ToOGGMenu"
-                    frm.SettingValues = OutputFormatSetting_OGG
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_OGG, "OGG")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
                 Case "Button_Output_WMA", "Label_Output_WMA", "Button_Output4", "ToWMAMenu"
-                    frm.SettingValues = OutputFormatSetting_WMA
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_WMA, "WMA")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
                 Case "Button_Output_M4A", "Label_Output_M4A", "Button_Output5", "ToM4AMenu"
-                    frm.SettingValues = OutputFormatSetting_M4A
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_M4A, "M4A")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
                 Case "Button_Output_AAC", "Label_Output_AAC", "Button_Output6", "ToAACMenu"
-                    frm.SettingValues = OutputFormatSetting_AAC
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_AAC, "AAC")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
                 Case "Button_Output_MKA", "Label_Output_MKA", "Button_Output7", "ToPLAYERMenu"
-                    frm.SettingValues = OutputFormatSetting_PLAYER
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_PLAYER, "Apple iPhone", "Phone")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
                 Case "Button_Output_FLAC", "Label_Output_FLAC", "Button_Output9", "ToFLACMenu"
-                    frm.SettingValues = OutputFormatSetting_FLAC
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_FLAC, "FLAC")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
                 Case "Button_Output_MoreFormat", "Label_Output_MoreFormat", "Button_Output8", "MoreMenu"
-                    frm.SettingValues = OutputFormatSetting_MORE
+                    frm.SettingValues = MediaTools.ReadablePreset(OutputFormatSetting_MORE, "Roku", "TV")
                     OutputButtons(sender.Name, OutButtonEvent.Selected)
 
             End Select

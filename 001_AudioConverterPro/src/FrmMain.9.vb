@@ -39,26 +39,35 @@ Partial Public Class FrmMain
                     If (Converter.ConvertPassCurrent = Converter.ConvertPassTotal) Then
                         FileList.SetStatus(Converter_FileIndex, FileListControl.RowStatus.List_Done)
 
+                        ' Without merging (or with one file) the output leaves its ".tmp" name.
+                        If Not (MergeOutputFiles And FileList.Count > 1) Then
+                            xOutputFinalFile = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(Converter.Output_FileName), System.IO.Path.GetFileNameWithoutExtension(System.IO.Path.GetFileNameWithoutExtension(Converter.Output_FileName)) & System.IO.Path.GetExtension(Converter.Output_FileName))
+                            If Converter.Output_FileNameAutoRename Then xOutputFinalFile = Converter.GetOutputFileName(xOutputFinalFile)
+                            My.Computer.FileSystem.MoveFile(Converter.Output_FileName, xOutputFinalFile, True)
+                            xOutputFinalFile = ""
+                        End If
+
                         '[Run Merge]
-                        If (MergeOutputFiles = True) And (Converter_FileIndex >= 1) Then
+                        If (MergeOutputFiles = True) And (FileList.Count > 1) Then
                             xErrMessage = ""
                             xTempFolder = ""
-                            ' Despite its name, this holds a file path: the "Final\" folder plus
-                            ' the output extension (for example "...\Final\.mp3").
-                            xTempFolder = TempFolder & "Final\" & System.IO.Path.GetExtension(Converter.Output_FileName)
+                            ' Despite its name, this holds a file path: "Final" plus the output
+                            ' extension in the temp folder (for example "...\Final.mp3").
+                            xTempFolder = System.IO.Path.Combine(TempFolder, "Final" & System.IO.Path.GetExtension(Converter.Output_FileName))
 
+                            ' The first output becomes the merged file; each later one is added to it.
                             Select Case Converter_FileIndex
-                                Case Is = 1
-                                    xErrMessage = Converter.MergeMedia(Converter.Output_DestFolder, FileList.GetTitle(0), xTempFolder, True)
+                                Case Is = 0
+                                    My.Computer.FileSystem.MoveFile(Converter.Output_FileName, xTempFolder, True)
                                 Case Else
-                                    xErrMessage = Converter.MergeMedia(xTempFolder, Converter.Output_DestFolder, xTempFolder, True)
+                                    xErrMessage = Converter.MergeMedia(xTempFolder, Converter.Output_FileName, xTempFolder, True)
                             End Select
 
                             If (xErrMessage <> "") Then
                                 xUserCanceled = True
                                 Converter.ErrorResult = xErrMessage
                             ElseIf (Converter_FileIndex >= FileList.Count - 1) Then
-                                xOutputFinalFile = My.Settings.History_SaveMusicFolder & (System.IO.Path.GetFileNameWithoutExtension(FileList.GetTitle(0)) & System.IO.Path.GetExtension(xTempFolder))
+                                xOutputFinalFile = System.IO.Path.Combine(My.Settings.History_SaveMusicFolder, System.IO.Path.GetFileNameWithoutExtension(FileList.GetTitle(0)) & System.IO.Path.GetExtension(xTempFolder))
                                 xOutputFinalFile = Converter.GetOutputFileName(xOutputFinalFile)
                                 My.Computer.FileSystem.MoveFile(xTempFolder, xOutputFinalFile, True)
                             End If
@@ -299,8 +308,9 @@ Partial Public Class FrmMain
                 .Input_AudioBitrate = MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.AUDIO_BITRATE, "")
                 .Input_AudioChannels = MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.AUDIO_NCH, "")
 
-                .Edit_Trim_Start = Val(MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.EDIT_TRIM_START, ""))
-                .Edit_Trim_Duration = Val(MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.EDIT_TRIM_DURATION, ""))
+                ' No trim value reads as -1 ("not set").
+                .Edit_Trim_Start = If(MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.EDIT_TRIM_START, "") = "", -1, Val(MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.EDIT_TRIM_START, "")))
+                .Edit_Trim_Duration = If(MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.EDIT_TRIM_DURATION, "") = "", -1, Val(MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.EDIT_TRIM_DURATION, "")))
 
                 .Edit_AudioEqualizer = MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.EDIT_AUDIO_EQ_VALUE, "")
                 .Edit_Audio_Volume = CInt(Val(MediaTools.GetMediaInfo(xFileData, MediaTools.MediaInfoType.EDIT_AUDIO_VOLUME, "")))
@@ -356,15 +366,12 @@ Partial Public Class FrmMain
                     End If
                 End If
 
-                ' The path is built by plain concatenation, so History_SaveMusicFolder must end
-                ' with a path separator.
-                .Output_FileName = My.Settings.History_SaveMusicFolder & FileList.GetTitle(Converter_FileIndex)
+                .Output_FileName = System.IO.Path.Combine(My.Settings.History_SaveMusicFolder, FileList.GetTitle(Converter_FileIndex))
 
                 If (MergeOutputFiles = True) Then
                     FileList.GetFileData(0)
                 End If
 
-                .ProcessPriority = System.Diagnostics.ProcessPriorityClass.Normal
 
                 ' An empty file-name action setting means existing outputs are auto-renamed rather
                 ' than replaced.

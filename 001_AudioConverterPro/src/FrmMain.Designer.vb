@@ -500,7 +500,7 @@ Partial Class FrmMain
         '
         'StripMenu_Duplicate
         '
-        Me.StripMenu_Duplicate.Name = "StripMenu_Duplicate"
+        Me.StripMenu_Duplicate.Name = "AddOriginalFile_MenuItem"
         Me.StripMenu_Duplicate.Size = New System.Drawing.Size(177, 22)
         Me.StripMenu_Duplicate.Text = "Duplicate"
         '
@@ -511,19 +511,19 @@ Partial Class FrmMain
         '
         'StripMenu_Play
         '
-        Me.StripMenu_Play.Name = "StripMenu_Play"
+        Me.StripMenu_Play.Name = "Play_MenuItem"
         Me.StripMenu_Play.Size = New System.Drawing.Size(177, 22)
         Me.StripMenu_Play.Text = "Play"
         '
         'StripMenu_Edit
         '
-        Me.StripMenu_Edit.Name = "StripMenu_Edit"
+        Me.StripMenu_Edit.Name = "Edit_MenuItem"
         Me.StripMenu_Edit.Size = New System.Drawing.Size(177, 22)
         Me.StripMenu_Edit.Text = "Edit"
         '
         'StripMenu_Rename
         '
-        Me.StripMenu_Rename.Name = "StripMenu_Rename"
+        Me.StripMenu_Rename.Name = "NewFolder_MenuItem"
         Me.StripMenu_Rename.Size = New System.Drawing.Size(177, 22)
         Me.StripMenu_Rename.Text = "Rename"
         '
@@ -534,7 +534,7 @@ Partial Class FrmMain
         '
         'StripMenu_Remove
         '
-        Me.StripMenu_Remove.Name = "StripMenu_Remove"
+        Me.StripMenu_Remove.Name = "Remove_MenuItem"
         Me.StripMenu_Remove.Size = New System.Drawing.Size(177, 22)
         Me.StripMenu_Remove.Text = "Remove"
         '
@@ -545,13 +545,13 @@ Partial Class FrmMain
         '
         'StripMenu_OpenFileLocation
         '
-        Me.StripMenu_OpenFileLocation.Name = "StripMenu_OpenFileLocation"
+        Me.StripMenu_OpenFileLocation.Name = "Windows_Explorer_MenuItem"
         Me.StripMenu_OpenFileLocation.Size = New System.Drawing.Size(177, 22)
         Me.StripMenu_OpenFileLocation.Text = "Open File Location"
         '
         'StripMenu_Properties
         '
-        Me.StripMenu_Properties.Name = "StripMenu_Properties"
+        Me.StripMenu_Properties.Name = "Properties_MenuItem"
         Me.StripMenu_Properties.Size = New System.Drawing.Size(177, 22)
         Me.StripMenu_Properties.Text = "Properties"
         '
@@ -633,13 +633,13 @@ Partial Class FrmMain
         '
         'PlayMenuItem
         '
-        Me.PlayMenuItem.Name = "PlayMenuItem"
+        Me.PlayMenuItem.Name = "Play_MenuItem"
         Me.PlayMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.PlayMenuItem.Text = "Play"
         '
         'EditMenuItem
         '
-        Me.EditMenuItem.Name = "EditMenuItem"
+        Me.EditMenuItem.Name = "Edit_MenuItem"
         Me.EditMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
         Me.EditMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.EditMenuItem.Text = "Edit"
@@ -651,21 +651,21 @@ Partial Class FrmMain
         '
         'DuplicateMenuItem
         '
-        Me.DuplicateMenuItem.Name = "DuplicateMenuItem"
+        Me.DuplicateMenuItem.Name = "AddOriginalFile_MenuItem"
         Me.DuplicateMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
         Me.DuplicateMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.DuplicateMenuItem.Text = "Duplicate"
         '
         'RemoveMenuItem
         '
-        Me.RemoveMenuItem.Name = "RemoveMenuItem"
+        Me.RemoveMenuItem.Name = "Remove_MenuItem"
         Me.RemoveMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Delete
         Me.RemoveMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.RemoveMenuItem.Text = "Remove"
         '
         'RemoveAllMenuItem
         '
-        Me.RemoveAllMenuItem.Name = "RemoveAllMenuItem"
+        Me.RemoveAllMenuItem.Name = "RemoveAll_MenuItem"
         Me.RemoveAllMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.Delete), System.Windows.Forms.Keys)
         Me.RemoveAllMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.RemoveAllMenuItem.Text = "Remove All"
@@ -677,14 +677,14 @@ Partial Class FrmMain
         '
         'SelectAllMenuItem
         '
-        Me.SelectAllMenuItem.Name = "SelectAllMenuItem"
+        Me.SelectAllMenuItem.Name = "SelectAll_MenuItem"
         Me.SelectAllMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
         Me.SelectAllMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.SelectAllMenuItem.Text = "Select All"
         '
         'SelectNoneMenuItem
         '
-        Me.SelectNoneMenuItem.Name = "SelectNoneMenuItem"
+        Me.SelectNoneMenuItem.Name = "DeSelectAll_MenuItem"
         Me.SelectNoneMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.SelectNoneMenuItem.Text = "Select None"
         '
@@ -695,7 +695,7 @@ Partial Class FrmMain
         '
         'RenameMenuItem
         '
-        Me.RenameMenuItem.Name = "RenameMenuItem"
+        Me.RenameMenuItem.Name = "NewFolder_MenuItem"
         Me.RenameMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F2
         Me.RenameMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.RenameMenuItem.Text = "Rename"
@@ -709,31 +709,31 @@ Partial Class FrmMain
         '
         'StripMenu_CapitalizeEachWord
         '
-        Me.StripMenu_CapitalizeEachWord.Name = "StripMenu_CapitalizeEachWord"
+        Me.StripMenu_CapitalizeEachWord.Name = "CapitalizeEachWord"
         Me.StripMenu_CapitalizeEachWord.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_CapitalizeEachWord.Text = "Capitalize Each Word"
         '
         'StripMenu_SentenceCase
         '
-        Me.StripMenu_SentenceCase.Name = "StripMenu_SentenceCase"
+        Me.StripMenu_SentenceCase.Name = "SentenceCase"
         Me.StripMenu_SentenceCase.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_SentenceCase.Text = "Sentence Case"
         '
         'StripMenu_Lowercase
         '
-        Me.StripMenu_Lowercase.Name = "StripMenu_Lowercase"
+        Me.StripMenu_Lowercase.Name = "LowerCase"
         Me.StripMenu_Lowercase.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_Lowercase.Text = "lowercase"
         '
         'StripMenu_UPPERCASE
         '
-        Me.StripMenu_UPPERCASE.Name = "StripMenu_UPPERCASE"
+        Me.StripMenu_UPPERCASE.Name = "UpperCase"
         Me.StripMenu_UPPERCASE.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_UPPERCASE.Text = "UPPERCASE"
         '
         'StripMenu_Numbers123
         '
-        Me.StripMenu_Numbers123.Name = "StripMenu_Numbers123"
+        Me.StripMenu_Numbers123.Name = "RenameToNumber"
         Me.StripMenu_Numbers123.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_Numbers123.Text = "1234"
         '
@@ -744,19 +744,19 @@ Partial Class FrmMain
         '
         'StripMenu_AddBeforeName
         '
-        Me.StripMenu_AddBeforeName.Name = "StripMenu_AddBeforeName"
+        Me.StripMenu_AddBeforeName.Name = "AddBeforeName"
         Me.StripMenu_AddBeforeName.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_AddBeforeName.Text = "Add Before Name"
         '
         'StripMenu_AddAfterName
         '
-        Me.StripMenu_AddAfterName.Name = "StripMenu_AddAfterName"
+        Me.StripMenu_AddAfterName.Name = "AddAfterName"
         Me.StripMenu_AddAfterName.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_AddAfterName.Text = "Add After Name"
         '
         'StripMenu_Replace
         '
-        Me.StripMenu_Replace.Name = "StripMenu_Replace"
+        Me.StripMenu_Replace.Name = "ReplaceText"
         Me.StripMenu_Replace.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_Replace.Text = "Replace..."
         '
@@ -767,7 +767,7 @@ Partial Class FrmMain
         '
         'StripMenu_ResetAll
         '
-        Me.StripMenu_ResetAll.Name = "StripMenu_ResetAll"
+        Me.StripMenu_ResetAll.Name = "RenameToFileName"
         Me.StripMenu_ResetAll.Size = New System.Drawing.Size(185, 22)
         Me.StripMenu_ResetAll.Text = "Reset All"
         '
@@ -1613,6 +1613,7 @@ Partial Class FrmMain
         '
         'FrmMain
         '
+        Me.AllowDrop = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control

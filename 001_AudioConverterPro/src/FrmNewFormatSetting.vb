@@ -204,6 +204,9 @@ Public Class FrmNewFormatSetting
                 FillComboData(ComboBox_Samplerate, GetFormatInfo(GetFormat, "audio_samplerate_" & ComboBox_AudioCodec.Text), 0, "", ComboBox_Samplerate.Text)
                 FillComboData(ComboBox_Channels, GetFormatInfo(GetFormat, "audio_channels_" & ComboBox_AudioCodec.Text), 0, "", AudioChannelStrt)
                 FillComboData(ComboBox_AudioBitSize, GetFormatInfo(GetFormat, "audio_bitsize_" & ComboBox_AudioCodec.Text), 0, "", ComboBox_AudioBitSize.Text)
+                ' Each refill raised this handler again, and the last one set the bitrate list from
+                ' the new channels; the channel token read above is from before the refill.
+                Exit Sub
             End If
 
             If ComboBox_AudioCodec.Text = Value_Auto Then

@@ -48,8 +48,17 @@ Public Class FrmPlayer
             PlayCanvas.BackgroundImageLayout = ImageLayout.Zoom
             Player = New PlayerControl(PlayCanvas)
             If Player.Load(MediaData) Then
+                ' Debian's mplayer has no Windows sound driver; the null output keeps it playing on any machine.
+                Player.AudioOutputDriver = PlayerControl.AudioDrivers.Null
                 Player.SelectAudio = FileList.SelectedAudio(Row)
                 Player.Play("", "")
+                ' Reads the player's output (position lines) so its pipe never fills up.
+                Dim Playing As PlayerControl = Player
+                Threading.Tasks.Task.Run(Sub()
+                                             Do Until Playing.HasExited()
+                                                 Playing.GetCurrentPos()
+                                             Loop
+                                         End Sub)
             End If
         Catch ex As Exception
             LogsForm_Add(ex.Message & " (FrmPlayer.StartPlaying)", LogsSection.ErrorMsg)

@@ -82,8 +82,8 @@ Public Class FrmPreferences
 			Else
 				Chk_CheckUpdates.Checked = False
 			End If
-			' Any value other than "Rename" selects Overwrite.
-			If My.Settings.Setting_OutputFileNameAction = "Rename" Then
+			' The converter auto-renames only when the value is empty; any other value selects Overwrite.
+			If My.Settings.Setting_OutputFileNameAction = "" Then
 				RadioButton_AutoRename.Checked = True
 			Else
 				RadioButton_Overwrite.Checked = True
@@ -164,7 +164,7 @@ Public Class FrmPreferences
 						My.Settings.Setting_AutomaticallyCheckUpdate = "False"
 					End If
 					If RadioButton_AutoRename.Checked = True Then
-						My.Settings.Setting_OutputFileNameAction = "Rename"
+						My.Settings.Setting_OutputFileNameAction = ""
 					Else
 						My.Settings.Setting_OutputFileNameAction = "Overwrite"
 					End If

@@ -50,11 +50,11 @@ Public Class FrmPreferences_BurnAudioCD
                 .Items.Add("Deutsch")
                 .Items.Add("Dutch")
                 .Items.Add("English")
-                .Items.Add("EspaÃ±ol")
+                .Items.Add("Español")
                 .Items.Add("French")
                 .Items.Add("Greek")
                 .Items.Add("Italian")
-                .Items.Add("PortuguÃªs")
+                .Items.Add("Português")
                 .Items.Add("Russian")
                 .Items.Add("Slovak")
                 If AppLanguage = "Afrikaans" Then
@@ -69,7 +69,7 @@ Public Class FrmPreferences_BurnAudioCD
                     .SelectedIndex = 5
                 ElseIf AppLanguage = "English" Then
                     .SelectedIndex = 6
-                ElseIf AppLanguage = "EspaÃ±ol" Then
+                ElseIf AppLanguage = "Español" Then
                     .SelectedIndex = 7
                 ElseIf AppLanguage = "French" Then
                     .SelectedIndex = 8
@@ -77,7 +77,7 @@ Public Class FrmPreferences_BurnAudioCD
                     .SelectedIndex = 9
                 ElseIf AppLanguage = "Italian" Then
                     .SelectedIndex = 10
-                ElseIf AppLanguage = "PortuguÃªs" Then
+                ElseIf AppLanguage = "Português" Then
                     .SelectedIndex = 11
                 ElseIf AppLanguage = "Russian" Then
                     .SelectedIndex = 12
@@ -150,11 +150,11 @@ Public Class FrmPreferences_BurnAudioCD
                         Case 4 : AppLanguage = "Deutsch"
                         Case 5 : AppLanguage = "Dutch"
                         Case 6 : AppLanguage = "English"
-                        Case 7 : AppLanguage = "EspaÃ±ol"
+                        Case 7 : AppLanguage = "Español"
                         Case 8 : AppLanguage = "French"
                         Case 9 : AppLanguage = "Greek"
                         Case 10 : AppLanguage = "Italian"
-                        Case 11 : AppLanguage = "PortuguÃªs"
+                        Case 11 : AppLanguage = "Português"
                         Case 12 : AppLanguage = "Russian"
                         Case 13 : AppLanguage = "Slovak"
                     End Select
@@ -163,8 +163,10 @@ Public Class FrmPreferences_BurnAudioCD
                     ' call throws, the settings below are not stored and the form stays open.
                     My.Computer.Registry.SetValue(My.Settings.RegistryPath, "Application_Language", AppLanguage)
 
-                    System.Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo(AppLanguage)
-                    System.Threading.Thread.CurrentThread.CurrentUICulture = New CultureInfo(AppLanguage)
+                    ' The names are languages' English or own names, not culture names.
+                    Dim LanguageCulture As CultureInfo = Array.Find(CultureInfo.GetCultures(CultureTypes.NeutralCultures), Function(c) c.EnglishName.StartsWith(AppLanguage) OrElse String.Compare(c.NativeName, AppLanguage, True) = 0)
+                    System.Threading.Thread.CurrentThread.CurrentCulture = LanguageCulture
+                    System.Threading.Thread.CurrentThread.CurrentUICulture = LanguageCulture
 
                     If Chk_CheckUpdates.Checked = True Then
                         My.Settings.Setting_AutomaticallyCheckUpdate = "yes"

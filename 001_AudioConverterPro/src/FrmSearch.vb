@@ -316,9 +316,9 @@ Public Class FrmSearch
             ColMax = table.Columns.Count - 1
 
             For colID = 0 To ColMax
-                ' Pairs are joined with no separator, e.g. Name='X'DeviceID='Y'; whoever reads
-                ' SettingValues must parse this exact shape.
-                searchedText = searchedText & table.Columns(colID).ColumnName & "='" & foundRows(index)(table.Columns(colID).ColumnName) & "'"
+                ' Each column is passed on as a "KEY:value" entry ending in "≥", the form that
+                ' GetPresetInfo reads, e.g. PRESET_TITLE:X≥PRESET_ID:Y≥.
+                searchedText = searchedText & MediaTools.PresetKey(table.Columns(colID).ColumnName) & foundRows(index)(table.Columns(colID).ColumnName) & "≥"
             Next
 
             SettingValues = searchedText

@@ -5,15 +5,16 @@ Partial Module MediaTools
 
 
     ''' <summary>
-    ''' Rewrites one setting in a preset stored as "Key=Value" lines. Every line whose text contains
-    ''' the key anywhere is replaced whole by "Key=" plus NewValue, and all other lines are kept as
-    ''' they are. If no line contains the key, nothing is replaced. On any exception the error is
-    ''' logged and PresetData is returned as it was passed in.
+    ''' Rewrites one setting in a preset stored as "KEY:value" entries joined by "≥", the form
+    ''' GetPresetInfo reads. Every entry whose text contains the key anywhere is replaced whole by
+    ''' "KEY:" plus NewValue, and all other entries are kept as they are. If no entry contains the
+    ''' key, nothing is replaced. On any exception the error is logged and PresetData is returned as
+    ''' it was passed in.
     ''' </summary>
     Public Function SetPresetInfo(PresetData As String, InfType As PresetValue, NewValue As String) As String
         Try
 
-            Dim Lines() As String = Split(PresetData, vbCrLf)
+            Dim Lines() As String = Split(PresetData, "≥")
 
             For i As Integer = 0 To Lines.Length - 1
 
@@ -23,112 +24,112 @@ Partial Module MediaTools
                 Select Case InfType
 
                     Case PresetValue.PRESET_ID
-                        If Lines(i).Contains("PresetID=") Then Lines(i) = "PresetID=" + NewValue
+                        If Lines(i).Contains("PRESET_ID:") Then Lines(i) = "PRESET_ID:" + NewValue
 
                     Case PresetValue.PRESET_DEVICE_TYPE
 
-                        If Lines(i).Contains("DeviceType=") Then Lines(i) = "DeviceType=" + NewValue
+                        If Lines(i).Contains("PRESET_DEVICE_TYPE:") Then Lines(i) = "PRESET_DEVICE_TYPE:" + NewValue
 
                     Case PresetValue.PRESET_FORMAT_TYPE
 
-                        If Lines(i).Contains("FormatType=") Then Lines(i) = "FormatType=" + NewValue
+                        If Lines(i).Contains("PRESET_FORMAT_TYPE:") Then Lines(i) = "PRESET_FORMAT_TYPE:" + NewValue
 
                     Case PresetValue.PRESET_FORMAT
 
-                        If Lines(i).Contains("OutputFormat=") Then Lines(i) = "OutputFormat=" + NewValue
+                        If Lines(i).Contains("PRESET_FORMAT:") Then Lines(i) = "PRESET_FORMAT:" + NewValue
 
                     Case PresetValue.PRESET_MAKER
 
-                        If Lines(i).Contains("Maker=") Then Lines(i) = "Maker=" + NewValue
+                        If Lines(i).Contains("PRESET_MAKER:") Then Lines(i) = "PRESET_MAKER:" + NewValue
 
                     Case PresetValue.PRESET_TITLE
 
-                        If Lines(i).Contains("Title=") Then Lines(i) = "Title=" + NewValue
+                        If Lines(i).Contains("PRESET_TITLE:") Then Lines(i) = "PRESET_TITLE:" + NewValue
 
                     Case PresetValue.PRESET_IMAGE
 
-                        If Lines(i).Contains("Image=") Then Lines(i) = "Image=" + NewValue
+                        If Lines(i).Contains("PRESET_IMAGE:") Then Lines(i) = "PRESET_IMAGE:" + NewValue
 
                     Case PresetValue.PRESET_REMOVABLE
 
-                        If Lines(i).Contains("Removable=") Then Lines(i) = "Removable=" + NewValue
+                        If Lines(i).Contains("PRESET_REMOVABLE:") Then Lines(i) = "PRESET_REMOVABLE:" + NewValue
 
                     Case PresetValue.PRESET_EDITABLE
 
-                        If Lines(i).Contains("Editable=") Then Lines(i) = "Editable=" + NewValue
+                        If Lines(i).Contains("PRESET_EDITABLE:") Then Lines(i) = "PRESET_EDITABLE:" + NewValue
 
                     Case PresetValue.PRESET_FAVORITE
 
-                        If Lines(i).Contains("Favorite=") Then Lines(i) = "Favorite=" + NewValue
+                        If Lines(i).Contains("PRESET_FAVORITE:") Then Lines(i) = "PRESET_FAVORITE:" + NewValue
 
                     Case PresetValue.PRESET_VIDEO_WIDTH
 
-                        If Lines(i).Contains("VideoWidth=") Then Lines(i) = "VideoWidth=" + NewValue
+                        If Lines(i).Contains("PRESET_VIDEO_WIDTH:") Then Lines(i) = "PRESET_VIDEO_WIDTH:" + NewValue
 
                     Case PresetValue.PRESET_VIDEO_HEIGHT
 
-                        If Lines(i).Contains("VideoHeight=") Then Lines(i) = "VideoHeight=" + NewValue
+                        If Lines(i).Contains("PRESET_VIDEO_HEIGHT:") Then Lines(i) = "PRESET_VIDEO_HEIGHT:" + NewValue
 
                     Case PresetValue.PRESET_VIDEO_FPS
 
-                        If Lines(i).Contains("VideoFPS=") Then Lines(i) = "VideoFPS=" + NewValue
+                        If Lines(i).Contains("PRESET_VIDEO_FPS:") Then Lines(i) = "PRESET_VIDEO_FPS:" + NewValue
 
                     Case PresetValue.PRESET_VIDEO_CODEC
 
-                        If Lines(i).Contains("VideoCodec=") Then Lines(i) = "VideoCodec=" + NewValue
+                        If Lines(i).Contains("PRESET_VIDEO_CODEC:") Then Lines(i) = "PRESET_VIDEO_CODEC:" + NewValue
 
                     Case PresetValue.PRESET_VIDEO_BITRATE
 
-                        If Lines(i).Contains("VideoBIT=") Then Lines(i) = "VideoBIT=" + NewValue
+                        If Lines(i).Contains("PRESET_VIDEO_BITRATE:") Then Lines(i) = "PRESET_VIDEO_BITRATE:" + NewValue
 
                     Case PresetValue.PRESET_VIDEO_ASPECT
 
-                        If Lines(i).Contains("VideoAspect=") Then Lines(i) = "VideoAspect=" + NewValue
+                        If Lines(i).Contains("PRESET_VIDEO_ASPECT:") Then Lines(i) = "PRESET_VIDEO_ASPECT:" + NewValue
 
                     Case PresetValue.PRESET_AUDIO_CODEC
 
-                        If Lines(i).Contains("AudioCodec=") Then Lines(i) = "AudioCodec=" + NewValue
+                        If Lines(i).Contains("PRESET_AUDIO_CODEC:") Then Lines(i) = "PRESET_AUDIO_CODEC:" + NewValue
 
                     Case PresetValue.PRESET_AUDIO_CHANNELS
 
-                        If Lines(i).Contains("AudioChannel=") Then Lines(i) = "AudioChannel=" + NewValue
+                        If Lines(i).Contains("PRESET_AUDIO_CHANNELS:") Then Lines(i) = "PRESET_AUDIO_CHANNELS:" + NewValue
 
                     Case PresetValue.PRESET_AUDIO_SAMPLE_RATE
 
-                        If Lines(i).Contains("AudioSampleRate=") Then Lines(i) = "AudioSampleRate=" + NewValue
+                        If Lines(i).Contains("PRESET_AUDIO_SAMPLE_RATE:") Then Lines(i) = "PRESET_AUDIO_SAMPLE_RATE:" + NewValue
 
                     Case PresetValue.PRESET_AUDIO_BITRATE
 
-                        If Lines(i).Contains("AudioBitrate=") Then Lines(i) = "AudioBitrate=" + NewValue
+                        If Lines(i).Contains("PRESET_AUDIO_BITRATE:") Then Lines(i) = "PRESET_AUDIO_BITRATE:" + NewValue
 
                     Case PresetValue.PRESET_AUDIO_BITSIZE
 
-                        If Lines(i).Contains("AudioBitsize=") Then Lines(i) = "AudioBitsize=" + NewValue
+                        If Lines(i).Contains("PRESET_AUDIO_BITSIZE:") Then Lines(i) = "PRESET_AUDIO_BITSIZE:" + NewValue
 
                     Case PresetValue.PRESET_DVD_TITLE
 
-                        If Lines(i).Contains("DVDTitle=") Then Lines(i) = "DVDTitle=" + NewValue
+                        If Lines(i).Contains("PRESET_DVD_TITLE:") Then Lines(i) = "PRESET_DVD_TITLE:" + NewValue
 
                     Case PresetValue.PRESET_DVD_OUTPUT_TYPE
 
-                        If Lines(i).Contains("DVDOutputType=") Then Lines(i) = "DVDOutputType=" + NewValue
+                        If Lines(i).Contains("PRESET_DVD_OUTPUT_TYPE:") Then Lines(i) = "PRESET_DVD_OUTPUT_TYPE:" + NewValue
 
                     Case PresetValue.PRESET_DVD_QUALITY
 
-                        If Lines(i).Contains("DVDQualityType=") Then Lines(i) = "DVDQualityType=" + NewValue
+                        If Lines(i).Contains("PRESET_DVD_QUALITY:") Then Lines(i) = "PRESET_DVD_QUALITY:" + NewValue
 
                     Case PresetValue.PRESET_DVD_DISC_SIZE
 
-                        If Lines(i).Contains("DVDDiscSize=") Then Lines(i) = "DVDDiscSize=" + NewValue
+                        If Lines(i).Contains("PRESET_DVD_DISC_SIZE:") Then Lines(i) = "PRESET_DVD_DISC_SIZE:" + NewValue
 
                     Case PresetValue.PRESET_DVD_DRIVE_NAME
 
-                        If Lines(i).Contains("DVDDriveName=") Then Lines(i) = "DVDDriveName=" + NewValue
+                        If Lines(i).Contains("PRESET_DVD_DRIVE_NAME:") Then Lines(i) = "PRESET_DVD_DRIVE_NAME:" + NewValue
 
                 End Select
             Next
 
-            PresetData = Join(Lines, ","c)
+            PresetData = Join(Lines, "≥")
 
             Return PresetData
 
@@ -139,6 +140,44 @@ Partial Module MediaTools
 
         End Try
 
+    End Function
+
+    ''' <summary>
+    ''' The GetPresetInfo key ("PRESET_X:") under which a column of the Preset or DeviceList table
+    ''' is passed on in a preset string, as FrmFormatSetting reads a new preset's columns back
+    ''' (Title = PRESET_TITLE, FormatImage = PRESET_FORMAT, ...). Other columns keep their own name.
+    ''' </summary>
+    Public Function PresetKey(ColumnName As String) As String
+        Select Case ColumnName
+            Case "ID", "DeviceID" : Return "PRESET_ID:"
+            Case "Title", "Name" : Return "PRESET_TITLE:"
+            Case "FormatImage" : Return "PRESET_FORMAT:"
+            Case "Maker" : Return "PRESET_MAKER:"
+            Case "DeviceType" : Return "PRESET_DEVICE_TYPE:"
+            Case "FileExtension" : Return "PRESET_FORMAT_TYPE:"
+            Case "Codec" : Return "PRESET_AUDIO_CODEC:"
+            Case "Channel" : Return "PRESET_AUDIO_CHANNELS:"
+            Case "SampleRate" : Return "PRESET_AUDIO_SAMPLE_RATE:"
+            Case "BitRateAmplifier" : Return "PRESET_AUDIO_BITRATE:"
+            Case "BitSize" : Return "PRESET_AUDIO_BITSIZE:"
+            Case "Image", "DeviceIcon" : Return "PRESET_IMAGE:"
+            Case "Width" : Return "PRESET_VIDEO_WIDTH:"
+            Case "Height" : Return "PRESET_VIDEO_HEIGHT:"
+            Case "fps" : Return "PRESET_VIDEO_FPS:"
+            Case "Vidcodec" : Return "PRESET_VIDEO_CODEC:"
+            Case "BitRate" : Return "PRESET_VIDEO_BITRATE:"
+            Case Else : Return ColumnName & ":"
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' A format button's stored preset or, while it holds none that GetPresetInfo can read (the
+    ''' first values are hidden strings), the button's own maker and device type, so that
+    ''' FrmFormatSetting opens at that maker with its first preset chosen.
+    ''' </summary>
+    Public Function ReadablePreset(PresetData As String, Maker As String, Optional DeviceType As String = "Normal") As String
+        If GetPresetInfo(PresetData, PresetValue.PRESET_MAKER) <> "NULL" Then Return PresetData
+        Return "PRESET_DEVICE_TYPE:" & DeviceType & "≥PRESET_MAKER:" & Maker & "≥PRESET_TITLE:Default"
     End Function
 
     Public Enum ImageSizeStyle

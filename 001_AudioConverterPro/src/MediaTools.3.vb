@@ -22,7 +22,8 @@ Partial Module MediaTools
             End If
             Path = GetMediaInfo(DataInfo, MediaInfoType.SOURCE_MEDIA_PATH, "")
             If Not (My.Computer.FileSystem.DirectoryExists(Path)) Then
-                GetMediaType = m_MediaType.MediaType_Unkown
+                ' A file is converted as AddFile listed it: video unless the input-format table names it.
+                GetMediaType = If(My.Computer.FileSystem.FileExists(Path), m_MediaType.MediaType_VIDEO, m_MediaType.MediaType_Unkown)
                 Exit Function
             End If
             Ext = ""

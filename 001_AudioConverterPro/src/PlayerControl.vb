@@ -315,8 +315,8 @@ Public Class PlayerControl
 #Region "Play Methods"
 
     Public Sub New(ByVal PlayCanvasControl As PictureBox)
-        MPlayer = My.Application.Info.DirectoryPath & "\Tools\mplayer.exe"
-        MPlayerBD = My.Application.Info.DirectoryPath & "\Tools\mplayer.exe"
+        MPlayer = Path.Combine(My.Application.Info.DirectoryPath, "Tools", "mplayer.exe")
+        MPlayerBD = Path.Combine(My.Application.Info.DirectoryPath, "Tools", "mplayer.exe")
         ps = Nothing
 
         ' These are defaults only. Load overwrites the drivers each time a source is loaded.
@@ -661,13 +661,14 @@ Public Class PlayerControl
             End Select
             If OutputSound <> "" Then : OutputSound = " -ao " & OutputSound : End If
 
-            Dim p As String = ""
+            ' SendCommand and GetCurrentPos talk to the player in slave mode.
+            Dim p As String = " -slave"
             Dim para_options As String = ""
 
             ' Mute reaches a freshly started player only through this start option. The Mute
             ' setter sends a command only while a process is running.
             If Mute Then : para_options = para_options & " -mute 1" : End If
-            If Not Mute Then : para_options = para_options & "" & Volume.ToString & "" : End If
+            If Not Mute Then : para_options = para_options & " -volume " & Volume.ToString & "" : End If
 
             If StartTime <> "" Then
                 If Val(StartTime) > Val(DurationTime) Then : StartTime = "" : End If
@@ -691,7 +692,7 @@ Public Class PlayerControl
             Select Case MediaType
                 '--- Video and Audio ---
                 Case MediaTools.m_MediaType.MediaType_VIDEO, MediaTools.m_MediaType.MediaType_AUDIO
-                    Parameters = "" & OutputDriver & OutputSound & p & CanvasWnd & para_options & AudioFilters & "" & MediaFile & ""
+                    Parameters = "" & OutputDriver & OutputSound & p & CanvasWnd & para_options & AudioFilters & " """ & MediaFile & """"
 
                 '--- DVD ---
                 Case MediaTools.m_MediaType.MediaType_DVD

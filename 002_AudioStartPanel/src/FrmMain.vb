@@ -127,17 +127,17 @@ Public Class FrmMain
                 Case Button_FaceBook.Name
                     Process.Start(My.Settings.URL_Facebook)
                 Case Button_App6.Name
-                    Call RunApp("")
+                    Call RunApp("-audiodownloader")
                 Case Button_App5.Name
-                    Call RunApp("")
+                    Call RunApp("-audioburner")
                 Case Button_App4.Name
-                    Call RunApp("")
+                    Call RunApp("-audioextractor")
                 Case Button_App3.Name
-                    Call RunApp("")
+                    Call RunApp("-audioripper")
                 Case Button_App2.Name
-                    Call RunApp("")
+                    Call RunApp("-audiorecorder")
                 Case Button_App1.Name
-                    Call RunApp("")
+                    Call RunApp("-audioconverter")
                 Case Button_Activate.Name
                     FrmActivate.ShowDialog(Me)
                 Case Button_Setting.Name
@@ -165,10 +165,12 @@ Public Class FrmMain
             ' WaitForExit blocks the UI thread until the tool exits, so the panel stays hidden for
             ' that whole time. It is shown again on both the normal path and the error path.
             Me.Hide()
+            ' WaitForExit blocks the message loop, so the hide is handed to the window system first.
+            My.Application.DoEvents()
             Using ps As New Process
                 With ps.StartInfo
                     'Set program directory/name
-                    .FileName = Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location.ToString), "")
+                    .FileName = Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location.ToString), "AudioConverterPro.exe")
                     'Set command parameters
                     .Arguments = arg
                     .CreateNoWindow = True
@@ -257,34 +259,34 @@ Public Class FrmMain
             Dim CultureName As String = ""
             ' A missing registry key gives Nothing and a missing value gives the default. Trim
             ' turns both into a string.
-            Dim RegName As String = Trim(My.Computer.Registry.GetValue(My.Settings.RegistryPath, "RegName", ""))
+            Dim RegName As String = Trim(My.Computer.Registry.GetValue(My.Settings.RegistryPath, "LANGUAGE", ""))
             Select Case RegName
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
-                Case ""
-                    CultureName = ""
+                Case "ro-RO"
+                    CultureName = "ro-RO"
+                Case "it-IT"
+                    CultureName = "it-IT"
+                Case "fr-FR"
+                    CultureName = "fr-FR"
+                Case "pt-BR"
+                    CultureName = "pt-BR"
+                Case "de-DE"
+                    CultureName = "de-DE"
+                Case "uk-UA"
+                    CultureName = "uk-UA"
+                Case "ar-DZ"
+                    CultureName = "ar-DZ"
+                Case "en-CA"
+                    CultureName = "en-CA"
+                Case "es-AR"
+                    CultureName = "es-AR"
+                Case "zh-CN"
+                    CultureName = "zh-CN"
+                Case "pt-PT"
+                    CultureName = "pt-PT"
+                Case "en-ZA"
+                    CultureName = "en-ZA"
+                Case "ru-RU"
+                    CultureName = "ru-RU"
             End Select
             ' CurrentUICulture chooses the resource language, and CurrentCulture affects number
             ' and date formatting. Both apply to the UI thread only. An unknown culture name

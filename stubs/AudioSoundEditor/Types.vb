@@ -4,6 +4,10 @@ Namespace AudioSoundEditor
     Public Enum enumErrorCodes
         ERR_NOERROR = 0
         NONE = 0
+        ERR_LOAD = 1
+        ERR_NOSOUND = 2
+        ERR_NOCLIPBOARD = 3
+        ERR_EXPORT = 4
     End Enum
 
     Public Enum enumLoadingModes
@@ -316,8 +320,15 @@ Namespace AudioSoundEditor
 
     ''' <summary>Sound effects (AudioSoundEditor.Effects); the callers hand the object to their own helpers.</summary>
     Public Class EffectsManager
-        ''' <summary>Amplifies nStartMs..nEndMs (-1: to the end) by fGainDb; not done by this stand-in yet.</summary>
+        Private ReadOnly m_Owner As AudioSoundEditor
+
+        Friend Sub New(owner As AudioSoundEditor)
+            m_Owner = owner
+        End Sub
+
+        ''' <summary>Amplifies nStartMs..nEndMs (-1: to the end) by fGainDb decibels (an edit that can be undone).</summary>
         Public Sub Amplify(nStartMs As Integer, nEndMs As Integer, fGainDb As Single)
+            m_Owner.Amplify(nStartMs, nEndMs, fGainDb)
         End Sub
     End Class
 

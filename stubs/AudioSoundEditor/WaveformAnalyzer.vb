@@ -2,8 +2,8 @@
 Namespace AudioSoundEditor
 
     ''' <summary>
-    ''' Waveform display of one editor. The stand-in keeps its settings, the selection and the visible
-    ''' range (all in ms) and places the editor control; it draws nothing yet.
+    ''' Waveform display of one editor: keeps its settings and the selection (in ms) and places the
+    ''' editor control, which draws the whole sound with these settings.
     ''' </summary>
     Public Class WaveformAnalyzer
         Private ReadOnly m_Owner As AudioSoundEditor
@@ -15,8 +15,36 @@ Namespace AudioSoundEditor
         Private m_SelAvailable As Boolean
         Private m_SelBegin As Integer
         Private m_SelEnd As Integer
-        Private m_ViewBegin As Integer
-        Private m_ViewEnd As Integer
+
+        Friend ReadOnly Property General As WANALYZER_GENERAL_SETTINGS
+            Get
+                Return m_General
+            End Get
+        End Property
+
+        Friend ReadOnly Property Wave As WANALYZER_WAVEFORM_SETTINGS
+            Get
+                Return m_Wave
+            End Get
+        End Property
+
+        Friend ReadOnly Property Rulers As WANALYZER_RULERS_SETTINGS
+            Get
+                Return m_Rulers
+            End Get
+        End Property
+
+        Friend ReadOnly Property RightRuler As Integer
+            Get
+                Return If(m_Rulers.bVisibleRight, m_Rulers.nVertRulerWidthInPix, 0)
+            End Get
+        End Property
+
+        Friend ReadOnly Property BottomRuler As Integer
+            Get
+                Return If(m_Rulers.bVisibleBottom, m_Rulers.nBottomRulerHeightInPix, 0)
+            End Get
+        End Property
 
         Friend Sub New(owner As AudioSoundEditor)
             m_Owner = owner
@@ -87,27 +115,24 @@ Namespace AudioSoundEditor
             m_SelAvailable = bAvailable
             m_SelBegin = nBeginMs
             m_SelEnd = If(nEndMs < 0, m_Owner.Wave_Length, nEndMs)
+            m_Owner.Invalidate()
+            m_Owner.RaiseSelectionChange(m_SelAvailable, m_SelBegin, m_SelEnd)
         End Sub
 
+        ''' <summary>The whole sound is always in view.</summary>
         Public Sub GetViewRange(ByRef nBeginMs As Integer, ByRef nEndMs As Integer)
-            nBeginMs = m_ViewBegin
-            nEndMs = m_ViewEnd
+            nBeginMs = 0
+            nEndMs = m_Owner.Wave_Length
         End Sub
 
         Public Sub GetViewTime(ByRef nBeginMs As Integer, ByRef nEndMs As Integer)
             GetViewRange(nBeginMs, nEndMs)
         End Sub
 
-        ''' <summary>Shows the first nDurationMs of the sound.</summary>
         Public Sub SetViewTime(nDurationMs As Integer, nChannels As Integer)
-            m_ViewBegin = 0
-            m_ViewEnd = nDurationMs
         End Sub
 
-        ''' <summary>Shows the whole sound.</summary>
         Public Sub ViewFit(bRefresh As Boolean, nValue1 As Integer, nValue2 As Integer)
-            m_ViewBegin = 0
-            m_ViewEnd = m_Owner.Wave_Length
             If bRefresh Then Refresh()
         End Sub
     End Class

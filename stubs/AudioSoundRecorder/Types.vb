@@ -195,35 +195,82 @@ Namespace AudioSoundRecorder
         End Function
     End Class
 
-    ''' <summary>Level bars (VU meter and spectrum bands). The stand-in draws no bars yet and hands out IntPtr.Zero.</summary>
+    ''' <summary>
+    ''' Level bars (VU meter and spectrum bands): small owner-drawn controls placed on the window
+    ''' given, in front of its other controls. A handle is the bar control's window handle; a bar at
+    ''' level 0 is hidden.
+    ''' </summary>
     Public Class GraphicBars
+        Private ReadOnly m_Bars As New Dictionary(Of IntPtr, LevelBar)
+
         Public Function Create(hWndParent As IntPtr, nLeft As Integer, nTop As Integer, nWidth As Integer, nHeight As Integer) As IntPtr
-            Return IntPtr.Zero
+            Return Add(Control.FromHandle(hWndParent), nLeft, nTop, nWidth, nHeight)
         End Function
 
-        Public Function Add(frmParent As Form, nLeft As Integer, nTop As Integer, nWidth As Integer, nHeight As Integer) As IntPtr
-            Return IntPtr.Zero
+        Public Function Add(frmParent As Control, nLeft As Integer, nTop As Integer, nWidth As Integer, nHeight As Integer) As IntPtr
+            If frmParent Is Nothing Then Return IntPtr.Zero
+            Dim bar As New LevelBar With {.Bounds = New Rectangle(nLeft, nTop, nWidth, nHeight), .Visible = False}
+            frmParent.Controls.Add(bar)
+            bar.BringToFront()
+            m_Bars(bar.Handle) = bar
+            Return bar.Handle
         End Function
 
         Public Sub SetRange(hBar As IntPtr, nMin As Integer, nMax As Integer)
+            If m_Bars.ContainsKey(hBar) Then m_Bars(hBar).Maximum = nMax
         End Sub
 
         Public Sub SetLevelRange(hBar As IntPtr, nMin As Integer, nMax As Integer)
+            SetRange(hBar, nMin, nMax)
         End Sub
 
         Public Sub GetGraphicalSettings(hBar As IntPtr, ByRef settings As GRAPHIC_BAR_SETTINGS)
+            If m_Bars.ContainsKey(hBar) Then settings = m_Bars(hBar).Settings
         End Sub
 
         Public Sub SetGraphicalSettings(hBar As IntPtr, settings As GRAPHIC_BAR_SETTINGS)
+            If m_Bars.ContainsKey(hBar) Then m_Bars(hBar).Settings = settings
         End Sub
 
         Public Sub GetSettings(hBar As IntPtr, ByRef settings As GRAPHIC_BAR_SETTINGS)
+            GetGraphicalSettings(hBar, settings)
         End Sub
 
         Public Sub SetSettings(hBar As IntPtr, settings As GRAPHIC_BAR_SETTINGS)
+            SetGraphicalSettings(hBar, settings)
         End Sub
 
         Public Sub SetBar(hBar As IntPtr, nValue As Integer)
+            If Not m_Bars.ContainsKey(hBar) Then Return
+            Dim bar As LevelBar = m_Bars(hBar)
+            bar.Value = nValue
+            bar.Visible = nValue > 0
+            bar.Invalidate()
+        End Sub
+    End Class
+
+    ''' <summary>One level bar: fills from the left (wide bars) or from the bottom (tall bars).</summary>
+    Public Class LevelBar
+        Inherits Control
+        Public Maximum As Integer = 100
+        Public Value As Integer
+        Public Settings As GRAPHIC_BAR_SETTINGS
+
+        Public Sub New()
+            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint, True)
+            BackColor = Color.Black
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            Dim f As Single = Math.Max(0, Math.Min(1.0F, CSng(Value / Math.Max(1, Maximum))))
+            Dim level As Color = If(f > 0.9F, Color.Red, If(f > 0.7F, Color.Yellow, Color.LimeGreen))
+            Using b As New SolidBrush(level)
+                If Width >= Height Then
+                    e.Graphics.FillRectangle(b, 0, 0, f * Width, Height)
+                Else
+                    e.Graphics.FillRectangle(b, 1, Height - f * Height, Width - 2, f * Height)
+                End If
+            End Using
         End Sub
     End Class
 
@@ -232,12 +279,31 @@ Namespace AudioSoundRecorder
         End Sub
     End Class
 
+    ''' <summary>Spectrum of the last recorded chunk: band levels 0..100 (-60..0 dB), log-spaced from 50 Hz.</summary>
     Public Class SpectrumDisplay
+        Private ReadOnly m_Owner As AudioSoundRecorder
+
+        Friend Sub New(owner As AudioSoundRecorder)
+            m_Owner = owner
+        End Sub
+
         Public Sub Create(hWnd As IntPtr)
         End Sub
 
-        ''' <summary>Fills bands 0..nBands of the buffer with levels; the stand-in leaves them as they are.</summary>
+        ''' <summary>Fills bands 0..nBands of the buffer with levels (Goertzel filter per band).</summary>
         Public Sub GetTable(buffer As Short(), nBands As Integer)
+            Dim x() As Single = m_Owner.LastSamples
+            Dim rate As Integer = Math.Max(8000, m_Owner.EncodeFormats.ResampleFrequency)
+            For b As Integer = 0 To Math.Min(nBands, buffer.Length - 1)
+                Dim freq As Double = 50 * Math.Pow(Math.Min(16000, rate / 2) / 50, b / Math.Max(1, nBands))
+                Dim k As Double = 2 * Math.Cos(2 * Math.PI * freq / rate), s1 As Double = 0, s2 As Double = 0
+                For Each v As Single In x
+                    Dim s0 As Double = v + k * s1 - s2
+                    s2 = s1 : s1 = s0
+                Next
+                Dim mag As Double = Math.Sqrt(Math.Max(0, s1 * s1 + s2 * s2 - k * s1 * s2)) / Math.Max(1, x.Length / 2)
+                buffer(b) = CShort(Math.Max(0, Math.Min(100, (20 * Math.Log10(mag + 0.000001) + 60) * 100 / 60)))
+            Next
         End Sub
     End Class
 

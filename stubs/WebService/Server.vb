@@ -1,7 +1,8 @@
 ' Stand-in for the vendor's web service. It answers the addresses that the programs' settings name:
 ' the home page, the licence server (it refuses every key), the update check, the encoded settings file,
-' the feedback and error-report receivers and the new-offer data. What it receives is kept in Received
-' and appended to received.txt in the working folder, so a run can show that it arrived.
+' the feedback and error-report receivers and the new-offer data, and media files for the downloader
+' (/media/<name> from MediaFolder). What it receives is kept in Received and appended to received.txt
+' in the working folder, so a run can show that it arrived.
 Imports System.Drawing
 Imports System.Threading
 
@@ -16,6 +17,8 @@ Public Class Server
     Public ReadOnly Requests As New List(Of String)
     ''' <summary>Newest version and download link per product, read from data\updates.txt.</summary>
     Public ReadOnly Updates As New Dictionary(Of String, String)
+    ''' <summary>Folder whose files /media/&lt;name&gt; serves (data\media by default).</summary>
+    Public MediaFolder As String = Path.Combine(DataFolder, "media")
 
     Public Sub New(prefix As String)
         Listener.Prefixes.Add(prefix)
@@ -43,14 +46,27 @@ Public Class Server
             Catch
                 Exit Do
             End Try
-            Try
-                Dim body() As Byte = Answer(context.Request, context.Response)
-                context.Response.OutputStream.Write(body, 0, body.Length)
-            Catch ex As Exception
-                context.Response.StatusCode = 500
-            End Try
-            context.Response.Close()
+            ' Each request on its own thread, so a slow media download does not hold up the others.
+            ThreadPool.QueueUserWorkItem(AddressOf Respond, context)
         Loop
+    End Sub
+
+    Private Sub Respond(state As Object)
+        Dim context As HttpListenerContext = state
+        Try
+            Dim body() As Byte = Answer(context.Request, context.Response)
+            context.Response.OutputStream.Write(body, 0, body.Length)
+            context.Response.Close()
+        Catch ex As Exception
+            ' 500, or only the connection closed when the answer was already under way (a client that
+            ' stopped a media download, or read only its start).
+            Try
+                context.Response.StatusCode = 500
+                context.Response.Close()
+            Catch
+                context.Response.Abort()
+            End Try
+        End Try
     End Sub
 
     Private Function Answer(request As HttpListenerRequest, response As HttpListenerResponse) As Byte()
@@ -77,8 +93,27 @@ Public Class Server
                 response.ContentType = "image/png"
                 Return OfferImage()
             Case Else
+                If address.StartsWith("/media/") Then Return Media(Uri.UnescapeDataString(request.Url.AbsolutePath.Substring(7)), response)
                 Return Text("OK")
         End Select
+    End Function
+
+    ' A file of MediaFolder, sent in 64 KB pieces at about 2 MB/s so that a download shows its progress
+    ' and can be cancelled; 404 when there is no such file.
+    Private Function Media(name As String, response As HttpListenerResponse) As Byte()
+        Dim file As String = Path.Combine(MediaFolder, Path.GetFileName(name))
+        If Not IO.File.Exists(file) Then
+            response.StatusCode = 404
+            Return Text("Not found")
+        End If
+        Dim data() As Byte = IO.File.ReadAllBytes(file)
+        response.ContentType = Web.MimeMapping.GetMimeMapping(file)
+        response.ContentLength64 = data.Length
+        For offset As Integer = 0 To data.Length - 1 Step 65536
+            response.OutputStream.Write(data, offset, Math.Min(65536, data.Length - offset))
+            Thread.Sleep(30)
+        Next
+        Return New Byte() {}
     End Function
 
     Private Sub Keep(item As String)

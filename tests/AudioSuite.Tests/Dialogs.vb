@@ -51,4 +51,15 @@ Friend Module Dialogs
         Return condition()
     End Function
 
+    ' Mono's dialogs are forms: type the names and press the accept button. Message boxes: OK.
+    Sub Accept(f As Form, Optional fileNames As String = "")
+        If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK : Return
+        If fileNames <> "" Then AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileNames
+        AllControls(f).OfType(Of Button)().First(Function(b) b.Visible AndAlso {"Open", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+    End Sub
+
+    Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
 End Module

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Collections.ObjectModel
 Imports System.Reflection
 Imports Microsoft.VisualBasic.ApplicationServices
@@ -22,5 +23,21 @@ Friend Module ProgramStart
         Application.DoEvents()
         GetType(Form).GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(window, {EventArgs.Empty})
     End Sub
+
+    ' The program runs from its own folder, where the 001 build links the tools; a test output folder
+    ' of its own gets the same links here. The test host's entry assembly is another, so
+    ' My.Application.Info and the command line are set as the program's own start has them.
+    Function StartConverter(ParamArray args() As String) As AudioConverterPro.FrmMain
+        If args.Length = 0 Then args = {"-audioconverter"} ' a mode left by an earlier test is not kept
+        Dim programFolder As String = Path.GetDirectoryName(GetType(AudioConverterPro.FrmMain).Assembly.Location)
+        For Each tool In {"ffmpeg.exe=ffmpeg", "FFProbe.exe=ffprobe", "MPlayer.exe=mplayer", "MPlayerBD.exe=mplayer", "MEncoder.exe=mencoder", "MEncoderBD.exe=mencoder"}
+            Dim link As String = Path.Combine(programFolder, tool.Split("="c)(0))
+            If Not File.Exists(link) Then Process.Start("ln", "-sf /usr/bin/" & tool.Split("="c)(1) & " """ & link & """").WaitForExit()
+        Next
+        Dim app As ApplicationBase = AudioConverterPro.My.MyProject.Application
+        GetType(ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(app, New AssemblyInfo(GetType(AudioConverterPro.FrmMain).Assembly))
+        GetType(ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(app, New ReadOnlyCollection(Of String)(args))
+        Return ProgramStart.StartMainForm(New AudioConverterPro.My.MyApplication(), args)
+    End Function
 
 End Module
