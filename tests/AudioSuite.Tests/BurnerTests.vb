@@ -42,17 +42,11 @@ Public Class BurnerTests
         Return burner
     End Function
 
-    ' Mono's file dialog: type the names and press Open. Trial reminder: Continue. Message boxes: OK.
+    ' Mono's file dialog and message boxes as Dialogs.Accept answers them; trial reminder: Continue.
     Private Shared Sub Accept(f As Form, Optional fileNames As String = "")
         If TypeOf f Is FrmTrialReminder Then CType(f, FrmTrialReminder).Button_Continue.PerformClick() : Return
-        If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK : Return
-        AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileNames
-        AllControls(f).OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = "Open").PerformClick()
+        Dialogs.Accept(f, fileNames)
     End Sub
-
-    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
 
     ' Burn, answer the reminder and the end message, wait until the burn is over; gives the message texts.
     Private Shared Function Burn(burner As FrmBurnAudioCD, Optional cancel As Boolean = False) As List(Of String)

@@ -29,11 +29,9 @@ Public Class FileListTests
         End Get
     End Property
 
-    ' The program's folder is its working folder (explorer.exe stand-in) and holds Tools/mplayer.exe.
+    ' The program's folder is its working folder (explorer.exe stand-in); StartConverter links Tools/mplayer.exe there.
     Private Shared Function StartWithTwoFiles() As FrmMain
         Dim programFolder As String = Path.GetDirectoryName(GetType(FrmMain).Assembly.Location)
-        Directory.CreateDirectory(Path.Combine(programFolder, "Tools"))
-        If Not File.Exists(Path.Combine(programFolder, "Tools", "mplayer.exe")) Then Process.Start("ln", "-sf /usr/bin/mplayer """ & Path.Combine(programFolder, "Tools", "mplayer.exe") & """").WaitForExit()
         Environment.CurrentDirectory = programFolder
         AudioConverterPro.My.MySettings.Default.History_OpenAudioFolder = Media
         Dim main As FrmMain = ProgramStart.StartConverter()

@@ -30,8 +30,10 @@ Friend Module ProgramStart
     Function StartConverter(ParamArray args() As String) As AudioConverterPro.FrmMain
         If args.Length = 0 Then args = {"-audioconverter"} ' a mode left by an earlier test is not kept
         Dim programFolder As String = Path.GetDirectoryName(GetType(AudioConverterPro.FrmMain).Assembly.Location)
-        For Each tool In {"ffmpeg.exe=ffmpeg", "FFProbe.exe=ffprobe", "MPlayer.exe=mplayer", "MPlayerBD.exe=mplayer", "MEncoder.exe=mencoder", "MEncoderBD.exe=mencoder"}
+        For Each tool In {"ffmpeg.exe=ffmpeg", "FFProbe.exe=ffprobe", "MPlayer.exe=mplayer", "MPlayerBD.exe=mplayer", "MEncoder.exe=mencoder", "MEncoderBD.exe=mencoder",
+                          "Tools/mplayer.exe=mplayer", "ffmpeg/youtube-dl/youtube-dl.exe=yt-dlp"}
             Dim link As String = Path.Combine(programFolder, tool.Split("="c)(0))
+            Directory.CreateDirectory(Path.GetDirectoryName(link))
             If Not File.Exists(link) Then Process.Start("ln", "-sf /usr/bin/" & tool.Split("="c)(1) & " """ & link & """").WaitForExit()
         Next
         Dim app As ApplicationBase = AudioConverterPro.My.MyProject.Application
