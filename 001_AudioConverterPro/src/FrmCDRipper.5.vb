@@ -42,7 +42,7 @@ Partial Public Class FrmCDRipper
                         LogsForm_Add(ex.Message & " (Button_Setting_Click_SaveTo)" & vbNewLine & sender.Tag, LogsSection.ErrorMsg)
                     End Try
                 Case "open"
-                    Process.Start("", TextBox_OutputPath.Text)
+                    Process.Start("explorer.exe", TextBox_OutputPath.Text)
                 Case "stop"
                     ' The flag is raised before the stop call. Start clears it again.
                     CD_RippingStopped = True

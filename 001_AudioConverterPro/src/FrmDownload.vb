@@ -261,11 +261,11 @@ Public Class FrmDownload
             If DoNotCloseForm = True Then
                 e.Cancel = True
             Else
-                ' Suppresses UI updates and message boxes in handlers that run after this point.
-                DownloadIsCancelled = True
-
                 ' An idle form closes normally; a busy one is cancelled and disposed here.
                 If Download.IsBusy = True Then
+                    ' Suppresses UI updates and message boxes in handlers that run after this point.
+                    ' (An idle dialog is only hidden and shown again by the next Add URL.)
+                    DownloadIsCancelled = True
                     Download.Cancel(False)
                     Timer_CheckLink.Enabled = False
                     Me.Dispose()

@@ -214,6 +214,31 @@ Public Class RipperTests
         End Try
     End Sub
 
+    ' Open Output hands the output folder to explorer.exe (the stand-in next to the exe, the working folder);
+    ' the settings button opens the preferences.
+    <Fact>
+    Public Sub OpenOutputFolderAndPreferences()
+        Environment.CurrentDirectory = Path.GetDirectoryName(GetType(FrmCDRipper).Assembly.Location)
+        Dim requests As String = Path.Combine(Environment.CurrentDirectory, "explorer-requests.txt")
+        File.Delete(requests)
+        Dim ripper As FrmCDRipper = StartRipper(KnownDisc)
+        Try
+            ripper.TextBox_OutputPath.Text = Root
+            ripper.Button_OpenOutput.PerformClick()
+            Assert.True(Dialogs.WaitFor(Function() File.Exists(requests), 10000))
+            Assert.Equal(Root, File.ReadAllLines(requests).Single())
+
+            Dim opened As New List(Of String)
+            Dialogs.Answering(Sub() ripper.Button_Setting.PerformClick(), Sub(f)
+                                                                           opened.Add(f.GetType().Name)
+                                                                           f.Close()
+                                                                       End Sub)
+            Assert.Equal({"FrmPreferences"}, opened)
+        Finally
+            ripper.Close()
+        End Try
+    End Sub
+
     ' Not activated: closing the trial reminder (Cancel) rips nothing.
     <Fact>
     Public Sub ClosingTheTrialReminderRipsNothing()
