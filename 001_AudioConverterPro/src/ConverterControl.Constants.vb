@@ -34,7 +34,10 @@ Friend NotInheritable Class InputHeader
     Public Const Report_Header As String = "OriginalMediaPath="
     Public Const Report_Path As String = vbCrLf & "MediaPath="
     Public Const Report_Header_End As String = ""
-    Public Const Report_Body_End As String = vbCrLf
+    ' The report ends with the edit keys, empty (no edit), which FrmEdit's SetMediaInfo fills, after
+    ' Seek=True: MPlayer and FFMpeg seek in every source they could read, so it can be trimmed.
+    Public Const Report_Body_End As String = vbCrLf & "Seek=True" & vbCrLf & "Trim=" & vbCrLf & "Duration=" & vbCrLf & "EQ=" & vbCrLf & "Eq''=" & vbCrLf &
+        "MapChannel=" & vbCrLf & "Volume=" & vbCrLf & "AddAudio=" & vbCrLf
     ' Added when the first audio track has no known language: names it "und" (undetermined).
     Public Const Report_NoAudioLanguage As String = "ID_AID_0_LANG=und" & vbCrLf
 

@@ -44,6 +44,8 @@ Public Class DataSet
             TableName = "AudioEQ"
             NewTable(Me, "Preset_Name", "Type", "Used By User")
             NewTable(Me, BandColumns)
+            ' Keyed by name, so the user's file (the whole table) merges over the shipped presets.
+            PrimaryKey = {Columns("Preset_Name")}
         End Sub
 
         Default Public ReadOnly Property Item(index As Integer) As AudioEQRow

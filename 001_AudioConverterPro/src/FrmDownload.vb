@@ -361,6 +361,7 @@ Public Class FrmDownload
             '----- COMPLETED -----
             FormElementsStatus(FormStatus.Idle)
 
+            Me.Close() ' (as on Cancel: Mono frees the windows below the modal dialog only on close)
             Me.Dispose()
             '------------------------------------------------------------------
         Catch ex As Exception

@@ -1,7 +1,7 @@
 Partial Public Class FrmEdit
     Inherits System.Windows.Forms.Form
 
-    Private Sub TimerGetPos_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerGetPos_Tick(sender As Object, e As EventArgs) Handles TimerGetPos.Tick
         Try
             Dim Tmp_Pos As Double = Player.GetCurrentPos
 
@@ -24,7 +24,7 @@ Partial Public Class FrmEdit
             TrackBar_Play.Value = 0
         End Try
     End Sub
-    Private Sub Timer_CmdReadLine_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_CmdReadLine_Tick(sender As Object, e As EventArgs) Handles Timer_CmdReadLine.Tick
         Try
             ' One output line is read per tick. Exceptions are swallowed so the timer keeps
             ' firing.
@@ -54,12 +54,12 @@ Partial Public Class FrmEdit
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub Timer_SetPos_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_SetPos_Tick(sender As Object, e As EventArgs) Handles Timer_SetPos.Tick
         ' Seeks to the same stored position on every tick until the timer is stopped.
         Player.Seek(Play_TempPos)
     End Sub
 
-    Private Sub Button_PlayPause_Click(sender As Object, e As EventArgs)
+    Private Sub Button_PlayPause_Click(sender As Object, e As EventArgs) Handles Button_PlayPause.Click, Button_Backward.Click, Button_Forward.Click
         Try
             ' A closed player is first reopened through PlayTrimmed, and its three timers are then
             ' turned off.
@@ -70,9 +70,9 @@ Partial Public Class FrmEdit
                 Timer_TrimPlay.Enabled = False
             End If
             Select Case sender.Name
-                Case ""
+                Case Button_PlayPause.Name
                     PlayButtonAction()
-                Case ""
+                Case Button_Backward.Name
                     Button_Backward.Enabled = False
                     Player.StopPlayer()
                     ' Settings are saved under the old index before it changes, so they belong to
@@ -82,7 +82,7 @@ Partial Public Class FrmEdit
                     MediaFileIndex = MediaFileIndex - 1
                     ReadFileInfo(MediaFileIndex)
                     SomethingIsChanges = False
-                Case ""
+                Case Button_Forward.Name
                     Button_Forward.Enabled = False
                     Player.StopPlayer()
                     SaveFileInfo(MediaFileIndex)

@@ -16,7 +16,7 @@ Partial Public Class FrmEdit
 #Region " Preview Player: Position "
 
 #Region " Preview Player: Position: Events "
-    Private Sub TrackBar_Play_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub TrackBar_Play_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar_Play.MouseDown
         Try
             ' A stopped player has nothing to seek, so the click is ignored.
             If Player.Status = PlayerControl.PlayStatus.Stopped Then Exit Sub
@@ -39,7 +39,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub TrackBar_Play_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub TrackBar_Play_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar_Play.MouseUp
         Try
             If Button_Mute.Tag = "H" Then Player.Mute = False
 
@@ -82,7 +82,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub Button_Mute_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_Mute_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Mute.Click
         If Player.Status = PlayerControl.PlayStatus.Stopped Then Exit Sub
         If Player.Status = PlayerControl.PlayStatus.Paused Then
             PlayButtonAction()
@@ -110,14 +110,14 @@ Partial Public Class FrmEdit
 #End Region
 
 #Region " Adjust Tabs "
-    Private Sub Button_TabAdjust_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button_TabAdjust_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_TabTrim.Click, Button_TabAudio.Click
         Try
             ' Tabs are chosen by the sender's Text: "I" opens Audio, "H" opens Trim, and any other
             ' text does nothing.
             Select Case sender.Text
-                Case "I"
+                Case Button_TabAudio.Text
                     Tab_Select("Audio")
-                Case "H"
+                Case Button_TabTrim.Text
                     Tab_Select("Trim")
             End Select
         Catch ex As Exception
@@ -173,7 +173,7 @@ Partial Public Class FrmEdit
     ''' DoEvents below from re-entering it. If loading throws, FormIsLoading stays True and later
     ''' activations skip loading.
     ''' </summary>
-    Private Sub FrmEditVideo_Activated(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FrmEditVideo_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         If FormIsLoaded = True Then Exit Sub
         If FormIsLoading = True Then Exit Sub
         FormIsLoading = True
@@ -197,10 +197,10 @@ Partial Public Class FrmEdit
 
             ' The combo box is bound only when OpenPreset reports success; otherwise it keeps
             ' whatever list it had.
-            If DataMod.OpenPreset(DataSet, "", PresetDefaultFile, PresetUserFile) = True Then
-                ComboBox_EQ_Preset.DataSource = DataSet.Tables("Equalizer")
+            If DataMod.OpenPreset(DataSet, "AudioEQ", PresetDefaultFile, PresetUserFile) = True Then
+                ComboBox_EQ_Preset.DataSource = DataSet.Tables("AudioEQ")
 
-                ComboBox_EQ_Preset.DisplayMember = "Name"
+                ComboBox_EQ_Preset.DisplayMember = "Preset_Name"
             End If
 
             ReadFileInfo(MediaFileIndex)
@@ -217,11 +217,13 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub FrmEditVideo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub FrmEditVideo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Disposed, so the next edit gets a new form for the row then selected (as FrmNewPreset).
+        Me.Dispose()
         GC.Collect()
     End Sub
 
-    Private Sub FrmEditVideo_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmEditVideo_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Only a user-initiated close prompts to save and stops playback and timers; other
             ' close reasons skip all of it.

@@ -10,7 +10,7 @@ Partial Public Class FrmEdit
     ''' Both flags start False here, so SizeChanged skips its layout work until FormIsLoaded is set
     ''' True.
     ''' </summary>
-    Private Sub FrmEdit_Load(sender As Object, e As EventArgs)
+    Private Sub FrmEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FormIsLoaded = False
         FormIsLoading = False
         Try
@@ -98,7 +98,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub FrmEditVideo_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub FrmEditVideo_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         Try
             ' Resize events can arrive before Load has created Trim; this flag keeps SizeChanged
             ' from using Trim while it is still Nothing.

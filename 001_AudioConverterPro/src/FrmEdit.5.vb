@@ -61,6 +61,8 @@ Partial Public Class FrmEdit
             '_______________________________________________________________
 
             If Player.Load(MediaData) Then
+                ' Debian's mplayer has no Windows sound driver; the null output keeps it playing (as FrmPlayer).
+                Player.AudioOutputDriver = PlayerControl.AudioDrivers.Null : Player.VideoOutputDriver = PlayerControl.VideoDrivers.Null
                 MakePlayCanvasCenter()
             Else
                 ' If the player cannot open the media, the form is closed without loading any
@@ -197,7 +199,7 @@ Partial Public Class FrmEdit
 
             ' The preset row is looked up by the combo box's selected index, so the table rows
             ' must stay in the same order as the combo entries.
-            If DataSet.Tables("").Rows(ComboBox_EQ_Preset.SelectedIndex)("") = "" Then
+            If DataSet.Tables("AudioEQ").Rows(ComboBox_EQ_Preset.SelectedIndex)("Used By User") = "" Then
 
                 Button_RemoveEQPreset.Enabled = False
                 Button_RemoveEQPreset.BackColor = SkinColors.Color_ButtonDisable
@@ -237,13 +239,13 @@ Partial Public Class FrmEdit
                     ' Color_Button above. An unrecognised value leaves none highlighted.
                     Button_Audio_Stereo.BackColor = SkinColors.Color_ButtonSelected
 
-                Case "Mono (Left)"
+                Case "Mono"
                     Button_Audio_Mono.BackColor = SkinColors.Color_ButtonSelected
 
                 Case "Karaoke"
                     Button_Audio_Karaoke.BackColor = SkinColors.Color_ButtonSelected
 
-                Case "Extra Stereo"
+                Case "ExtraStereo"
                     Button_Audio_ExtraStereo.BackColor = SkinColors.Color_ButtonSelected
 
             End Select

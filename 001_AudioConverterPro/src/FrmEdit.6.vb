@@ -3,9 +3,9 @@ Partial Public Class FrmEdit
 
 
 #Region "Buttons Handler"
-    Private Sub Button_Apply_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_Apply_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Apply.Click, Button_Cancel.Click
         ' Several buttons share this handler. Comparing sender.Name relies on late binding.
-        If sender.Name = Button_Cancel.Name Then
+        If sender.Name = Button_Apply.Name Then
             SaveFileInfo(MediaFileIndex)
         End If
 
@@ -22,6 +22,10 @@ Partial Public Class FrmEdit
         TimerGetPos.Enabled = False
         ' Processes pending window messages after the timers are stopped.
         Application.DoEvents()
+        ' Both buttons close the form; Apply has saved and Cancel drops the changes, so closing does
+        ' not ask again.
+        SomethingIsChanges = False
+        Me.Close()
     End Sub
 #End Region
 
@@ -237,7 +241,7 @@ Partial Public Class FrmEdit
     ''' <summary>
     ''' UpDown Change
     ''' </summary>
-    Private Sub UpDown_TrimEnd_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpDown_TrimEnd_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpDown_TrimStart.ValueChanged, UpDown_TrimEnd.ValueChanged
 
         Try
             If sender.Name = UpDown_TrimStart.Name Then
@@ -278,7 +282,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub Button_ResetTrim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_ResetTrim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ResetTrim.Click
         Try
             SomethingIsChanges = True
             PlayTrimmed(False)
@@ -296,7 +300,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub Button_PlayTrimmed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_PlayTrimmed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_PlayTrimmed.Click
         ' Nothing happens while stopped. When paused, playback resumes before trimmed mode is
         ' toggled.
         If Player.Status = PlayerControl.PlayStatus.Stopped Then
@@ -312,7 +316,7 @@ Partial Public Class FrmEdit
     ''' In trimmed mode, playback loops: once the position reaches the trim end, it seeks back to
     ''' the trim start. Otherwise, a player that has stopped at the end is started again from zero.
     ''' </summary>
-    Private Sub Timer_TrimPlay_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_TrimPlay_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_TrimPlay.Tick
 
         If PlayOnlyTrimmed Then
             If Player.Status = PlayerControl.PlayStatus.Playing Then

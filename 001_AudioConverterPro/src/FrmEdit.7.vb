@@ -49,7 +49,7 @@ Partial Public Class FrmEdit
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     Private Sub TrackBar_EQ_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
-        Handles TrackBar_EQ_10.ValueChanged, TrackBar_EQ_9.ValueChanged, TrackBar_EQ_7.ValueChanged, TrackBar_EQ_4.ValueChanged, TrackBar_EQ_3.ValueChanged, TrackBar_EQ_2.ValueChanged, TrackBar_EQ_0.ValueChanged
+        Handles TrackBar_EQ_10.ValueChanged, TrackBar_EQ_9.ValueChanged, TrackBar_EQ_8.ValueChanged, TrackBar_EQ_7.ValueChanged, TrackBar_EQ_6.ValueChanged, TrackBar_EQ_5.ValueChanged, TrackBar_EQ_4.ValueChanged, TrackBar_EQ_3.ValueChanged, TrackBar_EQ_2.ValueChanged, TrackBar_EQ_1.ValueChanged, TrackBar_EQ_0.ValueChanged
 
         'پیش نمایش را به صورت مداوم اجرا کن
         If Player.Status <> PlayerControl.PlayStatus.Stopped Then
@@ -67,7 +67,7 @@ Partial Public Class FrmEdit
                 ' and 6, for example "1 2 3 4,5 6,7 8 9 10".
                 SomethingIsChanges = True
                 '
-                If sender.toString = FrmEditControlChange_EQ_Land Then
+                If sender Is TrackBar_EQ_0 Then
                     'میزان ولیوم اصلی
                     If TrackBar_EQ_0.Value < 0 Then
                         ' Cuts are made five times stronger while boosts pass through unchanged.
@@ -82,9 +82,9 @@ Partial Public Class FrmEdit
                        TrackBar_EQ_1.Value.ToString & " " & _
                        TrackBar_EQ_2.Value.ToString & " " & _
                        TrackBar_EQ_3.Value.ToString & " " & _
-                       TrackBar_EQ_4.Value.ToString & "," & _
+                       TrackBar_EQ_4.Value.ToString & " " & _
                        TrackBar_EQ_5.Value.ToString & " " & _
-                       TrackBar_EQ_6.Value.ToString & "," & _
+                       TrackBar_EQ_6.Value.ToString & " " & _
                        TrackBar_EQ_7.Value.ToString & " " & _
                        TrackBar_EQ_8.Value.ToString & " " & _
                        TrackBar_EQ_9.Value.ToString & " " & _
@@ -99,7 +99,7 @@ Partial Public Class FrmEdit
     ''' <summary>
     ''' صدا ها را به طبیعت حالت اصلی بر میگرداند
     ''' </summary>
-    Private Sub Button_AudioReset_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button_AudioReset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_AudioReset.Click, Button_AudioApplyToAll.Click
         'پیش نمایش را به صورت مداوم اجرا کن
         If Player.Status <> PlayerControl.PlayStatus.Stopped Then
             If Player.Status = PlayerControl.PlayStatus.Paused Then
@@ -111,7 +111,7 @@ Partial Public Class FrmEdit
                 ' Like the sliders, neither acts while the player is stopped.
                 Dim senderO As Object = sender.Name
                 '
-                If senderO = "Button_AudioReset" Then
+                If senderO = Button_AudioReset.Name Then
                     SomethingIsChanges = True
                     '
                     ComboBox_EQ_Preset.SelectedIndex = 0
@@ -128,7 +128,7 @@ Partial Public Class FrmEdit
                     Player.Channels = PlayerControl.ChannelsType.Stereo
                     Player.Refresh()
                     '
-                ElseIf senderO = "Button_AudioApplyToAll" Then
+                ElseIf senderO = Button_AudioApplyToAll.Name Then
                     Button_AudioApplyToAll.Enabled = False
 
                     ' Each list entry is saved by its index, and an empty list saves nothing.
@@ -144,7 +144,7 @@ Partial Public Class FrmEdit
         End If
     End Sub
 
-    Private Sub Button_Audio_Stereo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button_Audio_Stereo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_Audio_Stereo.Click, Button_Audio_Mono.Click, Button_Audio_Karaoke.Click, Button_Audio_ExtraStereo.Click
         Dim senderO As Object
         '
         If Player.Status <> PlayerControl.PlayStatus.Stopped Then
@@ -185,7 +185,7 @@ Partial Public Class FrmEdit
     ''' <summary>
     ''' بارگذاری کردن پیش فرض پخشنده
     ''' </summary>
-    Private Sub ComboBox_EQ_Preset_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_EQ_Preset_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox_EQ_Preset.SelectedIndexChanged
         'قرار دادن در پلیر
         UpdateEQ_Volumes(ComboBox_EQ_Preset.SelectedIndex)
         '

@@ -4,7 +4,7 @@ Partial Public Class FrmEdit
     ''' <summary>
     ''' One handler serves both buttons and picks the action by the control's Name.
     ''' </summary>
-    Private Sub Button_RemoveEQPreset_Click(sender As Object, e As EventArgs)
+    Private Sub Button_RemoveEQPreset_Click(sender As Object, e As EventArgs) Handles Button_RemoveEQPreset.Click, Button_AddEQPreset.Click
         Try
 
 
@@ -13,7 +13,7 @@ Partial Public Class FrmEdit
             Dim __UserPreset_File_Path As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & My.Application.Info.CompanyName & "\" & My.Application.Info.ProductName & "\" & My.Settings.Preset_Folder_Name & "\" & My.Settings.Equalizer_User_Preset_Name
 
             Select Case sender.Name
-                Case "Button_RemoveEQPreset"
+                Case Button_RemoveEQPreset.Name
 
                     ' No is the default button, so pressing Enter does not delete.
                     If MessageBox.Show(My.Resources.GlobalString.FrmEditVideo_Button_RemoveEQPreset_Click_AreYouSureYouWantToDelete & " " & ComboBox_EQ_Preset.Text & "?", My.Resources.GlobalString.FrmEditVideo_Button_RemoveEQPreset_Click_Delete, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
@@ -31,7 +31,7 @@ Partial Public Class FrmEdit
 
                     End If
 
-                Case "Button_SaveEQ"
+                Case Button_AddEQPreset.Name
                     Dim _V_BassN, _V_Bass_Low, _V_Bass_Middle, _V_Bass_High, _V_Mid_Low, _V_MidN, _V_Mid_High, _V_Treble_Low, _V_Treble_Middle, _V_Treble_High As String 'Variable Value On TrackBar
                     Dim _V_N As Integer
 

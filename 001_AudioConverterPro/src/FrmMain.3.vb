@@ -287,7 +287,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' This handler has no Try block, so an exception here is not logged by this form.
     ''' </summary>
-    Private Sub FileList_Edit_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub FileList_Edit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         'Used for other pro verion
         FileList_SelectedItemIndex = sender.Tag

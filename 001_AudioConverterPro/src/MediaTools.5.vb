@@ -16,20 +16,20 @@ Partial Module MediaTools
             For Each line As String In values
                 Select Case InfType
                     Case MediaInfoType.EDIT_AUDIO_VOLUME
-                        If line.StartsWith("EDIT_VOLUME:") Then
-                            values(i) = "EDIT_VOLUME:" & NewValue
+                        If line.StartsWith("Volume=") Then
+                            values(i) = "Volume=" & NewValue
                         End If
                     Case MediaInfoType.EDIT_AUDIO_EQ_PRESET
-                        If line.StartsWith("EDIT_EQUALIZER_PRESET:") Then
-                            values(i) = "EDIT_EQUALIZER_PRESET:" & NewValue
+                        If line.StartsWith("EQ=") Then
+                            values(i) = "EQ=" & NewValue
                         End If
                     Case MediaInfoType.EDIT_AUDIO_EQ_VALUE
-                        If line.StartsWith("EDIT_EQUALIZER_VALUES:") Then
-                            values(i) = "EDIT_EQUALIZER_VALUES:" & NewValue
+                        If line.StartsWith("Eq''=") Then
+                            values(i) = "Eq''=" & NewValue
                         End If
                     Case MediaInfoType.EDIT_AUDIO_CHANNELS
-                        If line.StartsWith("EDIT_AUDIO_CHANNELS_MODE:") Then
-                            values(i) = "EDIT_AUDIO_CHANNELS_MODE:" & NewValue
+                        If line.StartsWith("MapChannel=") Then
+                            values(i) = "MapChannel=" & NewValue
                         End If
                     Case MediaInfoType.EDIT_DEINTERLACE
                         If line.StartsWith("EDIT_DEINTERLACE:") Then
@@ -68,11 +68,11 @@ Partial Module MediaTools
                             values(i) = "EDIT_VIDEO_FILTER:" & NewValue
                         End If
                     Case MediaInfoType.EDIT_AUDIO_ADD
-                        ' The trailing colon keeps this prefix from matching
-                        ' EDIT_AUDIO_CHANNELS_MODE lines. The same holds for EDIT_SUBTITLE and the
+                        ' The edit keys are the ones GetMediaInfo reads (the report holds them
+                        ' empty). The trailing colon keeps EDIT_SUBTITLE from matching the
                         ' EDIT_SUBTITLE_FONT keys.
-                        If line.StartsWith("EDIT_AUDIO:") Then
-                            values(i) = "EDIT_AUDIO:" & NewValue
+                        If line.StartsWith("AddAudio=") Then
+                            values(i) = "AddAudio=" & NewValue
                         End If
                     Case MediaInfoType.EDIT_SUBTITLE_ADD
                         If line.StartsWith("EDIT_SUBTITLE:") Then
@@ -99,12 +99,12 @@ Partial Module MediaTools
                             values(i) = "VIDEO_FPS:" & NewValue
                         End If
                     Case MediaInfoType.EDIT_TRIM_START
-                        If line.StartsWith("EDIT_TRIM_START:") Then
-                            values(i) = "EDIT_TRIM_START:" & NewValue
+                        If line.StartsWith("Trim=") Then
+                            values(i) = "Trim=" & NewValue
                         End If
                     Case MediaInfoType.EDIT_TRIM_DURATION
-                        If line.StartsWith("EDIT_TRIM_DURATION:") Then
-                            values(i) = "EDIT_TRIM_DURATION:" & NewValue
+                        If line.StartsWith("Duration=") Then
+                            values(i) = "Duration=" & NewValue
                         End If
                     Case MediaInfoType.START_TIME
                         If line.StartsWith("INPUT_FILE_START_TIME:") Then

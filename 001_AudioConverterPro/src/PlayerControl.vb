@@ -661,8 +661,9 @@ Public Class PlayerControl
             End Select
             If OutputSound <> "" Then : OutputSound = " -ao " & OutputSound : End If
 
-            ' SendCommand and GetCurrentPos talk to the player in slave mode.
-            Dim p As String = " -slave"
+            ' SendCommand and GetCurrentPos talk to the player in slave mode. Debian's mplayer writes the
+            ' "A:" status lines GetCurrentPos reads into a pipe only with statusline messages on.
+            Dim p As String = " -slave -msglevel statusline=6"
             Dim para_options As String = ""
 
             ' Mute reaches a freshly started player only through this start option. The Mute

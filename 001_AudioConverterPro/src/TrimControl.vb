@@ -219,14 +219,10 @@ Public Class TrimControl
             w = Me.MainCanvas.Height
             If CanvasSize = False Then Return
             If Width < Trim_MinWidth Then Width = Trim_MinWidth
+            ' Left and Width are pixels already (SelectPoint and SelectAll convert), so they are not
+            ' scaled by the total time again; that gave widths far past the canvas.
             If Left = 0 And Width = 0 Then
                 Me.SelectAll()
-            Else
-                ' SetTotalTime must be called with a nonzero value before this runs. With zero,
-                ' the Integer conversion overflows and the catch shows a message box before any
-                ' box has moved.
-                Left = Math.Round(Left / Trim_Total_Time * Me.MainCanvas.Width)
-                Width = Math.Round(Width / Trim_Total_Time * Me.MainCanvas.Width)
             End If
             'Style resize line
             i = 0

@@ -125,6 +125,7 @@ Public Class DownloaderExtractorTests
             Assert.Empty(AddUrl(main, "http://127.0.0.1:8787/media/tune" & Run & ".m4a"))
             ' youtube-dl names a direct file "<title> [<id>].<ext>".
             Assert.Equal({"song" & Run & " [song" & Run & "].mp3", "tune" & Run & " [tune" & Run & "].m4a"}, Titles())
+            Assert.All(Application.OpenForms.Cast(Of Form), Sub(f) Assert.True(f.Enabled)) ' the finished dialog left no window disabled
             Assert.Empty(Convert(main.Button_Output1, output))
             Assert.Equal({"song" & Run & " [song" & Run & "].mp3", "tune" & Run & " [tune" & Run & "].mp3"}, Directory.GetFiles(output).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
             Assert.All(Directory.GetFiles(output), Sub(f) Assert.Equal("mp3", Codec(f)))
