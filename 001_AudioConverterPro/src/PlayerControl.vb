@@ -523,9 +523,9 @@ Public Class PlayerControl
             AudioChannels = MediaTools.GetMediaInfo(MediaInfo_Data, MediaTools.MediaInfoType.EDIT_AUDIO_CHANNELS, "")
             Select Case AudioChannels
                 Case "" : Channels = ChannelsType.Stereo
-                Case "" : Channels = ChannelsType.Mono
-                Case "" : Channels = ChannelsType.Karaoke
-                Case "" : Channels = ChannelsType.ExtraStereo
+                Case "Mono" : Channels = ChannelsType.Mono
+                Case "Karaoke" : Channels = ChannelsType.Karaoke
+                Case "ExtraStereo" : Channels = ChannelsType.ExtraStereo
             End Select
 
             Select Case MediaInfo_Type

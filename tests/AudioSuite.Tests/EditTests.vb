@@ -6,8 +6,8 @@ Imports AudioConverterPro
 ' read by the conversion; equaliser presets; apply to all; the save question on closing.
 Partial Public Class ConversionTests
 
-    ' Opens FrmEdit with the row's edit button; `work` runs once its preview plays. Windows FrmEdit
-    ' opens go to `inner`.
+    ' Opens FrmEdit with the row's edit button; `work` runs once it is set up and its preview
+    ' plays. Windows FrmEdit opens go to `inner`.
     Private Shared Function Edit(row As Integer, work As Action(Of FrmEdit), Optional inner As Action(Of Form) = Nothing) As List(Of String)
         Dim buttons As Object = GetType(FileListControl).GetField("FilePanelEditButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(MainModule.FileList)
         Dim button As Button = buttons.GetType().GetProperty("Item").GetValue(buttons, {row})
@@ -16,8 +16,10 @@ Partial Public Class ConversionTests
             Sub(f)
                 If TypeOf f Is FrmEdit Then
                     Dim form As FrmEdit = f
-                    Assert.True(Dialogs.WaitFor(Function() form.ComboBox_EQ_Preset.Items.Count > 0 AndAlso form.TrackBar_Play.Enabled, 20000))
-                    work(form)
+                    FormatPresetTests.WhenSetUp(form, Sub()
+                                                          Assert.True(Dialogs.WaitFor(Function() form.TrackBar_Play.Enabled, 20000))
+                                                          work(form)
+                                                      End Sub)
                 Else
                     inner(f)
                 End If
@@ -124,6 +126,8 @@ Partial Public Class ConversionTests
                         Assert.False(e.Button_Forward.Enabled)
                         e.Button_Cancel.PerformClick()
                     End Sub)
+            ' Opened again, the row keeps its mode (FrmEdit saves the player's channel mode).
+            Edit(1, Sub(e) e.Button_Apply.PerformClick())
             For row As Integer = 0 To 1
                 Assert.Equal({"Karaoke", "-50"}, {RowInfo(row, MediaTools.MediaInfoType.EDIT_AUDIO_CHANNELS), RowInfo(row, MediaTools.MediaInfoType.EDIT_AUDIO_VOLUME)})
             Next
