@@ -86,6 +86,8 @@ Public Class WebServiceJobsTests
 
     <Fact>
     Public Sub FeedbackFromEitherProgramReachesTheReceiver()
+        ' Each program sends at most 11 feedbacks (a count kept in the user's settings); the test starts from none.
+        AudioStartPanel.My.Settings.FeedBack_Time = "0" : AudioConverterPro.My.MySettings.Default.FeedBack_Time = "0"
         Dim panel As AudioStartPanel.FrmMain = ProgramStart.StartMainForm(New AudioStartPanel.My.MyApplication())
         Dim converter As AudioConverterPro.FrmMain = ProgramStart.StartMainForm(New AudioConverterPro.My.MyApplication())
         For Each menu As ToolStripMenuItem In {panel.FeedbackMenu, converter.FeedbackMenu}
