@@ -15,16 +15,10 @@ Public Class AddFilesTests
     Private Shared Function MakeMedia() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "AddFilesTests_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        Ffmpeg("-f lavfi -i sine=frequency=440:duration=5 """ & Path.Combine(folder, "tone.wav") & """")
-        Ffmpeg("-f lavfi -i sine=frequency=440:duration=5 """ & Path.Combine(folder, "tone.mp3") & """")
+        Tool("ffmpeg", "-v error -y -f lavfi -i sine=frequency=440:duration=5 """ & Path.Combine(folder, "tone.wav") & """")
+        Tool("ffmpeg", "-v error -y -f lavfi -i sine=frequency=440:duration=5 """ & Path.Combine(folder, "tone.mp3") & """")
         Return folder
     End Function
-
-    Private Shared Sub Ffmpeg(arguments As String)
-        Using p As Process = Process.Start(New ProcessStartInfo("ffmpeg", "-v error -y " & arguments) With {.UseShellExecute = False})
-            p.WaitForExit()
-        End Using
-    End Sub
 
 
     ' The rows (any order), their titles, and what each row's file data gives through

@@ -12,23 +12,15 @@ Public Class BurnerTests
 
     Private Shared Function MakeMedia() As String
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "BurnerTests_" & Guid.NewGuid().ToString("N"))).FullName
-        Run("ffmpeg", "-v error -y -f lavfi -i sine=frequency=440:duration=2 """ & Path.Combine(folder, "two.mp3") & """")
-        Run("ffmpeg", "-v error -y -f lavfi -i sine=frequency=660:duration=3 -ac 1 -ar 22050 """ & Path.Combine(folder, "three.ogg") & """")
-        Run("ffmpeg", "-v error -y -f lavfi -i sine=frequency=880:duration=4 -ar 48000 """ & Path.Combine(folder, "four.flac") & """")
+        Tool("ffmpeg", "-v error -y -f lavfi -i sine=frequency=440:duration=2 """ & Path.Combine(folder, "two.mp3") & """")
+        Tool("ffmpeg", "-v error -y -f lavfi -i sine=frequency=660:duration=3 -ac 1 -ar 22050 """ & Path.Combine(folder, "three.ogg") & """")
+        Tool("ffmpeg", "-v error -y -f lavfi -i sine=frequency=880:duration=4 -ar 48000 """ & Path.Combine(folder, "four.flac") & """")
         File.WriteAllText(Path.Combine(folder, "broken.mp3"), "not audio")
         Return folder
     End Function
 
-    Private Shared Function Run(tool As String, arguments As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo(tool, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim text As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return text.Trim()
-        End Using
-    End Function
-
     Private Shared Function Probe(file As String, entries As String) As String
-        Return Run("ffprobe", "-v error -show_entries " & entries & " -of default=nw=1:nk=1 """ & file & """")
+        Return Tool("ffprobe", "-v error -show_entries " & entries & " -of default=nw=1:nk=1 """ & file & """").Trim()
     End Function
 
     ' Starts the burner with the disc folder (Nothing: no recorder) and adds the files through its Add button.
@@ -138,7 +130,7 @@ Public Class BurnerTests
             Assert.Equal("0 Tracks   00:00:00 / 01:20:00", burner.Label_Capacity.Text)
             Assert.False(burner.Button_Burn.Enabled)
 
-            Run("ffmpeg", "-v error -y -f lavfi -i anullsrc=r=8000:cl=mono -t 4790 -b:a 8k """ & Path.Combine(Media, "long.mp3") & """")
+            Tool("ffmpeg", "-v error -y -f lavfi -i anullsrc=r=8000:cl=mono -t 4790 -b:a 8k """ & Path.Combine(Media, "long.mp3") & """")
             Assert.Empty(Dialogs.Answering(Sub() burner.Button_Add.PerformClick(), Sub(f) Accept(f, """" & Path.Combine(Media, "long.mp3") & """")))
             Assert.Equal("1 Track   01:19:50 / 01:20:00", burner.Label_Capacity.Text)
             Assert.True(burner.Button_Burn.Enabled)

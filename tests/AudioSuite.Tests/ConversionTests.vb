@@ -19,14 +19,6 @@ Public Class ConversionTests
         Return folder
     End Function
 
-    Private Shared Function Tool(name As String, arguments As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim output As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
-    End Function
-
     ' Codec name and length of a written file, as ffprobe reads them.
     Private Shared Function Probe(file As String) As (Codec As String, Length As Double)
         Dim lines() As String = Tool("ffprobe", "-v error -show_entries stream=codec_name:format=duration -of default=nw=1 """ & file & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)

@@ -12,16 +12,10 @@ Public Class FileListTests
     Private Shared Function MakeMedia() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "FileListTests_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        Ffmpeg("-f lavfi -i sine=frequency=440:duration=6 """ & Path.Combine(folder, "one.mp3") & """")
-        Ffmpeg("-f lavfi -i sine=frequency=660:duration=4 """ & Path.Combine(folder, "two.wav") & """")
+        Tool("ffmpeg", "-v error -y -f lavfi -i sine=frequency=440:duration=6 """ & Path.Combine(folder, "one.mp3") & """")
+        Tool("ffmpeg", "-v error -y -f lavfi -i sine=frequency=660:duration=4 """ & Path.Combine(folder, "two.wav") & """")
         Return folder
     End Function
-
-    Private Shared Sub Ffmpeg(arguments As String)
-        Using p As Process = Process.Start(New ProcessStartInfo("ffmpeg", "-v error -y " & arguments) With {.UseShellExecute = False})
-            p.WaitForExit()
-        End Using
-    End Sub
 
     Private Shared ReadOnly Property List As FileListControl
         Get

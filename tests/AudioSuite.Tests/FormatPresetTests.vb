@@ -23,8 +23,7 @@ Public Class FormatPresetTests
     ' The program runs from its own folder (the shipped Presets folder is there); the test host's
     ' entry assembly is another, so My.Application.Info is pointed at the program's assembly.
     Private Shared Function StartConverterWithFile() As FrmMain
-        GetType(ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(AudioConverterPro.My.MyProject.Application, New AssemblyInfo(GetType(FrmMain).Assembly))
-        Dim main As FrmMain = ProgramStart.StartMainForm(New AudioConverterPro.My.MyApplication())
+        Dim main As FrmMain = ProgramStart.StartConverter()
         ' The list only has to hold a row (adding files is another job).
         If MainModule.FileList.Count() = 0 Then MainModule.FileList.Add("tone.wav", "", "", "", "", "", Nothing, Path.Combine(Media, "tone.wav"))
         Assert.Equal(1, MainModule.FileList.Count())

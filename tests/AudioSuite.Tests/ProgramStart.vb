@@ -17,6 +17,15 @@ Friend Module ProgramStart
         Return main
     End Function
 
+    ' Runs an outside program (ffmpeg, ffprobe) that makes or reads test media; gives back its output.
+    Function Tool(name As String, arguments As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return output
+        End Using
+    End Function
+
     ' Under Xvfb no window manager activates a window, so the test raises Activated as one would.
     Sub ShowActivated(window As Form)
         window.Show()
@@ -30,11 +39,11 @@ Friend Module ProgramStart
     Function StartConverter(ParamArray args() As String) As AudioConverterPro.FrmMain
         If args.Length = 0 Then args = {"-audioconverter"} ' a mode left by an earlier test is not kept
         Dim programFolder As String = Path.GetDirectoryName(GetType(AudioConverterPro.FrmMain).Assembly.Location)
-        For Each tool In {"ffmpeg.exe=ffmpeg", "FFProbe.exe=ffprobe", "MPlayer.exe=mplayer", "MPlayerBD.exe=mplayer", "MEncoder.exe=mencoder", "MEncoderBD.exe=mencoder",
+        For Each entry In {"ffmpeg.exe=ffmpeg", "FFProbe.exe=ffprobe", "MPlayer.exe=mplayer", "MPlayerBD.exe=mplayer", "MEncoder.exe=mencoder", "MEncoderBD.exe=mencoder",
                           "Tools/mplayer.exe=mplayer", "ffmpeg/youtube-dl/youtube-dl.exe=yt-dlp"}
-            Dim link As String = Path.Combine(programFolder, tool.Split("="c)(0))
+            Dim link As String = Path.Combine(programFolder, entry.Split("="c)(0))
             Directory.CreateDirectory(Path.GetDirectoryName(link))
-            If Not File.Exists(link) Then Process.Start("ln", "-sf /usr/bin/" & tool.Split("="c)(1) & " """ & link & """").WaitForExit()
+            If Not File.Exists(link) Then Process.Start("ln", "-sf /usr/bin/" & entry.Split("="c)(1) & " """ & link & """").WaitForExit()
         Next
         Dim app As ApplicationBase = AudioConverterPro.My.MyProject.Application
         GetType(ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(app, New AssemblyInfo(GetType(AudioConverterPro.FrmMain).Assembly))

@@ -17,17 +17,9 @@ Public Class RipperTests
     Private Shared Function MakeDisc(name As String, ParamArray seconds() As Integer) As String
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Root, name)).FullName
         For i As Integer = 0 To seconds.Length - 1
-            Run("ffmpeg", "-v error -y -f lavfi -i sine=frequency=" & (440 + 110 * i) & ":duration=" & seconds(i) & " -ac 2 -ar 44100 """ & Path.Combine(folder, "track" & (i + 1).ToString("00") & ".wav") & """")
+            Tool("ffmpeg", "-v error -y -f lavfi -i sine=frequency=" & (440 + 110 * i) & ":duration=" & seconds(i) & " -ac 2 -ar 44100 """ & Path.Combine(folder, "track" & (i + 1).ToString("00") & ".wav") & """")
         Next
         Return folder
-    End Function
-
-    Private Shared Function Run(program As String, arguments As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim output As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
     End Function
 
     ' Starts the ripper on a disc and waits until its tracks are listed (and, for a known disc, the titles shown).
@@ -81,7 +73,7 @@ Public Class RipperTests
 
     ' codec and duration (s) of an MP3 as ffprobe reads them
     Private Shared Function Probe(file As String) As Tuple(Of String, Double)
-        Dim lines As String() = Run("ffprobe", "-v error -show_entries stream=codec_name:format=duration -of default=nw=1:nk=1 """ & file & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Dim lines As String() = Tool("ffprobe", "-v error -show_entries stream=codec_name:format=duration -of default=nw=1:nk=1 """ & file & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Return Tuple.Create(lines(0).Trim(), Val(lines(1)))
     End Function
 
