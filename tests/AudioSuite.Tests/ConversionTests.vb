@@ -36,7 +36,7 @@ Public Class ConversionTests
 
     ''' <summary>Clicks a format button, takes the dialog's first preset with `output` as folder,
     ''' continues at the trial reminder and waits until `finished` holds (FrmFinished is closed).</summary>
-    Private Shared Function Convert(button As Button, output As String, Optional finished As Func(Of Boolean) = Nothing, Optional merge As Boolean = False) As List(Of String)
+    Friend Shared Function Convert(button As Button, output As String, Optional finished As Func(Of Boolean) = Nothing, Optional merge As Boolean = False) As List(Of String)
         Dim shownFinished As Boolean = False
         If finished Is Nothing Then finished = Function() shownFinished
         Return Dialogs.Answering(
@@ -64,7 +64,8 @@ Public Class ConversionTests
             End Sub)
     End Function
 
-    Private Shared Sub Close(main As FrmMain)
+    ' Closing asks first while a conversion runs; the answer is Yes.
+    Friend Shared Sub Close(main As FrmMain)
         Dialogs.Answering(Sub() main.Close(), Sub(f) f.DialogResult = DialogResult.Yes)
     End Sub
 

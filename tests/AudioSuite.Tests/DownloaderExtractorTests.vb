@@ -53,10 +53,6 @@ Public Class DownloaderExtractorTests
         WebStandIn.Web.MediaFolder = Media
     End Sub
 
-    Private Shared Sub Close(main As FrmMain)
-        Dialogs.Answering(Sub() main.Close(), Sub(f) f.DialogResult = DialogResult.Yes)
-    End Sub
-
     ' Add URL: types the address into FrmDownload and presses Download; Continue at the reminder.
     ' during(dialog) runs once the download is under way. A dialog left idle (an error) is closed.
     Private Shared Function AddUrl(main As FrmMain, url As String, Optional during As Action(Of FrmDownload) = Nothing) As List(Of String)
@@ -74,33 +70,6 @@ Public Class DownloaderExtractorTests
                     DirectCast(f, FrmTrialReminder).Button_Continue.PerformClick()
                 Else
                     f.DialogResult = DialogResult.OK
-                End If
-            End Sub)
-    End Function
-
-    ' A format button, its first preset into `output`, Continue at the reminder, until FrmFinished.
-    Private Shared Function Convert(button As Button, output As String) As List(Of String)
-        Dim finished As Boolean = False
-        Return Dialogs.Answering(
-            Sub()
-                GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(button, {EventArgs.Empty})
-                Dialogs.WaitFor(Function() finished, 60000)
-            End Sub,
-            Sub(f)
-                If TypeOf f Is FrmFormatSetting Then
-                    Dim dialog As FrmFormatSetting = f
-                    FormatPresetTests.WhenSetUp(dialog, Sub()
-                                                            dialog.ComboBox_Preset.SelectedIndex = 0
-                                                            dialog.TextBox_OutputPath.Text = output & Path.DirectorySeparatorChar
-                                                            dialog.Button_Convert.PerformClick()
-                                                        End Sub)
-                ElseIf TypeOf f Is FrmTrialReminder Then
-                    DirectCast(f, FrmTrialReminder).Button_Continue.PerformClick()
-                ElseIf TypeOf f Is FrmFinished Then
-                    finished = True
-                    f.Close()
-                Else
-                    f.DialogResult = DialogResult.Yes
                 End If
             End Sub)
     End Function
@@ -126,11 +95,11 @@ Public Class DownloaderExtractorTests
             ' youtube-dl names a direct file "<title> [<id>].<ext>".
             Assert.Equal({"song" & Run & " [song" & Run & "].mp3", "tune" & Run & " [tune" & Run & "].m4a"}, Titles())
             Assert.All(Application.OpenForms.Cast(Of Form), Sub(f) Assert.True(f.Enabled)) ' the finished dialog left no window disabled
-            Assert.Empty(Convert(main.Button_Output1, output))
+            Assert.Empty(ConversionTests.Convert(main.Button_Output1, output))
             Assert.Equal({"song" & Run & " [song" & Run & "].mp3", "tune" & Run & " [tune" & Run & "].mp3"}, Directory.GetFiles(output).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
             Assert.All(Directory.GetFiles(output), Sub(f) Assert.Equal("mp3", Codec(f)))
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
@@ -144,7 +113,7 @@ Public Class DownloaderExtractorTests
                          AddUrl(main, "http://127.0.0.1:8787/media/missing" & Run & ".mp3"))
             Assert.Equal(0, MainModule.FileList.Count())
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
@@ -169,7 +138,7 @@ Public Class DownloaderExtractorTests
             Assert.True(main.Enabled)
             Assert.Empty(AddUrl(main, "http://127.0.0.1:8787/media/missing" & Run & ".mp3").Skip(1))
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
@@ -182,11 +151,11 @@ Public Class DownloaderExtractorTests
             Assert.True(Dialogs.WaitFor(Function() main.Button_AddFiles.Visible))
             Assert.Empty(Dialogs.Answering(Sub() main.Button_AddFiles.PerformClick(), Sub(f) Dialogs.Accept(f, """clip1.mp4"" ""clip2.mkv""")))
             Assert.Equal({"clip1.mp4", "clip2.mkv"}, Titles())
-            Assert.Empty(Convert(main.Button_Output3, output))
+            Assert.Empty(ConversionTests.Convert(main.Button_Output3, output))
             Assert.Equal({"clip1.ogg", "clip2.ogg"}, Directory.GetFiles(output).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
             Assert.All(Directory.GetFiles(output), Sub(f) Assert.Equal("vorbis", Codec(f)))
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
@@ -210,12 +179,12 @@ Public Class DownloaderExtractorTests
             Dim data As String = MainModule.FileList.GetFileData(0)
             Assert.Equal(MediaTools.m_MediaType.MediaType_DVD, MediaTools.GetMediaType(data))
             Assert.Equal("00:00:10", MediaTools.GetMediaInfo(data, MediaTools.MediaInfoType.DVD_TITLE_LENGTH_TIME_FORMAT, "1"))
-            Assert.Empty(Convert(main.Button_Output1, output))
+            Assert.Empty(ConversionTests.Convert(main.Button_Output1, output))
             Dim title As String = AudioConverterPro.My.Resources.GlobalString.AddDVD_Title_ & "1.mp3"
             Assert.Equal({title}, Directory.GetFiles(output).Select(Function(f) Path.GetFileName(f)))
             Assert.Equal("mp3", Codec(Path.Combine(output, title)))
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 

@@ -30,11 +30,6 @@ Public Class FormatPresetTests
         Return main
     End Function
 
-    ' Closing asks first while a conversion runs; the answer is Yes.
-    Private Shared Sub Close(main As FrmMain)
-        Dialogs.Answering(Sub() main.Close(), Sub(f) f.DialogResult = DialogResult.Yes)
-    End Sub
-
     Private Shared ReadOnly Property Info As AssemblyInfo
         Get
             Return AudioConverterPro.My.MyProject.Application.Info
@@ -149,7 +144,7 @@ Public Class FormatPresetTests
             Assert.Matches("^(16|24)$", Preset(returned, MediaTools.PresetValue.PRESET_AUDIO_BITSIZE))
             Assert.Equal(before, MainModule.OutputFormatSetting_Current)
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
@@ -174,7 +169,7 @@ Public Class FormatPresetTests
             Assert.Equal(maker, Preset(returned, MediaTools.PresetValue.PRESET_MAKER))
             Assert.Equal(listed(0), Preset(returned, MediaTools.PresetValue.PRESET_TITLE))
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
@@ -198,7 +193,7 @@ Public Class FormatPresetTests
             UseFormatButton(main.Button_Output1, Sub(dialog) selected = dialog.ComboBox_Preset.Text)
             Assert.Equal("MP3 128kbps NORMAL", selected)
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
@@ -221,7 +216,7 @@ Public Class FormatPresetTests
                                 f.Button_Save.PerformClick()
                             End Sub)
             Finally
-                Close(main)
+                ConversionTests.Close(main)
             End Try
 
             Assert.Equal(title, Preset(returned, MediaTools.PresetValue.PRESET_TITLE))
@@ -246,7 +241,7 @@ Public Class FormatPresetTests
                         dialog.Button_RemovePreset.PerformClick()
                     End Sub, quiet:=False)
             Finally
-                Close(main)
+                ConversionTests.Close(main)
             End Try
 
             Assert.Contains(title, listed)
@@ -266,7 +261,7 @@ Public Class FormatPresetTests
             UseFormatButton(main.Button_Output2, Sub(dialog) removable = dialog.Button_RemovePreset.Enabled)
             Assert.False(removable)
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
@@ -297,7 +292,7 @@ Public Class FormatPresetTests
             Assert.Equal(deviceType, Preset(returned, MediaTools.PresetValue.PRESET_DEVICE_TYPE))
             Assert.Equal(maker, Preset(returned, MediaTools.PresetValue.PRESET_MAKER))
         Finally
-            Close(main)
+            ConversionTests.Close(main)
         End Try
     End Sub
 
