@@ -62,7 +62,7 @@ Partial Public Class FrmEdit
 
             If Player.Load(MediaData) Then
                 ' Debian's mplayer has no Windows sound driver; the null output keeps it playing (as FrmPlayer).
-                Player.AudioOutputDriver = PlayerControl.AudioDrivers.Null : Player.VideoOutputDriver = PlayerControl.VideoDrivers.Null
+                Player.AudioOutputDriver = PlayerControl.AudioDrivers.Null
                 MakePlayCanvasCenter()
             Else
                 ' If the player cannot open the media, the form is closed without loading any
