@@ -174,7 +174,7 @@ Public Class AppDialogTests
             AudioConverterPro.My.Settings.SendReport = report
             Thread.CurrentThread.CurrentCulture = culture
             Thread.CurrentThread.CurrentUICulture = uiCulture
-            converter.Hide()
+            converter.Close()
         End Try
     End Sub
 
@@ -192,7 +192,7 @@ Public Class AppDialogTests
         Next
         Assert.Equal({"AudioStartPanel.frmAbout 1.0.0", "AudioConverterPro.frmAbout 4.1."}, seen)
         panel.Hide()
-        converter.Hide()
+        converter.Close()
     End Sub
 
     <Fact>

@@ -46,7 +46,7 @@ Public Class WebServiceJobsTests
         Assert.Equal(1, Count("/activate?product=AudioConverterPro&key=CONVERTER-CODE-1"))
         Assert.Equal(AudioConverterPro.Activate.LicenseReportType.NotActivated, AudioConverterPro.Activate.App_IsActivated)
         Assert.EndsWith(AudioConverterPro.My.Resources.GlobalString.AppNonActivated, converter.Text)
-        converter.Hide()
+        converter.Close()
     End Sub
 
     <Fact>
@@ -80,7 +80,7 @@ Public Class WebServiceJobsTests
                           AudioConverterPro.My.Resources.GlobalString.CheckUpdate_WouldYouLikeToDownloadItNow}, shown)
         Finally
             Web.Updates("AudioConverterPro") = "4.1.0.0 http://127.0.0.1:8787/download/AudioConverterPro"
-            converter.Hide()
+            converter.Close()
         End Try
     End Sub
 
@@ -107,7 +107,7 @@ Public Class WebServiceJobsTests
             Assert.Contains(Web.Received, Function(r) r.StartsWith("/feedback") AndAlso r.Contains(liked) AndAlso r.Contains("nothing"))
         Next
         panel.Hide()
-        converter.Hide()
+        converter.Close()
     End Sub
 
     <Fact>
