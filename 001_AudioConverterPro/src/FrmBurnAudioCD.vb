@@ -118,14 +118,7 @@ Public Class FrmBurnAudioCD
             End If
 
             ' As for ripping: only a Cancel from the reminder stops the burn; OK shows activation.
-            If AudioConverterPro.Activate.App_IsActivated <> AudioConverterPro.Activate.LicenseReportType.Activated Then
-                Dim result As DialogResult = New FrmTrialReminder().ShowDialog(Me)
-                If result = DialogResult.OK Then
-                    FrmActivate.ShowDialog(Me)
-                ElseIf result = DialogResult.Cancel Then
-                    Exit Sub
-                End If
-            End If
+            If Not FrmTrialReminder.AllowsJob(Me) Then Exit Sub
 
             Dim Files As String() = ListView_Tracks.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text).ToArray()
             Dim Titles As String() = ListView_Tracks.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()

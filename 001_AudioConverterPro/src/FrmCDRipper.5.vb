@@ -77,14 +77,7 @@ Partial Public Class FrmCDRipper
 
                     ' Only a Cancel from the reminder stops the rip. OK shows activation and then
                     ' ripping continues either way, as does any other result.
-                    If AudioConverterPro.Activate.App_IsActivated <> AudioConverterPro.Activate.LicenseReportType.Activated Then
-                        Dim result As DialogResult = New FrmTrialReminder().ShowDialog(Me)
-                        If result = DialogResult.OK Then
-                            FrmActivate.ShowDialog(Me)
-                        ElseIf result = DialogResult.Cancel Then
-                            Exit Sub
-                        End If
-                    End If
+                    If Not FrmTrialReminder.AllowsJob(Me) Then Exit Sub
 
 ' Runs again after auto-ticking below. It cannot loop forever because the list was checked above
 ' to hold at least one track.

@@ -11,6 +11,17 @@ Public Class FrmTrialReminder
         End If
     End Sub
 
+    ''' <summary>
+    ''' The gate before a rip or a burn while not activated: only Cancel from the reminder stops the
+    ''' job; OK shows activation first, and the job then goes on either way, as does any other result.
+    ''' </summary>
+    Public Shared Function AllowsJob(owner As Form) As Boolean
+        If AudioConverterPro.Activate.App_IsActivated = AudioConverterPro.Activate.LicenseReportType.Activated Then Return True
+        Dim result As DialogResult = New FrmTrialReminder().ShowDialog(owner)
+        If result = DialogResult.OK Then FrmActivate.ShowDialog(owner)
+        Return result <> DialogResult.Cancel
+    End Function
+
     Private Sub Button_Activate_Click(sender As Object, e As EventArgs) Handles Button_BuyNow.Click, Button_Activate.Click, Button_Continue.Click
         ' Matches on the designer Name strings through late binding, so renaming a button in the
         ' designer silently stops its case from running.
