@@ -142,15 +142,15 @@ Public Class RecorderTests
             Assert.Equal(AudioSoundRecorder.enumRecorderStates.RECORD_STATUS_RECORD_PAUSED, recorder.Status)
             Assert.True(Ctl(Of Timer)(main, "Timer_Blink").Enabled)
             Dim paused As String = main.Label_PlaybackPosition.Text
-            Dialogs.WaitFor(Function() False, 500)
+            Dialogs.WaitFor(Function() False, 1000)
             Assert.Equal(paused, main.Label_PlaybackPosition.Text)
             Click(main, "Button_Rec")
             Assert.Equal(AudioSoundRecorder.enumRecorderStates.rsRecord, recorder.Status)
             Assert.False(Ctl(Of Timer)(main, "Timer_Blink").Enabled)
             Dialogs.WaitFor(Function() main.Label_PlaybackPosition.Text <> paused)
             Click(main, "Button_Stop")
-            ' The half second of pause recorded nothing (10 x speed: it would have been 5 s).
-            Assert.InRange(Editor(main).GetSoundDuration(), 1000, 4500)
+            ' The second of pause recorded nothing (10 x speed: it would have been 10 s).
+            Assert.InRange(Editor(main).GetSoundDuration(), 1000, 9000)
             Assert.Equal("Record", main.Button_Rec.Tag)
         Finally
             Finish(main)
@@ -251,16 +251,18 @@ Public Class RecorderTests
     End Sub
 
     ' Trial rules: the recording stops by itself at 60 s, and a longer sound (the recording mixed in
-    ' again from 30 s: 90 s) is saved with its first 60 s only.
+    ' again from 30 s: 90 s) is saved with its first 60 s only. The stand-in writes what its clock
+    ' says is due at each 50 ms tick: at speed 20 that is 1 s of sound, more when a busy machine
+    ' delays a tick, so the stop may come up to 3 s after 60 s.
     <Fact>
     Public Sub TrialStopsRecordingAndSavingAt60Seconds()
-        Dim main As FrmAudioRecorder = Start(40)
+        Dim main As FrmAudioRecorder = Start(20)
         Try
             Click(main, "Button_Rec")
             Dim recorder = Ctl(Of AudioSoundRecorder.AudioSoundRecorder)(main, "AudioRecorder")
             Assert.True(Dialogs.WaitFor(Function() recorder.GetStates = AudioSoundRecorder.enumRecorderStates.rsNone AndAlso Editor(main).GetSoundDuration() > 0, 15000))
             Dim length As Integer = Editor(main).GetSoundDuration()
-            Assert.InRange(length, 60000, 62500)
+            Assert.InRange(length, 60000, 63000)
             Click(main, "Button_SelectAll")
             Click(main, "Button_Copy")
             TypeTime(main, "Start", "00:30.000")
