@@ -9,6 +9,9 @@ Friend Module ProgramStart
 
     Function StartMainForm(app As WindowsFormsApplicationBase, ParamArray args() As String) As Form
         Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        ' The test host's entry assembly is another, so My.Application.Info is set to the program's own.
+        Dim myApplication As Object = app.GetType().Assembly.GetType(app.GetType().Namespace & ".MyProject").GetProperty("Application", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        GetType(ApplicationBase).GetField("m_AssemblyInfo", flags).SetValue(myApplication, New AssemblyInfo(app.GetType().Assembly))
         GetType(WindowsFormsApplicationBase).GetMethod("OnStartup", flags).Invoke(app, {New StartupEventArgs(New ReadOnlyCollection(Of String)(args))})
         Dim mainForm As PropertyInfo = GetType(WindowsFormsApplicationBase).GetProperty("MainForm", flags)
         If mainForm.GetValue(app) Is Nothing Then GetType(WindowsFormsApplicationBase).GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
@@ -34,8 +37,7 @@ Friend Module ProgramStart
     End Sub
 
     ' The program runs from its own folder, where the 001 build links the tools; a test output folder
-    ' of its own gets the same links here. The test host's entry assembly is another, so
-    ' My.Application.Info and the command line are set as the program's own start has them.
+    ' of its own gets the same links here. The command line is set as the program's own start has it.
     Function StartConverter(ParamArray args() As String) As AudioConverterPro.FrmMain
         If args.Length = 0 Then args = {"-audioconverter"} ' a mode left by an earlier test is not kept
         Dim programFolder As String = Path.GetDirectoryName(GetType(AudioConverterPro.FrmMain).Assembly.Location)
@@ -46,7 +48,6 @@ Friend Module ProgramStart
             If Not File.Exists(link) Then Process.Start("ln", "-sf /usr/bin/" & entry.Split("="c)(1) & " """ & link & """").WaitForExit()
         Next
         Dim app As ApplicationBase = AudioConverterPro.My.MyProject.Application
-        GetType(ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(app, New AssemblyInfo(GetType(AudioConverterPro.FrmMain).Assembly))
         GetType(ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(app, New ReadOnlyCollection(Of String)(args))
         Return ProgramStart.StartMainForm(New AudioConverterPro.My.MyApplication(), args)
     End Function
