@@ -7,11 +7,16 @@ Imports Microsoft.VisualBasic.ApplicationServices
 ' without entering its message loop, and gives back the main form it picked.
 Friend Module ProgramStart
 
+    ' The test host's entry assembly is another, so each program's My.Application.Info is set to its own
+    ' before a test uses this module.
+    Sub New()
+        Dim info As FieldInfo = GetType(ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.Instance Or BindingFlags.NonPublic)
+        info.SetValue(AudioStartPanel.My.MyProject.Application, New AssemblyInfo(GetType(AudioStartPanel.FrmMain).Assembly))
+        info.SetValue(AudioConverterPro.My.MyProject.Application, New AssemblyInfo(GetType(AudioConverterPro.FrmMain).Assembly))
+    End Sub
+
     Function StartMainForm(app As WindowsFormsApplicationBase, ParamArray args() As String) As Form
         Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-        ' The test host's entry assembly is another, so My.Application.Info is set to the program's own.
-        Dim myApplication As Object = app.GetType().Assembly.GetType(app.GetType().Namespace & ".MyProject").GetProperty("Application", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        GetType(ApplicationBase).GetField("m_AssemblyInfo", flags).SetValue(myApplication, New AssemblyInfo(app.GetType().Assembly))
         GetType(WindowsFormsApplicationBase).GetMethod("OnStartup", flags).Invoke(app, {New StartupEventArgs(New ReadOnlyCollection(Of String)(args))})
         Dim mainForm As PropertyInfo = GetType(WindowsFormsApplicationBase).GetProperty("MainForm", flags)
         If mainForm.GetValue(app) Is Nothing Then GetType(WindowsFormsApplicationBase).GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
