@@ -112,8 +112,8 @@ Partial Public Class FrmEdit
 #Region " Adjust Tabs "
     Private Sub Button_TabAdjust_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_TabTrim.Click, Button_TabAudio.Click
         Try
-            ' Tabs are chosen by the sender's Text: "I" opens Audio, "H" opens Trim, and any other
-            ' text does nothing.
+            ' Tabs are chosen by the sender's Text: the Audio tab button's opens Audio, the Trim tab
+            ' button's opens Trim, and any other text does nothing.
             Select Case sender.Text
                 Case Button_TabAudio.Text
                     Tab_Select("Audio")

@@ -61,10 +61,10 @@ Partial Public Class FrmEdit
             End If
 
             Try
-                ' The master slider is recognised by its text matching
-                ' FrmEditControlChange_EQ_Land. Any other sender rebuilds the equalizer string
-                ' from all ten band sliders, with spaces between bands and commas after bands 4
-                ' and 6, for example "1 2 3 4,5 6,7 8 9 10".
+                ' The master slider (TrackBar_EQ_0) sets the volume. Any other sender rebuilds the
+                ' equalizer string from all ten band sliders, joined with spaces as
+                ' UpdateEQ_Volumes splits it (FrmEditControlChange_EQ_Land), for example
+                ' "1 2 3 4 5 6 7 8 9 10".
                 SomethingIsChanges = True
                 '
                 If sender Is TrackBar_EQ_0 Then
