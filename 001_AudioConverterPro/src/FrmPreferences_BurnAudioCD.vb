@@ -100,8 +100,8 @@ Public Class FrmPreferences_BurnAudioCD
             Chk_CheckUpdates.Text = My.Resources.GlobalString.FrmPreferences_FrmPreferences_Load_AutomaticallyCheckForUpdates
             Chk_SendReport.Text = My.Resources.GlobalString.FrmPreferences_FrmPreferences_Load_AutomaticallySendErrorInfoToEvlaRix
 
-            ' Only the exact string "yes" checks the box.
-            If My.Settings.Setting_AutomaticallyCheckUpdate = "yes" Then
+            ' Only the exact string "True" checks the box.
+            If My.Settings.Setting_AutomaticallyCheckUpdate = "True" Then
                 Chk_CheckUpdates.Checked = True
             Else
                 Chk_CheckUpdates.Checked = False
@@ -169,9 +169,9 @@ Public Class FrmPreferences_BurnAudioCD
                     System.Threading.Thread.CurrentThread.CurrentUICulture = LanguageCulture
 
                     If Chk_CheckUpdates.Checked = True Then
-                        My.Settings.Setting_AutomaticallyCheckUpdate = "yes"
+                        My.Settings.Setting_AutomaticallyCheckUpdate = "True"
                     Else
-                        My.Settings.Setting_AutomaticallyCheckUpdate = "no"
+                        My.Settings.Setting_AutomaticallyCheckUpdate = "False"
                     End If
 
                     If Chk_SendReport.Checked = True Then

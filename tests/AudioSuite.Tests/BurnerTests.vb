@@ -154,35 +154,42 @@ Public Class BurnerTests
         End Try
     End Sub
 
-    ' The settings button opens the burner preferences; OK keeps the language and the two flags.
+    ' The settings button opens the burner preferences; OK keeps the language and the two flags, which
+    ' are written as the other tools read them and are still there at the next start.
     <Fact>
     Public Sub PreferencesOkSavesLanguageAndFlags()
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Dim uiCulture = Threading.Thread.CurrentThread.CurrentUICulture
         Dim burner As FrmBurnAudioCD = StartBurner(NewDisc())
-        Dim chosen As String = ""
+        Dim chosen As String = "", shownTicked As Boolean
         Try
-            AudioConverterPro.My.MySettings.Default.Setting_AutomaticallyCheckUpdate = "yes"
+            AudioConverterPro.My.MySettings.Default.Setting_AutomaticallyCheckUpdate = "True"
             AudioConverterPro.My.MySettings.Default.SendReport = "True"
             Dim shown = Dialogs.Answering(Sub() burner.Button_Setting.PerformClick(),
                 Sub(f)
                     If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK : Return
                     Dim prefs As FrmPreferences_BurnAudioCD = f
+                    shownTicked = prefs.Chk_CheckUpdates.Checked
                     prefs.ComboBox_Languages.SelectedIndex = 7
                     prefs.Chk_CheckUpdates.Checked = False
+                    prefs.Chk_SendReport.Checked = False
                     prefs.Button_OK.PerformClick()
                     chosen = Threading.Thread.CurrentThread.CurrentUICulture.Name
                 End Sub)
             Assert.Empty(shown)
+            Assert.True(shownTicked)
             Assert.Equal("es", chosen)
             Assert.Equal("Español", My.Computer.Registry.GetValue(AudioConverterPro.My.MySettings.Default.RegistryPath, "Application_Language", ""))
-            Assert.Equal("no", AudioConverterPro.My.MySettings.Default.Setting_AutomaticallyCheckUpdate)
-            Assert.Equal("True", AudioConverterPro.My.MySettings.Default.SendReport)
+            burner.Close()
+            ProgramStart.Shutdown(AudioConverterPro.My.MyProject.Application)
+            AudioConverterPro.My.MySettings.Default.Reload()
+            Assert.Equal({"False", "False"}, {AudioConverterPro.My.MySettings.Default.Setting_AutomaticallyCheckUpdate, AudioConverterPro.My.MySettings.Default.SendReport})
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
             Threading.Thread.CurrentThread.CurrentUICulture = uiCulture
-            AudioConverterPro.My.MySettings.Default.Setting_AutomaticallyCheckUpdate = "yes"
-            burner.Close()
+            AudioConverterPro.My.MySettings.Default.Setting_AutomaticallyCheckUpdate = "True"
+            AudioConverterPro.My.MySettings.Default.SendReport = "True"
+            If Not burner.IsDisposed Then burner.Close()
         End Try
     End Sub
 

@@ -17,19 +17,19 @@ End Module
 Friend Module Dialogs
 
     ''' <summary>Runs an action that opens modal windows; each window that opens is handed to answer,
-    ''' which closes it. Gives back the text of each message box that was shown.</summary>
+    ''' which closes it. Gives back the text of each message box that was shown. Only the innermost
+    ''' window is answered, so one that a message box interrupts (in its Load, say) is answered after it.</summary>
     Function Answering(action As Action, answer As Action(Of Form)) As List(Of String)
         Dim shown As New List(Of String)
         Dim handled As New HashSet(Of Form)
         Using ticker As New Timer With {.Interval = 200}
             AddHandler ticker.Tick,
                 Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If f.Modal AndAlso f.Visible AndAlso handled.Add(f) Then
-                            If f.GetType().Name = "MessageBoxForm" Then shown.Add(MessageText(f))
-                            f.BeginInvoke(answer, f)
-                        End If
-                    Next
+                    Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(o) o.Modal AndAlso o.Visible)
+                    If f IsNot Nothing AndAlso handled.Add(f) Then
+                        If f.GetType().Name = "MessageBoxForm" Then shown.Add(MessageText(f))
+                        f.BeginInvoke(answer, f)
+                    End If
                 End Sub
             ticker.Start()
             action()

@@ -25,6 +25,11 @@ Friend Module ProgramStart
         Return main
     End Function
 
+    ' What the program's Run does once its main form has closed: raises Shutdown, where My.Settings are saved.
+    Sub Shutdown(app As WindowsFormsApplicationBase)
+        GetType(WindowsFormsApplicationBase).GetMethod("OnShutdown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, Nothing)
+    End Sub
+
     ' Runs an outside program (ffmpeg, ffprobe) that makes or reads test media; gives back its output.
     Function Tool(name As String, arguments As String) As String
         Using p As Process = Process.Start(New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})

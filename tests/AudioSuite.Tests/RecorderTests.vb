@@ -220,11 +220,9 @@ Public Class RecorderTests
     End Sub
 
     ' The file-name pattern chosen in the preferences (date before the base name) is what the save
-    ' dialog proposes.
+    ' dialog proposes, and it is still chosen at the next start.
     <Fact>
     Public Sub PreferencesNameTheSavedFile()
-        Dim report As String = AudioConverterPro.My.MySettings.Default.SendReport
-        AudioConverterPro.My.MySettings.Default.SendReport = "False"
         Dim main As FrmAudioRecorder = Start()
         Try
             Click(main, "Button_Setting", Sub(f)
@@ -242,11 +240,14 @@ Public Class RecorderTests
                     f.Close()
                 End Sub)
             Assert.Equal(Now.ToString("M-d-yyyy") & "_Take", proposed)
+            Finish(main)
+            ProgramStart.Shutdown(AudioConverterPro.My.MyProject.Application)
+            AudioConverterPro.My.MySettings.Default.Reload()
+            Assert.Equal({"1", "1", "Take"}, {AudioConverterPro.My.MySettings.Default.FileRenaimingType, AudioConverterPro.My.MySettings.Default.FileRenaimingWhere, AudioConverterPro.My.MySettings.Default.FileRenaimingFileName})
         Finally
             AudioConverterPro.My.MySettings.Default.FileRenaimingType = "0"
             AudioConverterPro.My.MySettings.Default.FileRenaimingFileName = ""
-            Finish(main)
-            AudioConverterPro.My.MySettings.Default.SendReport = report
+            If Not main.IsDisposed Then Finish(main)
         End Try
     End Sub
 

@@ -12,12 +12,6 @@ Namespace My
 
         Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()),MySettings)
 
-        Public Shared ReadOnly Property [Default]() As MySettings
-            Get
-                Return defaultInstance
-            End Get
-        End Property
-
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("AudioConverterPro")>  _
