@@ -281,10 +281,10 @@ Partial Public Class FileListControl
                     End If
                 Next
                 ' An index that lies past the end falls back to the first item. With no items at
-                ' all, setting index 0 throws and goes to the handler.
+                ' all (a DVD title without subtitles), nothing is selected.
                 If SelectedSubtitle <= .Items.Count - 1 Then
                     .SelectedIndex = SelectedSubtitle
-                Else
+                ElseIf .Items.Count > 0 Then
                     .SelectedIndex = 0
                 End If
             End With

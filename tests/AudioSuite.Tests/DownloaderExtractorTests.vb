@@ -160,7 +160,8 @@ Public Class DownloaderExtractorTests
     End Sub
 
     ' Add DVD → FrmBrowseDisc → Browse (the folder dialog opens on the remembered folder): the disc's
-    ' title is read with MPlayer, and converted through MEncoder and ffmpeg.
+    ' title is read with MPlayer, and converted through MEncoder and ffmpeg. The title has no subtitles;
+    ' its row and the row of a video added after it are shown with their buttons.
     <Fact>
     Public Sub DvdFolderTitleIsAddedAndConverted()
         AudioConverterPro.My.MySettings.Default.History_OpenFolder = Path.Combine(Media, "disc")
@@ -179,10 +180,18 @@ Public Class DownloaderExtractorTests
             Dim data As String = MainModule.FileList.GetFileData(0)
             Assert.Equal(MediaTools.m_MediaType.MediaType_DVD, MediaTools.GetMediaType(data))
             Assert.Equal("00:00:10", MediaTools.GetMediaInfo(data, MediaTools.MediaInfoType.DVD_TITLE_LENGTH_TIME_FORMAT, "1"))
+            AudioConverterPro.My.MySettings.Default.History_OpenFolder = Media
+            Assert.Empty(Dialogs.Answering(Sub() main.Button_AddFiles.PerformClick(), Sub(f) Dialogs.Accept(f, """clip1.mp4""")))
+            For row As Integer = 0 To 1
+                Assert.True(FileListTests.Part(Of Panel)("FilePanelRow", row).Visible)
+                Assert.True(FileListTests.Part(Of Button)("FilePanelEditButton", row).Visible)
+                Assert.True(FileListTests.Part(Of PictureBox)("FilePanelRemove", row).Visible)
+            Next
             Assert.Empty(ConversionTests.Convert(main.Button_Output1, output))
             Dim title As String = AudioConverterPro.My.Resources.GlobalString.AddDVD_Title_ & "1.mp3"
-            Assert.Equal({title}, Directory.GetFiles(output).Select(Function(f) Path.GetFileName(f)))
+            Assert.Equal({"clip1.mp3", title}, Directory.GetFiles(output).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
             Assert.Equal("mp3", Codec(Path.Combine(output, title)))
+            Assert.InRange(Val(Tool("ffprobe", "-v error -show_entries format=duration -of default=nw=1:nk=1 """ & Path.Combine(output, title) & """")), 2.9, 3.2) ' trial: 30 % of 10 s
         Finally
             ConversionTests.Close(main)
         End Try

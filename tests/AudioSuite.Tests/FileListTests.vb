@@ -39,7 +39,7 @@ Public Class FileListTests
     End Function
 
     ' A row part (FilePanelTitle, FilePanelMoveDown, ...) of a row.
-    Private Shared Function Part(Of T As Control)(name As String, row As Integer) As T
+    Friend Shared Function Part(Of T As Control)(name As String, row As Integer) As T
         Dim parts As Object = GetType(FileListControl).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(List)
         Return CType(CType(parts, CollectionBase).GetType().GetProperty("Item").GetValue(parts, {row}), T)
     End Function
