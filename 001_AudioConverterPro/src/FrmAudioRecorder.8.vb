@@ -81,8 +81,8 @@ Partial Public Class FrmAudioRecorder
 
         'Is Player running
         Try
-            ' Nothing runs while playback is active or when no audio is loaded.
-            If Not IsPlaying(WaveEditor_Current) And GetAudioLength(WaveEditor_Current) > 0 Then
+            ' Only Stop runs while playback is active; nothing runs when no audio is loaded.
+            If (_playerfunction = PlayType.StopPlaying Or Not IsPlaying(WaveEditor_Current)) And GetAudioLength(WaveEditor_Current) > 0 Then
 
                 Select Case _playerfunction
                     Case 0

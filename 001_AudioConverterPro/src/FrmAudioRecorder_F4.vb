@@ -72,7 +72,7 @@ Partial Public Class FrmAudioRecorder
     Private Sub Timer_PlaybackPosition_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_PlaybackPosition.Tick
         Try
             ' Because And does not short-circuit, both properties are read on every tick.
-            If WaveEditor_Current.WavePlayer_IsActive = False And WaveEditor_Current.Wave_Length > 0 Then
+            If WaveEditor_Current.WavePlayer_IsActive = True And WaveEditor_Current.Wave_Length > 0 Then
                 Dim nPos As Integer = WaveEditor_Current.Wave_GetCurrentPlayPosition
                 Dim bAutoScroll As Boolean = True
                 Me.Label_PlaybackPosition.Text = WaveEditor_Current.Wave_ConvertDurationPosition(nPos, bAutoScroll, True)

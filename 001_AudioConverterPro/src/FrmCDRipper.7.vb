@@ -49,6 +49,7 @@ Partial Public Class FrmCDRipper
                 Me.ListView_CdTracks.Enabled = True
                 Me.ListView_CdTracks.BackgroundImage = Nothing
                 Me.ListView_CdTracks.HideSelection = False
+                Me.Button_Setting.Enabled = True
             End If
         Catch ex As Exception
             MainModule.LogsForm_Add(ex.Message + "", MainModule.LogsSection.ErrorMsg)

@@ -38,7 +38,7 @@ Public Class FrmFinished
 
     Private Sub Button_OpenFolder_Click(sender As Object, e As EventArgs) Handles Button_OpenFolder.Click
         Try
-            Process.Start(ShowPath)
+            Process.Start("explorer.exe", """" & ShowPath.TrimEnd("\"c) & """")
         Catch ex As Exception
             LogsForm_Add(ex.Message & " (FrmFinished.Button_OpenFolder_Click)", LogsSection.ErrorMsg)
         End Try

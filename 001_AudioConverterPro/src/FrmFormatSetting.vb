@@ -503,8 +503,8 @@ Public Class FrmFormatSetting
             Dim buttonName As Object = sender.Name
 
             If buttonName = "Button_OpenOutput" Then
-                ' Quoting keeps a path with spaces as one argument.
-                Process.Start("explorer.exe", """" & TextBox_OutputPath.Text & """")
+                ' Quoting keeps a path with spaces as one argument; a closing "\" would escape the quote.
+                Process.Start("explorer.exe", """" & TextBox_OutputPath.Text.TrimEnd("\"c) & """")
 
             ElseIf buttonName = "Button_OutputBrowse" Then
                 Dim fbd As New FolderBrowserDialog

@@ -35,8 +35,9 @@ Public Class ConversionTests
     End Function
 
     ''' <summary>Clicks a format button, takes the dialog's first preset with `output` as folder,
-    ''' continues at the trial reminder and waits until `finished` holds (FrmFinished is closed).</summary>
-    Friend Shared Function Convert(button As Button, output As String, Optional finished As Func(Of Boolean) = Nothing, Optional merge As Boolean = False) As List(Of String)
+    ''' continues at the trial reminder and waits until `finished` holds (FrmFinished is closed, or with
+    ''' openFolder its "Open output folder" is pressed).</summary>
+    Friend Shared Function Convert(button As Button, output As String, Optional finished As Func(Of Boolean) = Nothing, Optional merge As Boolean = False, Optional openFolder As Boolean = False) As List(Of String)
         Dim shownFinished As Boolean = False
         If finished Is Nothing Then finished = Function() shownFinished
         Return Dialogs.Answering(
@@ -57,7 +58,8 @@ Public Class ConversionTests
                     DirectCast(f, FrmTrialReminder).Button_Continue.PerformClick()
                 ElseIf TypeOf f Is FrmFinished Then
                     shownFinished = True
-                    f.Close()
+                    If Not openFolder Then f.Close() : Return
+                    Dialogs.AllControls(f).OfType(Of Button)().First(Function(b) b.Text = AudioConverterPro.My.Resources.GlobalString.FrmFinished_FrmFinished_Load_OpenOutputFolder).PerformClick()
                 Else
                     f.DialogResult = DialogResult.Yes
                 End If
@@ -139,6 +141,21 @@ Public Class ConversionTests
             Assert.True(Dialogs.WaitFor(Function() Not converter.IsBusy(), 10000))
             Application.DoEvents()
             Assert.Empty(Directory.GetFiles(output))
+        Finally
+            Close(main)
+        End Try
+    End Sub
+
+    ' "Open output folder" in the finished window hands the output folder to explorer.exe (the stand-in notes it).
+    <Fact>
+    Public Sub FinishedWindowOpensTheOutputFolder()
+        Dim requests As String = ProgramStart.ExplorerRequests()
+        Dim main As FrmMain = StartWith("b.mp3")
+        Dim output As String = NewFolder()
+        Try
+            Convert(main.Button_Output1, output, openFolder:=True)
+            Assert.True(Dialogs.WaitFor(Function() File.Exists(requests), 10000))
+            Assert.Equal(output, File.ReadAllLines(requests).Single().TrimEnd("/"c))
         Finally
             Close(main)
         End Try

@@ -89,7 +89,7 @@ Partial Public Class ConversionTests
                                                            f.DialogResult = DialogResult.OK
                                                        End If
                                                    End Sub)
-            Assert.Single(messages, Function(m) m.Contains("flat"))
+            Assert.Single(messages, Function(m) m.Contains(" flat "))
             ' A new window reads the preset back from the user's file; the shipped ones can't be removed.
             messages = Edit(0, Sub(e)
                                    e.ComboBox_EQ_Preset.SelectedIndex = 0

@@ -252,6 +252,21 @@ Public Class FormatPresetTests
         End Try
     End Sub
 
+    ' Open folder hands the destination, which the dialog writes with a closing "\", to explorer.exe.
+    <Fact>
+    Public Sub OpenFolderOpensTheDestination()
+        Dim requests As String = ProgramStart.ExplorerRequests()
+        AudioConverterPro.My.MySettings.Default.History_SaveMusicFolder = Media
+        Dim main As FrmMain = StartConverterWithFile()
+        Try
+            UseFormatButton(main.Button_Output1, Sub(dialog) dialog.Button_OpenOutput.PerformClick())
+            Assert.True(Dialogs.WaitFor(Function() File.Exists(requests), 10000))
+            Assert.Equal(Media, File.ReadAllLines(requests).Single())
+        Finally
+            ConversionTests.Close(main)
+        End Try
+    End Sub
+
     ' A shipped preset cannot be removed outside AdminMode.
     <Fact>
     Public Sub ShippedPresetCannotBeRemoved()

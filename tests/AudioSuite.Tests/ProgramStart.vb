@@ -30,6 +30,15 @@ Friend Module ProgramStart
         GetType(WindowsFormsApplicationBase).GetMethod("OnShutdown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, Nothing)
     End Sub
 
+    ' The program is started from its folder (README), where the explorer.exe stand-in notes each folder it is
+    ' asked to open in explorer-requests.txt; gives that file's path, emptied.
+    Function ExplorerRequests() As String
+        Environment.CurrentDirectory = Path.GetDirectoryName(GetType(AudioConverterPro.FrmMain).Assembly.Location)
+        Dim requests As String = Path.Combine(Environment.CurrentDirectory, "explorer-requests.txt")
+        File.Delete(requests)
+        Return requests
+    End Function
+
     ' Runs an outside program (ffmpeg, ffprobe) that makes or reads test media; gives back its output.
     Function Tool(name As String, arguments As String) As String
         Using p As Process = Process.Start(New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})

@@ -126,6 +126,12 @@ Public Class RecorderTests
             Assert.True(Ctl(Of Timer)(main, "Timer_PlaybackPosition").Enabled)
             Assert.True(Dialogs.WaitFor(Function() Not Editor(main).WavePlayer_IsActive, length + 5000))
             Assert.False(Ctl(Of Timer)(main, "Timer_PlaybackPosition").Enabled)
+            ' Play again: the position moves while it plays, and Stop ends the playback.
+            Click(main, "Button_Play")
+            Dim started As String = main.Label_PlaybackPosition.Text
+            Assert.True(Dialogs.WaitFor(Function() main.Label_PlaybackPosition.Text <> started, length))
+            Click(main, "Button_Stop")
+            Assert.False(Editor(main).WavePlayer_IsActive)
         Finally
             Finish(main)
         End Try

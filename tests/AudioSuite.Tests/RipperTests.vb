@@ -133,7 +133,7 @@ Public Class RipperTests
     End Sub
 
     ' Stop while the second ticked track rips: the first MP3 stays, the second is not left behind, the window is
-    ' ready again.
+    ' ready again, Settings included.
     <Fact>
     Public Sub StopDuringTheSecondTrackLeavesNoSecondFile()
         Dim ripper As FrmCDRipper = StartRipper(KnownDisc)
@@ -144,6 +144,7 @@ Public Class RipperTests
             Assert.False(ripper.Panel_Progress.Visible)
             Assert.True(ripper.Panel_CDInfo.Enabled)
             Assert.True(Tracks(ripper).Enabled)
+            Assert.True(ripper.Button_Setting.Enabled)
         Finally
             ripper.Close()
         End Try
@@ -210,9 +211,7 @@ Public Class RipperTests
     ' the settings button opens the preferences.
     <Fact>
     Public Sub OpenOutputFolderAndPreferences()
-        Environment.CurrentDirectory = Path.GetDirectoryName(GetType(FrmCDRipper).Assembly.Location)
-        Dim requests As String = Path.Combine(Environment.CurrentDirectory, "explorer-requests.txt")
-        File.Delete(requests)
+        Dim requests As String = ProgramStart.ExplorerRequests()
         Dim ripper As FrmCDRipper = StartRipper(KnownDisc)
         Try
             ripper.TextBox_OutputPath.Text = Root
