@@ -5,10 +5,14 @@ Imports AudioConverterPro
 ' user.config yet, so every setting holds its default until the user changes it.
 Public Class SettingsTests
 
-    ' A new user: the test host's saved settings are removed and both programs read them again.
+    ' A new user: the test host's saved settings (<local data>/<company>/<host exe>_*/user.config) are removed
+    ' and both programs read them again.
     Private Shared Sub NewUser()
-        For Each config As String In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories)
-            If File.ReadAllText(config).Contains(".My.MySettings") Then File.Delete(config)
+        Dim host As String = Path.GetFileName(Reflection.Assembly.GetEntryAssembly().Location) & "_*"
+        For Each folder As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).SelectMany(Function(d) Directory.GetDirectories(d, host))
+            For Each config As String In Directory.GetFiles(folder, "user.config", SearchOption.AllDirectories)
+                File.Delete(config)
+            Next
         Next
         AudioConverterPro.My.Settings.Reload()
         AudioStartPanel.My.Settings.Reload()
