@@ -20,7 +20,7 @@ Public Class ConversionTests
     End Function
 
     ' Codec name and length of a written file, as ffprobe reads them.
-    Private Shared Function Probe(file As String) As (Codec As String, Length As Double)
+    Friend Shared Function Probe(file As String) As (Codec As String, Length As Double)
         Dim lines() As String = Tool("ffprobe", "-v error -show_entries stream=codec_name:format=duration -of default=nw=1 """ & file & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Return (lines.First(Function(l) l.StartsWith("codec_name=")).Substring(11), Val(lines.First(Function(l) l.StartsWith("duration=")).Substring(9)))
     End Function

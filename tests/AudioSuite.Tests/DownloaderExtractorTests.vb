@@ -191,7 +191,7 @@ Public Class DownloaderExtractorTests
             Dim title As String = AudioConverterPro.My.Resources.GlobalString.AddDVD_Title_ & "1.mp3"
             Assert.Equal({"clip1.mp3", title}, Directory.GetFiles(output).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
             Assert.Equal("mp3", Codec(Path.Combine(output, title)))
-            Assert.InRange(Val(Tool("ffprobe", "-v error -show_entries format=duration -of default=nw=1:nk=1 """ & Path.Combine(output, title) & """")), 2.9, 3.2) ' trial: 30 % of 10 s
+            Assert.InRange(ConversionTests.Probe(Path.Combine(output, title)).Length, 2.9, 3.2) ' trial: 30 % of 10 s
         Finally
             ConversionTests.Close(main)
         End Try
