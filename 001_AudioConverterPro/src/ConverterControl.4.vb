@@ -69,7 +69,9 @@ Partial Public Class ConverterControl
                 ' is copied into a new bitmap and the original is released; this lets the JPEG
                 ' files be deleted below.
                 B2 = New Bitmap(B1.Width, B1.Height)
-                Graphics.FromImage(B2).DrawImage(B1, 0, 0)
+                Using G As Graphics = Graphics.FromImage(B2)
+                    G.DrawImage(B1, 0, 0)
+                End Using
                 B1.Dispose()
 
                 If InputType = InputTypeName.IsDVD Or InputType = InputTypeName.IsBluray Then
@@ -194,9 +196,8 @@ Partial Public Class ConverterControl
 
             Run_PS2(FFmpeg, "-y -nostats -loglevel error -f concat -safe 0 -i """ & ListFile & """ -c copy """ & TempOutputFile & """", ProcessReadLineMethod.ReadLine, False, True)
 
-            ' Inputs are deleted before the output is checked, so with DeleteInputFile set they
-            ' are removed whatever the merge result.
-            If DeleteInputFile Then
+            ' With DeleteInputFile set, the inputs are removed only when the merged output exists.
+            If DeleteInputFile AndAlso My.Computer.FileSystem.FileExists(TempOutputFile) Then
                 If My.Computer.FileSystem.FileExists(InputFile_1) Then My.Computer.FileSystem.DeleteFile(InputFile_1)
                 If My.Computer.FileSystem.FileExists(InputFile_2) Then My.Computer.FileSystem.DeleteFile(InputFile_2)
             End If

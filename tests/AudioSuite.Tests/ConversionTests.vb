@@ -128,6 +128,22 @@ Public Class ConversionTests
         End Try
     End Sub
 
+    ' A merge that writes nothing (its first part is not sound) keeps both parts.
+    <Fact>
+    Public Sub FailedMergeKeepsBothParts()
+        Dim main As FrmMain = ProgramStart.StartConverter()
+        Dim merged As String = Path.Combine(NewFolder(), "Final.mp3"), part As String = Path.Combine(Path.GetDirectoryName(merged), "b.mp3")
+        File.WriteAllText(merged, "not sound")
+        File.Copy(Path.Combine(Media, "b.mp3"), part)
+        Try
+            Dim converter As ConverterControl = GetType(FrmMain).GetField("Converter", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(main)
+            Assert.NotEqual("", converter.MergeMedia(merged, part, merged, True))
+            Assert.True(File.Exists(merged) AndAlso File.Exists(part))
+        Finally
+            Close(main)
+        End Try
+    End Sub
+
     ' Stop kills ffmpeg and removes the unfinished output.
     <Fact>
     Public Sub StopLeavesNoOutput()
