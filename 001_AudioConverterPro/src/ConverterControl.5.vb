@@ -70,8 +70,10 @@ Partial Public Class ConverterControl
             If InStr(MediaTools.GetMediaInfo(Translated, MediaTools.MediaInfoType.VIDEO_FPS, ""), "", CompareMethod.Text) <> 0 Then
                 FpsParts = Split(MediaTools.GetMediaInfo(Translated, MediaTools.MediaInfoType.VIDEO_FPS, ""), "", -1, CompareMethod.Text)
                 ' Division of Doubles does not throw on a zero denominator. It yields Infinity or
-                ' NaN, and that result is stored instead of falling back to the original.
-                Translated = MediaTools.SetMediaInfo(Translated, MediaTools.MediaInfoType.VIDEO_FPS, (CDbl(FpsParts(0)) / CDbl(FpsParts(1))).ToString())
+                ' NaN, so a zero denominator keeps the original value instead.
+                If CDbl(FpsParts(1)) <> 0 Then
+                    Translated = MediaTools.SetMediaInfo(Translated, MediaTools.MediaInfoType.VIDEO_FPS, (CDbl(FpsParts(0)) / CDbl(FpsParts(1))).ToString())
+                End If
             End If
 
             'When the end is reached, send back the translated version
