@@ -192,6 +192,20 @@ Partial Public Class ConverterControl
                     _ProcessResult = _ProcessResult & Data & ""
                 End If
             Loop Until PS.HasExited
+            If Not e.Cancel Then
+                Dim Rest As String = ""
+                Select Case ProcessFileName
+                    Case MEncoder, MEncoderBD
+                        Rest = PS.StandardOutput.ReadToEnd()
+                    Case FFmpeg
+                        Rest = PS.StandardError.ReadToEnd()
+                End Select
+                For Each RestLine As String In Rest.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
+                    If Trim(RestLine) <> "" Then
+                        _ProcessResult = _ProcessResult & RestLine & ""
+                    End If
+                Next
+            End If
             ' A nonzero exit code is reported as a cancellation, not as a normal completion.
             If PS.ExitCode <> 0 Then
                 e.Cancel = True
