@@ -35,12 +35,15 @@ Public Class DownloadControl
     Private _DisableCompleteEvent As Boolean = False
 
     Private _DownloadOutputFile As String = ""
+    Private _ProcessErrorOutput As String = ""
 
 #Region "--------------------Event-------------------"
     Private Sub BW_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
         Try
             _ProcessErrorMessage = ""
             _ProcessResult = ""
+            _ProcessErrorOutput = ""
+            PS.BeginErrorReadLine()
 
             Do
                 If BW.CancellationPending = True Then
@@ -60,9 +63,9 @@ Public Class DownloadControl
                         _ProcessResult &= Line & vbLf
                     End If
 
-                    ' The exit check follows the read, so the loop leaves only after at least one
-                    ' read once the process has ended.
-                    If PS.HasExited = True Then Exit Do
+                    ' The loop leaves only once the process has ended and its output has been
+                    ' read to the end.
+                    If PS.HasExited = True AndAlso PS.StandardOutput.EndOfStream Then Exit Do
                 End If
             Loop
 
@@ -101,6 +104,11 @@ Public Class DownloadControl
             Return 0
         End Try
     End Function
+    Private Sub PS_ErrorDataReceived(sender As Object, e As System.Diagnostics.DataReceivedEventArgs)
+        ' Standard error is kept apart from the output that queries return, and read as it comes
+        ' so that a full pipe never blocks the downloader.
+        If Trim(e.Data) <> "" Then _ProcessErrorOutput &= e.Data & vbLf
+    End Sub
     Private Sub BW_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs)
         ' The sender is the BackgroundWorker and e is its ProgressChangedEventArgs.
         RaiseEvent Download_Progress(sender, e)
@@ -113,27 +121,29 @@ Public Class DownloadControl
                 PS.Kill()
                 PS.WaitForExit()
             End If
+            PS.WaitForExit()
+            PS.CancelErrorRead()
         Catch ex As Exception
         End Try
 
         CheckProcessErrorResult()
 
-        ' Passes the whole collected standard output, without blank lines, whether the run
-        ' succeeded or not.
-        RaiseEvent Download_Log(_ProcessResult)
+        ' Passes the whole collected standard output and error, without blank lines, whether
+        ' the run succeeded or not.
+        RaiseEvent Download_Log(_ProcessResult & _ProcessErrorOutput)
         If _DisableCompleteEvent = False Then
             RaiseEvent Download_Completed(sender, e)
         End If
     End Sub
     Private Sub CheckProcessErrorResult()
         Try
-            Dim Lines() As String = Split(_ProcessResult, vbLf, , vbTextCompare)
+            Dim Lines() As String = Split(_ProcessResult & _ProcessErrorOutput, vbLf, , vbTextCompare)
 
             ' Walks back from the last line. Because the text always ends in vbLf, the last
             ' element is empty and skipped. Each matching line overwrites the message, so the
             ' result is the topmost line of the trailing block of error, warning, traceback or
             ' usage lines.
-            For i As Integer = UBound(Lines, 1) To 1 Step -1
+            For i As Integer = UBound(Lines, 1) To 0 Step -1
                 Dim Err = LCase(Trim(Lines(i)))
 
                 If Err = "" Then
@@ -262,6 +272,7 @@ Public Class DownloadControl
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            _DisableCompleteEvent = False
             MainModule.LogsForm_Add(ex.Message & " [" & Param & "]", LogsSection.ErrorMsg)
             Return ""
         End Try
@@ -385,6 +396,7 @@ Public Class DownloadControl
             AddHandler Me.BW.RunWorkerCompleted, AddressOf Me.BW_RunWorkerCompleted
 
             PS = New System.Diagnostics.Process
+            AddHandler PS.ErrorDataReceived, AddressOf Me.PS_ErrorDataReceived
 
             With PS
                 .StartInfo.ErrorDialog = False
