@@ -23,8 +23,8 @@ Partial Public Class FileListControl
                         Me.FilePanelTitle.Item(I).Text = Me.FilePanelTitle.Item(I + 1).Text
                         Me.FilePanelInfo.Item(I).Text = Me.FilePanelInfo.Item(I + 1).Text
                         Me.FilePanelData.Item(I).Text = Me.FilePanelData.Item(I + 1).Text
-                        ' Selection is not carried over, so every shifted row ends up unchecked.
-                        Me.FilePanelSelect.Item(I).Checked = False
+                        ' Selection is carried over from the row below.
+                        Me.FilePanelSelect.Item(I).Checked = Me.FilePanelSelect.Item(I + 1).Checked
                         Me.FilePanelStatus.Item(I).Text = Me.FilePanelStatus.Item(I + 1).Text
                         ' This must come after the screenshot copy above, because EditedTag draws
                         ' its overlay on this row's screenshot background, which by now is the one
