@@ -82,9 +82,9 @@ Partial Public Class FileListControl
                 totalrows = FilePanelRow.Count
                 counter1 = 0
 
-                While counter1 <= totalrows
+                While counter1 < totalrows
 
-                    SelectRow(counter1, True)
+                    If Not FilePanelSelect(counter1).Checked Then SelectRow(counter1, True)
 
                     counter1 += 1
                 End While

@@ -62,6 +62,9 @@ Public Class FileListTests
         Try
             Raise(Part(Of Panel)("FilePanelRow", 0), "OnClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             Assert.True(List.Selected(0)) : Assert.False(List.Selected(1))
+            ' Select all keeps the row already selected.
+            main.SelectAllMenuItem.PerformClick()
+            Assert.Equal(2, List.GetTotalSelected())
             main.SelectNoneMenuItem.PerformClick()
             Assert.Equal(0, List.GetTotalSelected())
             main.SelectAllMenuItem.PerformClick()
