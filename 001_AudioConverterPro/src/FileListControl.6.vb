@@ -184,19 +184,19 @@ Partial Public Class FileListControl
 
                 If FilePanelSelect.Item(sender.Tag).Checked = False Then
 
-                    Using BorderPen As New SolidBrush(RowBorderColor)
+                    Using BorderPen As New SolidBrush(RowBorderColor), RowPen As New Pen(BorderPen, RowBorderSize)
                         ' A pen's stroke is centered on the rectangle's edge, so the rectangle is
                         ' inset by half the pen width to keep the whole border inside the row. For
                         ' example, size 4 on a 200 px wide row draws at x=2 with width 196.
                         ' Integer division means an odd size such as 3 insets by 1.
-                        e.Graphics.DrawRectangle(New Pen(BorderPen, RowBorderSize), RowBorderSize \ 2, RowBorderSize \ 2, sender.Width - RowBorderSize, sender.height - RowBorderSize)
+                        e.Graphics.DrawRectangle(RowPen, RowBorderSize \ 2, RowBorderSize \ 2, sender.Width - RowBorderSize, sender.height - RowBorderSize)
                     End Using
                 Else
 
                     ' Checked rows draw their border in RowBackColorSelected instead of
                     ' RowBorderColor.
-                    Using BorderPen As New SolidBrush(RowBackColorSelected)
-                        e.Graphics.DrawRectangle(New Pen(BorderPen, RowBorderSize), RowBorderSize \ 2, RowBorderSize \ 2, sender.Width - RowBorderSize, sender.height - RowBorderSize)
+                    Using BorderPen As New SolidBrush(RowBackColorSelected), RowPen As New Pen(BorderPen, RowBorderSize)
+                        e.Graphics.DrawRectangle(RowPen, RowBorderSize \ 2, RowBorderSize \ 2, sender.Width - RowBorderSize, sender.height - RowBorderSize)
                     End Using
 
                 End If
