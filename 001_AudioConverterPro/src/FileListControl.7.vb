@@ -71,7 +71,7 @@ Partial Public Class FileListControl
 
     Private Function CleanInput(StrIn As [String]) As [String]
         ' Replace invalid characters with empty strings.
-        Return Regex.Replace(StrIn, "[^A-Za-z0-9/-/()/.,//;]", "")
+        Return Regex.Replace(StrIn, "[^A-Za-z0-9 \-()/.,;\p{Cc}]", "")
     End Function
 
     Private Sub FilePanelTitleTextBox_KeyPress(sender As Object, e As KeyPressEventArgs)
