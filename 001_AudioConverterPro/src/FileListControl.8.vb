@@ -45,6 +45,7 @@ Partial Public Class FileListControl
             locLoc = New Point(CInt(rect.Left + (rect.Width / 2) - (locSize.Width / 2)), CInt(rect.Top + (rect.Height / 2) - (locSize.Height / 2)))
             g.DrawString(locStringX, locFont, FontColor, locLoc)
             locFont.Dispose()
+            g.Dispose()
 
             Dim ImgSize = New Point(10, 10)
 
@@ -88,7 +89,9 @@ Partial Public Class FileListControl
             FilePanelRow(RowIndex).BackColor = Color
         Catch ex As Exception
             LogsForm_Add(ex.Message & ":(SetRowBackColor) No Index:" & RowIndex & " from " & Count() & vbCrLf, LogsSection.ErrorMsg)
-            FilePanelRow(RowIndex).BackColor = RowBackColor
+            If RowIndex >= 0 AndAlso RowIndex < FilePanelRow.Count Then
+                FilePanelRow(RowIndex).BackColor = RowBackColor
+            End If
         End Try
     End Sub
     ''' <summary>
@@ -102,6 +105,8 @@ Partial Public Class FileListControl
             Dim br As New LinearGradientBrush(New PointF(0, 0), New PointF(result.Width, result.Height), Color1, Color2)
             Dim pulseGraphics As Graphics = Graphics.FromImage(result)
             pulseGraphics.FillRectangle(br, New RectangleF(0, 0, result.Width, result.Height))
+            pulseGraphics.Dispose()
+            br.Dispose()
             Return result
         Catch ex As Exception
             LogsForm_Add(ex.Message & "(MakePulseColor)", LogsSection.ErrorMsg)
