@@ -147,8 +147,9 @@ Public Class FrmAbout
     End Sub
 
     Private Sub FrmAbout_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        SecondImage.Dispose()
+        SecondImage = Nothing
         If e.CloseReason = CloseReason.UserClosing Then
-            SecondImage.Dispose()
             MyBase.Dispose()
         End If
     End Sub
