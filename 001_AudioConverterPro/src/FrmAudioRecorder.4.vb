@@ -204,6 +204,7 @@ Partial Public Class FrmAudioRecorder
             End If
 
         Catch ex As Exception
+            LogsForm_Add("Error: " & ex.ToString, LogsSection.ErrorMsg)
         End Try
     End Sub
 
