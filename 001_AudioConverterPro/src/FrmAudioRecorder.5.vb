@@ -190,6 +190,7 @@ Partial Public Class FrmAudioRecorder
                             _BitDepth = FrmNewWave_Instance._BitDepth
                             _Channels = FrmNewWave_Instance._Channels
                             _SampleRate = FrmNewWave_Instance._SampleRate
+                            FrmNewWave_Instance.Dispose()
 
                         Else
                             FrmNewWave_Instance.Dispose()
