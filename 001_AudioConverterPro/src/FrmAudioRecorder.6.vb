@@ -18,9 +18,8 @@ Partial Public Class FrmAudioRecorder
         Dim GraphicBarSettings As New GRAPHIC_BAR_SETTINGS
         Dim ptrGraphicBar As IntPtr
         Try
-            ' The bar is attached to Form.ActiveForm rather than to Me, so this must run while
-            ' this form is the active one.
-            ptrGraphicBar = AudioRecorder.GraphicBarsManager.Add(Form.ActiveForm, _
+            ' The bar is attached to this form, whichever window is active.
+            ptrGraphicBar = AudioRecorder.GraphicBarsManager.Add(Me, _
                                                             nLeftPosition, ctrlPosition.Top, ctrlPosition.Width, ctrlPosition.Height)
             'Define settings for spectrum graphic analyzer
             AudioRecorder.GraphicBarsManager.SetLevelRange(ptrGraphicBar, 0, 100)
@@ -99,7 +98,7 @@ Partial Public Class FrmAudioRecorder
     End Sub
 
     Private Sub Timer_CheckInputDevices_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_CheckInputDevices.Tick
-        Dim WmiObjectsProcessorQuery As ManagementObjectCollection
+        Dim WmiObjectsProcessorQuery As ManagementObjectCollection = Nothing
 
         Try
             'Check is an sound-card which can offer a recording device has been plugged
@@ -121,6 +120,8 @@ Partial Public Class FrmAudioRecorder
                 SetupRecorder()
             End If
         Catch ex As Exception
+        Finally
+            If WmiObjectsProcessorQuery IsNot Nothing Then WmiObjectsProcessorQuery.Dispose()
         End Try
     End Sub
 
@@ -190,6 +191,7 @@ Partial Public Class FrmAudioRecorder
                 Timer_CheckInputDevices.Enabled = True
                 AudioRecorder.CoreAudioDevices.SetException("MMDevAPI.AudioClientNotActivatedException")
                 Me.Close()
+                Return False
             End If
             'Start timer
             Timer_RecorderReady.Enabled = True
