@@ -324,6 +324,7 @@ Partial Public Class FrmAudioRecorder
 
 
             If e.bResult = False Then
+                WaitForm_Hide()
                 MessageBox.Show(My.Resources.GlobalString.FrmMain_WaveEditor_SoundLoadingDone_CannotOpenUnknownFormatOrFileCorrupted, My.Resources.GlobalString.FrmMain_WaveEditor_SoundLoadingDone_FailedToOpenFile, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
