@@ -45,6 +45,7 @@ Partial Public Class FrmAudioRecorder
                 End With
                 ' A cancelled dialog returns before any encoder setting or file is touched.
                 If vf.ShowDialog(Me) <> DialogResult.OK Then
+                    vf.Dispose()
                     Return DialogResult.Cancel
                 End If
 
