@@ -154,6 +154,7 @@ Public Class FrmBrowseDisc
                             MainModule.AllowToAddFile = True
                             SelectedPath = .SelectedPath
                             My.Settings.History_OpenDisc = .SelectedPath
+                            My.Settings.History_OpenFolder = .SelectedPath
                         End If
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
