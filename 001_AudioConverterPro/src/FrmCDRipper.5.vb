@@ -152,7 +152,7 @@ SelectTracks:
 
                 If Not Trim(Me.Label_AuthorValue.Text) = "" Then
                     Filename = Filename & "-"
-                    Filename = Filename & Me.Label_AuthorValue.Text
+                    Filename = Filename & String.Join("_", Me.Label_AuthorValue.Text.Split(Path.GetInvalidFileNameChars()))
                 End If
             Else
                 AudioSoundRecorder1.CdRippingSilenceDetectionEnable(False)
@@ -221,6 +221,7 @@ SelectTracks:
                         ' The cover is stretched to 138x132 as the background, and the jewel case
                         ' picture is drawn over it.
                         PictureBox_CD.BackgroundImage = MediaTools.ResizeImage(bmpPicture, New Size(138, 132), MediaTools.ImageSizeStyle.Stretch)
+                        bmpPicture.Dispose()
                         PictureBox_CD.Image = My.Resources.Resources.cdripper_jewelcase
                     Else
                         PictureBox_CD.BackgroundImage = Nothing
