@@ -159,6 +159,7 @@ Public Class FrmDownload
         ' playlist, skipping the licence prompt and the analysis.
         Try
             If CheckInternetConnection() = False Then
+                If DownloadIsCancelled = False Then FormElementsStatus(FormStatus.Idle)
                 MessageBox.Show(My.Resources.GlobalString.FrmDownload_StartDownload_YouNeedToBeConnectedToTheInternet, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -183,6 +184,7 @@ Public Class FrmDownload
             Dim DownloadSaveTo As String = ""
 
             '------------------------------------------------------------------------ [ PlayList ] ----
+            If StartAt = 0 Then PlayList = ""
             If PlayList = "" Then
                 FormElementsStatus(FormStatus.Analyzing)
 
