@@ -27,7 +27,7 @@ Partial Public Class FrmEdit
 
             PlayTrimmed(False)
 
-            If Button_Mute.Tag = "H" Then Player.Mute = False
+            If Button_Mute.Tag = "H" Then Player.Mute = True
 
             Player.Seek(CInt(TrackBar_Play.Value))
             ' Timer_SetPos stays stopped while the thumb is held and is restarted on MouseUp.
@@ -41,7 +41,7 @@ Partial Public Class FrmEdit
 
     Private Sub TrackBar_Play_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar_Play.MouseUp
         Try
-            If Button_Mute.Tag = "H" Then Player.Mute = False
+            If Button_Mute.Tag = "H" Then Player.Mute = True
 
             Timer_SetPos.Start()
             TrackPosIsDown = False
@@ -69,14 +69,16 @@ Partial Public Class FrmEdit
                 PlayButtonAction()
             End If
 
-            Player.Volume = TrackBar_Volume.Value
-
             ' Tag "H" marks muted and "I" marks sound on. Moving the volume switches the button
-            ' back to the sound-on image.
+            ' back to the sound-on image. The player is unmuted before the volume is sent: its
+            ' volume command ends muting by itself, and the mute command toggles.
             If Button_Mute.Tag = "H" Then
                 Button_Mute.Tag = "I"
                 Button_Mute.Image = My.Resources.edit_player_vol_on
+                Player.Mute = False
             End If
+
+            Player.Volume = TrackBar_Volume.Value
         Catch ex As Exception
             LogsForm_Add(ex.Message & " (FrmEdit.TrackBar_Volume_Scroll)", LogsSection.ErrorMsg)
         End Try
