@@ -87,11 +87,11 @@ Partial Public Class FrmEdit
                 If components IsNot Nothing Then
                     components.Dispose()
                 End If
-                ' Player and Trim are not in components, so they are disposed here by hand. Both
-                ' must have been assigned by then, because the constructor leaves them Nothing and
-                ' a Nothing here throws.
-                Me.Player.Dispose()
-                Me.Trim.Dispose()
+                ' Player and Trim are not in components, so they are disposed here by hand. Either
+                ' may still be Nothing, because the constructor leaves them Nothing until loading
+                ' assigns them.
+                If Me.Player IsNot Nothing Then Me.Player.Dispose()
+                If Me.Trim IsNot Nothing Then Me.Trim.Dispose()
             End If
         Finally
             MyBase.Dispose(disposing)
