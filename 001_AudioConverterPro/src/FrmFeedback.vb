@@ -25,8 +25,10 @@ Public Class FrmFeedback
             '
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
             '
-            Dim wc As New WebClient
-            Dim temp As String = wc.DownloadString(My.Settings.SendEmailSettingLink)
+            Dim temp As String
+            Using wc As New WebClient
+                temp = wc.DownloadString(My.Settings.SendEmailSettingLink)
+            End Using
             ' The first 20 characters of the response are the decryption key and the rest is the
             ' data; a response shorter than 20 characters throws and ends in the outer Catch.
             temp = AudioConverterPro.Activate.GetDecryptedString(Strings.Right(temp, Len(temp) - 20), Strings.Left(temp, 20))
@@ -45,13 +47,18 @@ Public Class FrmFeedback
                 Try
                     ' Only the last object returned keeps its values. If the query fails, fields
                     ' not yet set stay empty and the send goes on.
-                    Dim mos As New ManagementObjectSearcher("SELECT Name, CurrentClockSpeed, MaxClockSpeed, TotalPhysicalMemory FROM Win32_Processor")
-                    For Each objItem As ManagementBaseObject In mos.Get
-                        ProcessorName = objItem("Name").ToString
-                        ProcessorClockSpeed = objItem("CurrentClockSpeed").ToString
-                        ProcessorMaxSpeed = objItem("MaxClockSpeed").ToString
-                        TotalRAMInstalled = objItem("TotalPhysicalMemory").ToString
-                    Next
+                    Using mos As New ManagementObjectSearcher("SELECT Name, CurrentClockSpeed, MaxClockSpeed FROM Win32_Processor")
+                        For Each objItem As ManagementBaseObject In mos.Get
+                            ProcessorName = objItem("Name").ToString
+                            ProcessorClockSpeed = objItem("CurrentClockSpeed").ToString
+                            ProcessorMaxSpeed = objItem("MaxClockSpeed").ToString
+                        Next
+                    End Using
+                    Using mosRam As New ManagementObjectSearcher("SELECT TotalPhysicalMemory FROM Win32_ComputerSystem")
+                        For Each objItem As ManagementBaseObject In mosRam.Get
+                            TotalRAMInstalled = objItem("TotalPhysicalMemory").ToString
+                        Next
+                    End Using
                 Catch ex As System.Exception
                     LogsForm_Add(ex.Message & My.Resources.GlobalString.Sub_MainForm_Shown_WDFWEFV_xCvqe_EmptyErrorMessageLirarasyRegTool, LogsSection.ErrorMsg)
                 End Try
@@ -71,11 +78,11 @@ Public Class FrmFeedback
                               My.Resources.GlobalString.ProcessorSpeed & " " & ProcessorSpeed() & " " & ProcessorMaxSpeed & vbNewLine & _
                               My.Resources.GlobalString.TotalRAM & " " & MediaTools.RoundObjectSize(MediaTools.BytesConvert(TotalRAMInstalled)) & vbNewLine & _
                               My.Resources.GlobalString.Sub_MainForm_Shown_WDFWEFV_xCvqe_SystemDriveDetails17zu & " " & IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString & GetDriveFreeSize(IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString, ShowDiscSize.ConvertedSize) & vbNewLine & _
-                              My.Resources.GlobalString.TheyLikedIt & " " & TextBox_Like.Text & vbNewLine & _
-                              My.Resources.GlobalString.TheyDisLikedIt & " " & TextBox_Dislike.Text & vbNewLine & _
-                              My.Resources.GlobalString.EmailAddress2fc & " " & TextBox_Email.Text & vbNewLine
+                              My.Resources.GlobalString.TheyLikedIt & " " & Uri.EscapeDataString(TextBox_Like.Text) & vbNewLine & _
+                              My.Resources.GlobalString.TheyDisLikedIt & " " & Uri.EscapeDataString(TextBox_Dislike.Text) & vbNewLine & _
+                              My.Resources.GlobalString.EmailAddress2fc & " " & Uri.EscapeDataString(TextBox_Email.Text) & vbNewLine
                 '
-                Dim wc2 As New WebClient
+                Using wc2 As New WebClient
                 ' GetTag upper-cases the tag name. With a default of "", a missing tag leaves only
                 ' the resource suffix as the address.
                 Dim temp2 As String = GetTag(temp, My.Resources.GlobalString.LCase_FeedBack, "") & My.Resources.GlobalString.req 'The web address to send emails.
@@ -84,6 +91,7 @@ Public Class FrmFeedback
                 temp2 &= Replace(emailtext, vbNewLine, My.Resources.GlobalString.xvvxbnSC)
                 ' The response is ignored; only a thrown error counts as failure.
                 wc2.DownloadString(temp2)
+                End Using
             End If
         Catch ex As System.Exception
             ' The thank-you message below appears after a failure or a skipped post as well.
