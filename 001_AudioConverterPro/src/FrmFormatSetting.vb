@@ -281,7 +281,9 @@ Public Class FrmFormatSetting
                 ' must hold the same rows in the same order.
                 foundRows = table.Select("Maker = '" & Selected_Maker & "' AND DeviceType = '" & Selected_Device_Type & "'")
 
-                e.Graphics.FillRectangle(New SolidBrush(e.BackColor), e.Bounds)
+                Using backBrush As New SolidBrush(e.BackColor)
+                    e.Graphics.FillRectangle(backBrush, e.Bounds)
+                End Using
 
                 Dim ThumbnailName As String = CStr(foundRows(e.Index).Item("Image"))
 
@@ -306,6 +308,7 @@ Public Class FrmFormatSetting
                 End If
 
                 e.Graphics.DrawImage(bmp, e.Bounds.Left, e.Bounds.Top)
+                bmp.Dispose()
 
                 Dim srcText As String = CStr(foundRows(e.Index).Item("Title"))
 
@@ -387,7 +390,12 @@ Public Class FrmFormatSetting
             My.Settings.History_SaveMusicFolder = TextBox_OutputPath.Text
 
             'save the current value to global string
-            SettingValues = GetCurrentPresetFormatSettingData()
+            Dim PresetData As String = GetCurrentPresetFormatSettingData()
+            If PresetData = "" Then
+                ComboBox_Preset.Focus()
+                Exit Sub
+            End If
+            SettingValues = PresetData
 
             ' Setting DialogResult closes a modal form. SettingValues must already hold the chosen
             ' preset string when it does, because the caller reads it afterwards.
@@ -473,7 +481,9 @@ Public Class FrmFormatSetting
             ElseIf buttonName = "Button_RemovePreset" Then
                 If ComboBox_Preset.Items.Count > 0 Then
                     ' No is the default button, so pressing Enter does not delete.
-                    If MessageBox.Show(My.Resources.GlobalString.FrmFormatSetting_Button_AddPreset_Click_AreYouSureYouWantToDelete & ComboBox_Preset.Text & My.Resources.GlobalString.FrmFormatSetting_Button_AddPreset_Click_Preset, My.Resources.GlobalString.FrmEditVideo_Button_RemoveEQPreset_Click_Delete, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
+                    ' The title is read from foundRows, the rows the removal below indexes; the bound
+                    ' view lists a newly added row first, foundRows lists it last.
+                    If MessageBox.Show(My.Resources.GlobalString.FrmFormatSetting_Button_AddPreset_Click_AreYouSureYouWantToDelete & CStr(foundRows(ComboBox_Preset.SelectedIndex).Item("Title")) & My.Resources.GlobalString.FrmFormatSetting_Button_AddPreset_Click_Preset, My.Resources.GlobalString.FrmEditVideo_Button_RemoveEQPreset_Click_Delete, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
 
                         DataIsChanged = True
 

@@ -232,6 +232,7 @@ Public Class FormatPresetTests
             ' Restart: the preset is listed again; Remove asks, then drops it from the user file.
             main = StartConverterWithFile()
             Dim listed As List(Of String) = Nothing
+            Dim keptOpen As Boolean = False
             Try
                 UseFormatButton(main.Button_Output1,
                     Sub(dialog)
@@ -239,12 +240,17 @@ Public Class FormatPresetTests
                         dialog.ComboBox_Preset.SelectedIndex = listed.IndexOf(title)
                         Assert.True(dialog.Button_RemovePreset.Enabled)
                         dialog.Button_RemovePreset.PerformClick()
+                        ' With no preset chosen, Convert keeps the dialog open; it needs a chosen one.
+                        dialog.Button_Convert.PerformClick()
+                        keptOpen = dialog.DialogResult = DialogResult.None
+                        dialog.ComboBox_Preset.SelectedIndex = 0
                     End Sub, quiet:=False)
             Finally
                 ConversionTests.Close(main)
             End Try
 
             Assert.Contains(title, listed)
+            Assert.True(keptOpen)
             Assert.DoesNotContain(title, File.ReadAllText(UserFile))
             Assert.Equal(shipped, File.ReadAllBytes(ShippedFile))
         Finally
