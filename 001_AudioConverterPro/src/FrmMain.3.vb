@@ -174,53 +174,57 @@ Partial Public Class FrmMain
             If sender.Items(sender.SelectedIndex).ToString = "Browse..." Then
                 '# Shared
                 'INPUT
-                Dim OpenFileDialog As New OpenFileDialog()
+                Using OpenFileDialog As New OpenFileDialog()
 
-                With OpenFileDialog
-                    ' The last audio folder is used only if it still exists. Otherwise the dialog
-                    ' opens at its default location.
-                    If My.Computer.FileSystem.DirectoryExists(My.Settings.History_OpenAudioFolder) Then .InitialDirectory = My.Settings.History_OpenAudioFolder
-                    .Filter = AudioTrack_Input
-                    .FilterIndex = 1
-                    .FileName = ""
-                    .RestoreDirectory = True
-                    .Multiselect = False
-                    .CheckFileExists = True
-                    .CheckPathExists = True
-                    .ValidateNames = False
-                End With
+                    With OpenFileDialog
+                        ' The last audio folder is used only if it still exists. Otherwise the dialog
+                        ' opens at its default location.
+                        If My.Computer.FileSystem.DirectoryExists(My.Settings.History_OpenAudioFolder) Then .InitialDirectory = My.Settings.History_OpenAudioFolder
+                        .Filter = AudioTrack_Input
+                        .FilterIndex = 1
+                        .FileName = ""
+                        .RestoreDirectory = True
+                        .Multiselect = False
+                        .CheckFileExists = True
+                        .CheckPathExists = True
+                        .ValidateNames = False
+                    End With
 
-                'Audio
-                With OpenFileDialog
-                    .Title = My.Resources.GlobalString.FrmBrowseDisc_FlowLayoutPanel_Childs_Click_Open
-                    ' Blocks other file additions while the audio picker is open. This flag has to
-                    ' be set back to True once the dialog work is done.
-                    AllowToAddFile = False
+                    'Audio
+                    With OpenFileDialog
+                        .Title = My.Resources.GlobalString.FrmBrowseDisc_FlowLayoutPanel_Childs_Click_Open
+                        ' Blocks other file additions while the audio picker is open. This flag has to
+                        ' be set back to True once the dialog work is done.
+                        AllowToAddFile = False
+                        Try
 
-                    If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                        ' Remembers the folder of the chosen file for the next audio browse.
-                        My.Settings.History_OpenAudioFolder = Path.GetDirectoryName(.FileName)
+                            If .ShowDialog = Windows.Forms.DialogResult.OK Then
+                                ' Remembers the folder of the chosen file for the next audio browse.
+                                My.Settings.History_OpenAudioFolder = Path.GetDirectoryName(.FileName)
 
-                        'Get Audio information then update FileList item
-                        Dim FileInfo As String = FileList.GetFileData(sender.Tag)
-                        ' The stored file data is read, updated with the new audio track and
-                        ' written back before the visible row changes. This keeps the data and the
-                        ' row text in step.
-                        FileInfo = SetMediaInfo(FileInfo, MediaInfoType.EDIT_AUDIO_ADD, .FileName)
-                        FileList.SetFileData(sender.Tag, FileInfo)
+                                'Get Audio information then update FileList item
+                                Dim FileInfo As String = FileList.GetFileData(sender.Tag)
+                                ' The stored file data is read, updated with the new audio track and
+                                ' written back before the visible row changes. This keeps the data and the
+                                ' row text in step.
+                                FileInfo = SetMediaInfo(FileInfo, MediaInfoType.EDIT_AUDIO_ADD, .FileName)
+                                FileList.SetFileData(sender.Tag, FileInfo)
 
-                        'Update FileList Item
-                        FileList.AddAudioTrack(sender.Tag, Path.GetFileName(.FileName))
-                    Else
-                        ' On cancel, the selector goes back to its first entry, so "Browse..."
-                        ' does not stay selected.
-                        sender.SelectedIndex = 0
-                    End If
+                                'Update FileList Item
+                                FileList.AddAudioTrack(sender.Tag, Path.GetFileName(.FileName))
+                            Else
+                                ' On cancel, the selector goes back to its first entry, so "Browse..."
+                                ' does not stay selected.
+                                sender.SelectedIndex = 0
+                            End If
 
-                    ' Re-enables file additions after the picker closes, whether the user picked a
-                    ' file or cancelled.
-                    AllowToAddFile = True
-                End With
+                        Finally
+                            ' Re-enables file additions after the picker closes, whether the user picked a
+                            ' file or cancelled.
+                            AllowToAddFile = True
+                        End Try
+                    End With
+                End Using
             End If
 
             '### Identify that file is edited
