@@ -26,7 +26,7 @@ Partial Public Class FrmMain
                 End If
 
                 ' Play is hidden for items whose original path is the application's temp folder.
-                If LCase(ContextMenuStripFile) = Application.StartupPath + My.Settings.TempFolder Then
+                If LCase(ContextMenuStripFile) = LCase(Application.StartupPath + My.Settings.TempFolder) Then
                     ContextMenu_FileList.Items("Play_MenuItem").Visible = False
                 Else
                     ContextMenu_FileList.Items("Play_MenuItem").Visible = True
@@ -150,7 +150,7 @@ Partial Public Class FrmMain
             End Select
 
         Catch ex As Exception
-
+            LogsForm_Add(ex.Message + vbNewLine, LogsSection.ErrorMsg)
         End Try
 
     End Sub
@@ -257,6 +257,8 @@ Partial Public Class FrmMain
 
                     End If
 
+                    Rename_Frm.Dispose()
+
                 Case "AddBeforeName"
 
                     Dim Rename_Frm As New FrmRename : Rename_Frm.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.AddBeforeName
@@ -266,6 +268,8 @@ Partial Public Class FrmMain
                         FileList.RenameAll(FileListControl.Rename_All.AddBeforeName, CleanInput(Trim(Rename_Frm.Txt_Input.Text)), "")
 
                     End If
+
+                    Rename_Frm.Dispose()
 
                 Case "AddAfterName"
 
@@ -279,6 +283,8 @@ Partial Public Class FrmMain
 
                     End If
 
+                    Rename_Frm.Dispose()
+
                 Case "ReplaceText"
 
                     Dim Replace_Frm As New FrmReplace()
@@ -291,6 +297,8 @@ Partial Public Class FrmMain
                         FileList.RenameAll(FileListControl.Rename_All.Replace, OldText, NewText)
 
                     End If
+
+                    Replace_Frm.Dispose()
 
                 Case "RenameToFileName"
 
