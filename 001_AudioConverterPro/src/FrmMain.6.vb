@@ -38,6 +38,7 @@ Partial Public Class FrmMain
                         MainModule.AllowToAddFile = True
                     End With
                 Catch ex As Exception
+                    MainModule.AllowToAddFile = True
                     MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                     ' The sender's name is logged so the failing button can be identified.
                     MainModule.LogsForm_Add(ex.Message & My.Resources.GlobalString.View_CrashReportOnLogsSingle & sender.Name, MainModule.LogsSection.ErrorMsg)
@@ -68,6 +69,7 @@ Partial Public Class FrmMain
                         MainModule.AllowToAddFile = True
                     End With
                 Catch ex As Exception
+                    MainModule.AllowToAddFile = True
                     MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                     MainModule.LogsForm_Add(ex.Message & My.Resources.GlobalString.View_CrashReportOnLogsSingle & sender.Name, MainModule.LogsSection.ErrorMsg)
                 End Try
@@ -75,12 +77,13 @@ Partial Public Class FrmMain
             Case "Button_NextInfo"
             Case "PictureBox_DVD", "SongModeBasic_Button_AddSuggestedDisc", "Button_AddDVD", "AddDVDMenu"
                 TrainingMotion.Hide()
-                Dim FrmBrowseDisc As New FrmBrowseDisc
-                FrmBrowseDisc.Text = My.Resources.GlobalString.FrmMain_Buttons_ClickAction_PleaseChooseDVDSource
-                If FrmBrowseDisc.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
-                ' A blank or whitespace-only path adds nothing.
-                If Trim(FrmBrowseDisc.SelectedPath) = "" Then Exit Sub
-                MediaTools.AddDVD(FrmBrowseDisc.SelectedPath)
+                Using FrmBrowseDisc As New FrmBrowseDisc
+                    FrmBrowseDisc.Text = My.Resources.GlobalString.FrmMain_Buttons_ClickAction_PleaseChooseDVDSource
+                    If FrmBrowseDisc.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+                    ' A blank or whitespace-only path adds nothing.
+                    If Trim(FrmBrowseDisc.SelectedPath) = "" Then Exit Sub
+                    MediaTools.AddDVD(FrmBrowseDisc.SelectedPath)
+                End Using
             Case "Button_WebMusic", "Button_AddURL", "AddURLMenu"
                 TrainingMotion.Hide()
                 ' In admin mode the download window is modeless; otherwise it blocks the main
