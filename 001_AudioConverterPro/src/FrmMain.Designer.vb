@@ -215,7 +215,7 @@ Partial Class FrmMain
         Me.TableLayoutPanel_Output.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.999102!))
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output7, 7, 0)
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Search, 9, 0)
-        Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output4, 2, 0)
+        Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output4, 3, 0)
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output1, 0, 0)
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output2, 1, 0)
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output3, 2, 0)
