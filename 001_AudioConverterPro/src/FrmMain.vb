@@ -214,10 +214,10 @@ Partial Public Class FrmMain
         Try
             If AllowToAddFile = True Then
 
-                ' A drop is handled only when the app was started with exactly one command-line
+                ' A drop is handled only when the app was started with at most one command-line
                 ' argument and no job is running. With And, IsBusy is called even when the count
                 ' test fails.
-                If My.Application.CommandLineArgs.Count = 1 _
+                If My.Application.CommandLineArgs.Count <= 1 _
                     And Converter.IsBusy() = False Then
 
                     ' Only the first dropped item decides the path. If it is a folder, the other
