@@ -49,11 +49,11 @@ Public Class FrmNewFormatSetting
                 ' These lines run after the format combo is filled, because the lists they search
                 ' are built by that cascade. Each selection raises SelectedIndexChanged and may
                 ' rebuild the lists of the combos after it.
-                FindComboData(ComboBox_Audiobitrate, GetPresetInfo(FormatData, PresetValue.PRESET_AUDIO_BITRATE))
                 FindComboData(ComboBox_AudioCodec, GetPresetInfo(FormatData, PresetValue.PRESET_AUDIO_CODEC))
                 FindComboData(ComboBox_Samplerate, GetPresetInfo(FormatData, PresetValue.PRESET_AUDIO_SAMPLE_RATE))
                 FindComboData(ComboBox_Channels, GetPresetInfo(FormatData, PresetValue.PRESET_AUDIO_CHANNELS))
                 FindComboData(ComboBox_AudioBitSize, GetPresetInfo(FormatData, PresetValue.PRESET_AUDIO_BITSIZE))
+                FindComboData(ComboBox_Audiobitrate, GetPresetInfo(FormatData, PresetValue.PRESET_AUDIO_BITRATE))
 
                 Dim PresetIcon As String = String.Empty
 
@@ -202,7 +202,7 @@ Public Class FrmNewFormatSetting
             ' stays selected.
             If sender.Name = "ComboBox_AudioCodec" Then
                 FillComboData(ComboBox_Samplerate, GetFormatInfo(GetFormat, "audio_samplerate_" & ComboBox_AudioCodec.Text), 0, "", ComboBox_Samplerate.Text)
-                FillComboData(ComboBox_Channels, GetFormatInfo(GetFormat, "audio_channels_" & ComboBox_AudioCodec.Text), 0, "", AudioChannelStrt)
+                FillComboData(ComboBox_Channels, GetFormatInfo(GetFormat, "audio_channels_" & ComboBox_AudioCodec.Text), 0, "", ConvertStr)
                 FillComboData(ComboBox_AudioBitSize, GetFormatInfo(GetFormat, "audio_bitsize_" & ComboBox_AudioCodec.Text), 0, "", ComboBox_AudioBitSize.Text)
                 ' Each refill raised this handler again, and the last one set the bitrate list from
                 ' the new channels; the channel token read above is from before the refill.
@@ -336,13 +336,13 @@ Public Class FrmNewFormatSetting
                 If ComboBox_AudioBitSize.Text = Value_Auto Then
                     AudioBitSize = "0"
                 Else
-                    AudioBitSize = Trim(Replace(ComboBox_AudioBitSize.Text, "[Default]", ""))
+                    AudioBitSize = Trim(Replace(ComboBox_AudioBitSize.Text, Value_Auto, ""))
                 End If
 
                 If ComboBox_Samplerate.Text = Value_Auto Then
                     AudioSamplerate = "0"
                 Else
-                    AudioSamplerate = Trim(Replace(ComboBox_Samplerate.Text, "[Default]", ""))
+                    AudioSamplerate = Trim(Replace(ComboBox_Samplerate.Text, Value_Auto, ""))
                 End If
 
                 If ComboBox_Audiobitrate.Text <> Value_Auto Then
