@@ -46,9 +46,9 @@ Public Class FrmNewPreset
     End Sub
 
     Private Sub TextBox_Name_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Name.KeyPress
-        ' Enter sets the result directly, without checking whether OK is enabled; setting
+        ' Enter sets the result directly when the name is not blank; setting
         ' DialogResult closes a modally shown dialog.
-        If e.KeyChar = Chr(Keys.Enter) Then
+        If e.KeyChar = Chr(Keys.Enter) AndAlso Trim(TextBox_Name.Text) <> "" Then
             Me.DialogResult = DialogResult.OK
         End If
 
