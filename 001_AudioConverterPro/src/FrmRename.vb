@@ -51,13 +51,13 @@ Public Class FrmRename
                     ' Control characters pass so that Backspace and Enter still work. Char.IsDigit
                     ' also accepts non-ASCII Unicode digits.
                     If Not Char.IsDigit(e.KeyChar) And Not Char.IsControl(e.KeyChar) Then e.Handled = True
-                    If e.KeyChar = ChrW(Keys.Enter) Then
+                    If e.KeyChar = ChrW(Keys.Enter) AndAlso Trim(Txt_Input.Text) <> "" Then
                         Me.DialogResult = System.Windows.Forms.DialogResult.OK
                     End If
                 Case Else
-                    ' Only ASCII letters and digits survive CleanInput, so any other character is
-                    ' blocked.
-                    If CleanInput(e.KeyChar) = "" Then
+                    ' Only ASCII letters and digits survive CleanInput, so any other character
+                    ' except Backspace is blocked.
+                    If CleanInput(e.KeyChar) = "" AndAlso e.KeyChar <> ControlChars.Back Then
                         e.Handled = True
                     End If
             End Select
