@@ -29,13 +29,13 @@ Public Class FrmReplace
     Private Sub Txt_Find_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Txt_Find.KeyPress
 
         ' An empty result means the typed character is not allowed, so it is discarded.
-        If CleanInput(CStr(e.KeyChar)) = "" Then
+        If e.KeyChar <> ControlChars.Back AndAlso CleanInput(CStr(e.KeyChar)) = "" Then
             e.Handled = True
         End If
     End Sub
     Private Sub Txt_Replace_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Txt_Replace.KeyPress
 
-        If CleanInput(CStr(e.KeyChar)) = "" Then
+        If e.KeyChar <> ControlChars.Back AndAlso CleanInput(CStr(e.KeyChar)) = "" Then
             e.Handled = True
         End If
     End Sub
