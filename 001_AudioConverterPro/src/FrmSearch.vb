@@ -12,6 +12,7 @@ Public Class FrmSearch
 
     Private IsSearchingDB As Boolean = False
     Private CancelSearchingDB As Boolean = False
+    Private RestartSearchDB As Boolean = False
     Private FormIsLoaded As Boolean = False
     ''' <summary>
     ''' This stays empty until a preset is picked.
@@ -72,6 +73,7 @@ Public Class FrmSearch
         ' Closing during a search raises the cancel flag so the loop stops at its next row.
         If IsSearchingDB = True Then
             CancelSearchingDB = True
+            RestartSearchDB = False
         End If
 
         ' The form is disposed only when the user closes it, not for other close reasons.
@@ -102,10 +104,13 @@ Public Class FrmSearch
     End Sub
 
     Private Sub TextBox_Search_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox_Search.KeyUp
-        ' A new search starts only when none is running, so two SearchDB loops never run at once.
+        ' A new search starts only when none is running, so two SearchDB loops never run at once;
+        ' otherwise the running search starts again once it has stopped.
         If IsSearchingDB = False Then
             CancelSearchingDB = False
             SearchDB()
+        Else
+            RestartSearchDB = True
         End If
     End Sub
 
@@ -216,8 +221,16 @@ Public Class FrmSearch
 
             IsSearchingDB = False
 
-            ' An empty result for a non-empty query is logged with the text that was searched.
-            If FlowLayoutPanel_Found.Controls.Count = 0 And TextBox_Search.Text <> "" Then
+            If RestartSearchDB = True Then
+                RestartSearchDB = False
+                CancelSearchingDB = False
+                SearchDB()
+                Exit Sub
+            End If
+
+            ' An empty result for a non-empty query that ran to the end is logged with the text
+            ' that was searched.
+            If FlowLayoutPanel_Found.Controls.Count = 0 And TextBox_Search.Text <> "" And CancelSearchingDB = False Then
                 MainModule.LogsForm_Add("" & TextBox_Search.Text, MainModule.LogsSection.ErrorMsg)
             End If
 
@@ -303,6 +316,7 @@ Public Class FrmSearch
             ' row lookup.
             If IsSearchingDB = True Then
                 CancelSearchingDB = True
+                RestartSearchDB = False
                 My.Application.DoEvents()
             End If
 
