@@ -54,7 +54,7 @@ Partial Module MediaTools
 
                 Next x
             Next y
-            ReplaceImageColor = MyBitmap.Clone()
+            ReplaceImageColor = MyBitmap
 
         Catch ex As Exception
             LogsForm_Add(ex.Message & vbCrLf & "Source : " & ColorOld.ToString & vbCrLf & "Destination : " & ColorNew.ToString & vbCrLf & "Search Tolerance : " & Tolerance.ToString & vbCrLf, LogsSection.ErrorMsg)
