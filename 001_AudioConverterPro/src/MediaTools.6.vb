@@ -93,8 +93,8 @@ Partial Module MediaTools
             If Val(Str_Info) = 0 Then
                 Str_Info = ""
             Else
-                ' Integer division by 1000: 44100 gives "44 Hz ".
-                Str_Info = CLng(Val(Str_Info)) \ 1000 & " Hz "
+                ' The rate is shown as is: 44100 gives "44100 Hz ".
+                Str_Info = CLng(Val(Str_Info)) & " Hz "
             End If
 
             If Val(Str_Chanel) = 0 Then
@@ -142,7 +142,7 @@ Partial Module MediaTools
 
         For Each item As String In FilePathList
 
-            If File.GetAttributes(item) <> FileAttributes.Directory Then
+            If (File.GetAttributes(item) And FileAttributes.Directory) <> FileAttributes.Directory Then
                 Try
 
                     Dim TypeName As String = ""
@@ -157,7 +157,7 @@ Partial Module MediaTools
                         AddDVD(Path.GetDirectoryName(item))
                         ' A DVD entry hands off to AddDVD and ends the batch, so later paths are
                         ' not processed.
-                        Exit Sub
+                        GoTo finish
                     Else
                         MediaType = ConverterControl.InputTypeName.Undefined
                     End If
@@ -192,7 +192,7 @@ Partial Module MediaTools
 
                     Dim MediaRawInfo As String = NewConverter.GetMediaInfo_RAW(MediaType, item, "")
                     ' Empty raw info ends processing for all remaining paths.
-                    If MediaRawInfo = "" Then Exit Sub
+                    If MediaRawInfo = "" Then GoTo finish
 
                     Dim FileInformation As New FileInfo(item)
 
