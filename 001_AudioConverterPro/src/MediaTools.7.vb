@@ -30,6 +30,7 @@ Partial Module MediaTools
             ' An unreadable disc ends the add quietly, with only the wait form closed.
             If DVDInfo = "" Then
                 WaitForm_Hide()
+                Conv.Dispose()
                 Exit Sub
             End If
             If DVDInfo = "" Then
@@ -147,7 +148,7 @@ ExitThisSub:
         Try
             Dim mediaInfo As String = Conv.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsBluray, BlurayPath, "")
             ' This returns before the wait form is shown, so there is nothing to hide.
-            If mediaInfo = "" Then Exit Sub
+            If mediaInfo = "" Then Conv.Dispose() : Exit Sub
 
             Dim CurrentClip As Integer
             TotalTracksCount = Val(GetMediaInfo(mediaInfo, MediaInfoType.BLURAY_TOTAL_TITLES, ""))
