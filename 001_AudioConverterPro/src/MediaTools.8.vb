@@ -18,8 +18,8 @@ Partial Module MediaTools
             Dim AspectRounded As String = Math.Round(Width / Height, 2)
             Dim AspectRatio As String = ""
 
-            Select Case AspectRounded
-                Case "1.52" : AspectRatio = "3:2"
+            Select Case Math.Round(Width / Height, 2).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                Case "1.5", "1.52" : AspectRatio = "3:2"
                 Case "1.33" : AspectRatio = "4:3"
                 Case "1.25" : AspectRatio = "5:4"
                 Case "1.78" : AspectRatio = "16:9"
