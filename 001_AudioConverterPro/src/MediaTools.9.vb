@@ -19,7 +19,7 @@ Partial Module MediaTools
                     ' Decimal.Divide converts the original string. If that conversion fails, the
                     ' Catch returns the input unchanged.
                     If Val(BytesConvert(Decimal.Divide(ObjectSize, i))) >= 1000 Then
-                        ObjectSize = "" + My.Resources.GlobalString.RoundObjectSize_KB
+                        ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, KB)) + "" + My.Resources.GlobalString.RoundObjectSize_KB
                     Else
                         ObjectSize = Val(ObjectSize) / 1 & My.Resources.GlobalString.RoundObjectSize_Bytes
                     End If
@@ -28,7 +28,7 @@ Partial Module MediaTools
                 Case KB To MB - 1 'KB
                     ' Once the converted value reaches 1000, the next larger unit is used instead.
                     If Val(BytesConvert(Decimal.Divide(ObjectSize, KB))) >= 1000 Then
-                        ObjectSize = "" + My.Resources.GlobalString.RoundObjectSize_MB
+                        ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, MB)) + "" + My.Resources.GlobalString.RoundObjectSize_MB
                     Else
                         ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, KB)) + "" + My.Resources.GlobalString.RoundObjectSize_KB
                     End If
@@ -36,17 +36,17 @@ Partial Module MediaTools
                     If Val(BytesConvert(Decimal.Divide(ObjectSize, MB))) < 1000 Then
                         ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, MB)) + "" + My.Resources.GlobalString.RoundObjectSize_MB
                     Else
-                        ObjectSize = "" + My.Resources.GlobalString.RoundObjectSize_GB
+                        ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, GB)) + "" + My.Resources.GlobalString.RoundObjectSize_GB
                     End If
                 Case GB To TB - 1 'GB
                     If Val(BytesConvert(Decimal.Divide(ObjectSize, GB))) < 1000 Then
                         ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, GB)) + "" + My.Resources.GlobalString.RoundObjectSize_GB
                     Else
-                        ObjectSize = "" + My.Resources.GlobalString.RoundObjectSize_TB
+                        ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, TB)) + "" + My.Resources.GlobalString.RoundObjectSize_TB
                     End If
                 Case TB To PB - 1 'TB
                     If Val(BytesConvert(Decimal.Divide(ObjectSize, TB))) >= 1000 Then
-                        ObjectSize = "" + My.Resources.GlobalString.RoundObjectSize_PB
+                        ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, PB)) + "" + My.Resources.GlobalString.RoundObjectSize_PB
                     Else
                         ObjectSize = BytesConvert(Decimal.Divide(ObjectSize, TB)) + "" + My.Resources.GlobalString.RoundObjectSize_TB
                     End If
@@ -125,6 +125,8 @@ Partial Module MediaTools
             ' (50,100). A larger image gets negative offsets and is clipped evenly on both sides.
             g.DrawImage(image, (CanvasSize.Width - image.Width) \ 2, (CanvasSize.Height - image.Height) \ 2,
                         image.Width, image.Height)
+            br.Dispose()
+            g.Dispose()
             Return b
         Catch ex As Exception
             LogsForm_Add(ex.Message & " - Error with Expanding the Image. image= " & IsNothing(image).ToString & ". CanvasSize= " & CanvasSize.Width.ToString & "x" & CanvasSize.Height.ToString &
