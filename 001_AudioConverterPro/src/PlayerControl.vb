@@ -143,8 +143,8 @@ Public Class PlayerControl
         Set(ByVal value As Integer)
             SendCommand("af volume")
             ' The stored value is divided by ten with floating division, so 25 sends "af volume
-            ' 2.5 1". The decimal separator follows the current culture.
-            SendCommand("af volume " & (value / 10).ToString & " 1")
+            ' 2.5 1". The decimal separator is always a period.
+            SendCommand("af volume " & (value / 10).ToString(System.Globalization.CultureInfo.InvariantCulture) & " 1")
 
             _VolumeFilter = value
         End Set
@@ -169,7 +169,7 @@ Public Class PlayerControl
             Return _Volume
         End Get
         Set(value As Integer)
-            SendCommand("volume " & _Volume.ToString)
+            SendCommand("volume " & value.ToString)
             _Volume = value
         End Set
     End Property
@@ -192,7 +192,7 @@ Public Class PlayerControl
             Return _Mute
         End Get
         Set(ByVal value As Boolean)
-            SendCommand("mute")
+            If value <> _Mute Then SendCommand("mute")
 
             _Mute = value
         End Set
@@ -418,7 +418,7 @@ Public Class PlayerControl
 
 
             If InStr(LineSTD, "ANS_time_pos=") <> 0 Then
-                ValIni = Val(Split(Trim(LineSTD.Substring(LineSTD.IndexOf("ANS_time_pos=") + 2)), ".", -1, CompareMethod.Text)(0))
+                ValIni = Val(Split(Trim(LineSTD.Substring(LineSTD.IndexOf("ANS_time_pos=") + Len("ANS_time_pos="))), ".", -1, CompareMethod.Text)(0))
             End If
 
 
@@ -672,8 +672,8 @@ Public Class PlayerControl
             If Not Mute Then : para_options = para_options & " -volume " & Volume.ToString & "" : End If
 
             If StartTime <> "" Then
-                If Val(StartTime) > Val(DurationTime) Then : StartTime = "" : End If
-                para_options = para_options & " -ss " & StartTime
+                If DurationTime <> "" AndAlso Val(StartTime) > Val(DurationTime) Then : StartTime = "" : End If
+                If StartTime <> "" Then : para_options = para_options & " -ss " & StartTime : End If
             End If
             If DurationTime <> "" Then : para_options = para_options & " -endpos " & DurationTime : End If
 
