@@ -21,6 +21,7 @@ Public NotInheritable Class SplashScreen
             ' Stretched to the full form size; with no matching mode, imgBack stays Nothing and
             ' the draw fails into the log.
             pevent.Graphics.DrawImage(imgBack, New Rectangle(0, 0, Me.Width, Me.Height))
+            imgBack.Dispose()
         Catch ex As Exception
             LogsForm_Add(ex.Message + Environment.NewLine, LogsSection.ErrorMsg)
         End Try
