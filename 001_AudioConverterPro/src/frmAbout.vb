@@ -25,7 +25,8 @@ Public Class frmAbout
         Button_Site.BackColor = Color.Green
         Label_Copyright.Text = My.Resources.GlobalString.FrmAbout_Load_2018EvlaRixIncAllRightsReserved
         Label_Version.Text = My.Resources.GlobalString.frmAbout_FrmAbout_Load_Version
-        Label_Ver.Text = Replace(My.Application.Info.Version.ToString(), "0.0", "")
+        Dim appVersion As Version = My.Application.Info.Version
+        Label_Ver.Text = appVersion.ToString(If(appVersion.Revision > 0, 4, If(appVersion.Build > 0, 3, 2)))
         Button_Twitter.FlatAppearance.BorderSize = 0
         Button_FaceBook.FlatAppearance.BorderSize = 0
         Button_Site.FlatAppearance.BorderSize = 0

@@ -190,7 +190,7 @@ Public Class AppDialogTests
                     f.Close()
                 End Sub)
         Next
-        Assert.Equal({"AudioStartPanel.frmAbout 1.0.0", "AudioConverterPro.frmAbout 4.1."}, seen)
+        Assert.Equal({"AudioStartPanel.frmAbout 1.0.0", "AudioConverterPro.frmAbout 4.1"}, seen)
         panel.Hide()
         converter.Close()
     End Sub
