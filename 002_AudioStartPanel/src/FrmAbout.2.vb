@@ -86,8 +86,8 @@ Public Class FrmAbout
         System.Diagnostics.Process.Start(My.Settings.URL_Policy)
     End Sub
     Private Sub FrmAbout_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        SecondImage.Dispose()
         If e.CloseReason = CloseReason.UserClosing Then
-            SecondImage.Dispose()
             MyBase.Dispose()
         End If
     End Sub
@@ -110,7 +110,9 @@ Public Class FrmAbout
         Me.BackColor = SkinColors.Color_Button
         FirstImage = Nothing
         ' Scaled to the picture box size, because Paint draws it unscaled at the origin.
-        SecondImage = New Bitmap(My.Resources.About, PictureBox_About.Size)
+        Using aboutSource As Image = My.Resources.About
+            SecondImage = New Bitmap(aboutSource, PictureBox_About.Size)
+        End Using
         PictureBox_About.BackColor = SkinColors.Color_Button
         PictureBox_About.Refresh()
         Button_GPlus.BackColor = Color.FromArgb(214, 45, 32)
