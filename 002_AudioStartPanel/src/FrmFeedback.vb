@@ -40,14 +40,17 @@ Public Class FrmFeedback
 
                 Dim SystemInformation As String = Screen.PrimaryScreen.Bounds.Width.ToString & "x" & Screen.PrimaryScreen.Bounds.Height.ToString
                 Try
-                    Dim wm As New ManagementObjectSearcher("SELECT * from Win32_Processor")
-                    ' With several processors, only the last one's values are kept.
-                    For Each Wr As ManagementBaseObject In wm.Get()
-                        ProcessorName = Wr.Item("Name").ToString
-                        ProcessorCode = Wr.Item("ProcessorID").ToString
-                        ComputerSystemManufacturer = Wr.Item("Manufacturer").ToString
-                        ComputerSystemModel = Wr.Item("Caption").ToString
-                    Next
+                    Using wm As New ManagementObjectSearcher("SELECT * from Win32_Processor")
+                        Using results As ManagementObjectCollection = wm.Get()
+                            ' With several processors, only the last one's values are kept.
+                            For Each Wr As ManagementBaseObject In results
+                                ProcessorName = Wr.Item("Name").ToString
+                                ProcessorCode = Wr.Item("ProcessorID").ToString
+                                ComputerSystemManufacturer = Wr.Item("Manufacturer").ToString
+                                ComputerSystemModel = Wr.Item("Caption").ToString
+                            Next
+                        End Using
+                    End Using
                 Catch ex As Exception
                     MainModule.LogsForm_Add(ex.Message & " ", MainModule.LogsSection.ErrorMsg)
                 End Try
@@ -67,7 +70,7 @@ Public Class FrmFeedback
                                            "Processor cores: " & Environment.ProcessorCount.ToString & vbCrLf &
                                            "Processor max speed: " & MainModule.ProcessorSpeed() & vbCrLf &
                                            ComputerSystemManufacturer & vbCrLf &
-                                           "Total disc space: " & MainModule.RoundObjectSize(MainModule.BytesConvert(ComputerSystemModel)) & vbCrLf &
+                                           "Total disc space: " & MainModule.RoundObjectSize(New System.IO.DriveInfo(System.IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar)).TotalSize.ToString) & vbCrLf &
                                            "Free disc space on " & System.IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString & MainModule.GetDriveFreeSize(System.IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString, MainModule.ShowDiscSize.ConvertedSize) & vbCrLf & vbCrLf &
                                            "Tell us what you liked: " & vbCrLf & TextBox_Like.Text & vbCrLf & vbCrLf &
                                            "Tell us what you didn't like or what went wrong: " & vbCrLf & TextBox_Dislike.Text & vbCrLf & vbCrLf &
@@ -80,8 +83,10 @@ Public Class FrmFeedback
             End If
         Catch ex As Exception
             MainModule.LogsForm_Add(ex.Message & " ", MainModule.LogsSection.ErrorMsg)
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
-        ' The thanks appear even when the send was skipped by the checks above or failed.
+        ' The thanks appear even when the send was skipped by the checks above.
         MessageBox.Show(GlobalString.FrmFeedback_Button_Send_Click_ThankYouForTakingTheTimeToSendUsFeedback, "", MessageBoxButtons.OK, MessageBoxIcon.None)
         Me.Close()
     End Sub
