@@ -1,5 +1,6 @@
 Imports AudioStartPanel.SkinColors
 Imports System.Drawing.Color
+Imports System.Text.RegularExpressions
 Public Class FrmLogs
 	''' <summary>
 	''' One handler serves all fifteen colour buttons. Each button's BackColor holds its setting,
@@ -75,7 +76,7 @@ Public Class FrmLogs
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Const Color_Button = System.Drawing.Color.FromArgb", "")
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Const Color_ButtonIcon = System.Drawing.Color.FromArgb", "")
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Color_ButtonIcon", "")
-		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Color_Button", "Const Color_Button = System.Drawing.Color.FromArgb")
+		TextBox_Skin.Text = Regex.Replace (TextBox_Skin.Text, "Color_Button\b", "Const Color_Button = System.Drawing.Color.FromArgb")
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Color_ButtonText", "Const Color_ButtonText = System.Drawing.Color.FromArgb")
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Color_ButtonDisable", "Const Color_ButtonDisable = System.Drawing.Color.FromArgb")
 		'APPLY SKIN
@@ -121,7 +122,7 @@ Public Class FrmLogs
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Const Color_Button = System.Drawing.Color.FromArgb", "")
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Const Color_ButtonIcon = System.Drawing.Color.FromArgb", "")
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Color_ButtonIcon", "")
-		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Color_Button", "Const Color_Button = System.Drawing.Color.FromArgb")
+		TextBox_Skin.Text = Regex.Replace (TextBox_Skin.Text, "Color_Button\b", "Const Color_Button = System.Drawing.Color.FromArgb")
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Color_ButtonText", "Const Color_ButtonText = System.Drawing.Color.FromArgb")
 		TextBox_Skin.Text = Replace (TextBox_Skin.Text, "Color_ButtonDisable", "Const Color_ButtonDisable = System.Drawing.Color.FromArgb")
 	End Sub
