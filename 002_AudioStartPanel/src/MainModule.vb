@@ -63,7 +63,7 @@ Module MainModule
             Dim report As String = My.Application.Info.ProductName + vbNewLine + My.Application.Info.Version.ToString() + vbNewLine + Activate.IsAppActivated.ToString() + vbNewLine + Activate.GetActivationInfo() + vbNewLine + GetOSVersion() + vbNewLine + Original_OS_Language + vbNewLine + Trim(My.Computer.Registry.GetValue(My.Settings.RegistryPath, "Set_Language", "")) + vbNewLine + Screen.PrimaryScreen.Bounds.Width.ToString() + "x" + Screen.PrimaryScreen.Bounds.Height.ToString() + vbNewLine + MainModule.screen_dpi_size.ToString + vbNewLine + GetAntivirus() + vbNewLine + Report_ErrorMsg + vbNewLine
             ' Line breaks are removed so the whole report can be appended to the Email tag value
             ' and requested as one string.
-            Dim mailaddress As String = GetTag(message, "Email", "") + "" + Replace(report, vbNewLine, "")
+            Dim mailaddress As String = GetTag(message, "Email", "") + "" + Uri.EscapeDataString(Replace(report, vbNewLine, ""))
 
             Call New System.Net.WebClient().DownloadString(mailaddress)
 
@@ -369,7 +369,7 @@ Module MainModule
                     End If
                 Next
             Next
-            Return CType(bm.Clone, Image)
+            Return bm
         Catch ex As Exception
             LogsForm_Add(ex.Message + " (Function ""ReplaceImageColor"": """ + ColorOld.ToString + """ """ + ColorNew.ToString + """ """ + Tolerance.ToString + """)", LogsSection.ErrorMsg)
             Return Image
