@@ -4,7 +4,9 @@ Public NotInheritable Class SplashScreen
         Try
             ' The base background fill is skipped, and the picture is stretched over the whole
             ' borderless form.
-            pevent.Graphics.DrawImage(My.Resources.Splash, New Rectangle(0, 0, Width, Height))
+            Using splashImage As Image = My.Resources.Splash
+                pevent.Graphics.DrawImage(splashImage, New Rectangle(0, 0, Width, Height))
+            End Using
         Catch ex As Exception
             LogsForm_Add(ex.Message & "frmAbout", LogsSection.ErrorMsg)
         End Try
