@@ -94,8 +94,11 @@ Public Class FrmFeedback
                 End Using
             End If
         Catch ex As System.Exception
-            ' The thank-you message below appears after a failure or a skipped post as well.
+            ' A failure is shown and the form stays open with the text; a skipped post is still
+            ' thanked below.
             LogsForm_Add(ex.Message & My.Resources.GlobalString.Sub_uConvert_MP3_Tags_Load_WGWerGer1e1orrerTryAgain, LogsSection.ErrorMsg)
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         '
         MessageBox.Show(My.Resources.GlobalString.FrmFeedback_Button_Send_Click_ThankYouForTakingTheTimeToSendUsFeedback, "", MessageBoxButtons.OK, MessageBoxIcon.None)
