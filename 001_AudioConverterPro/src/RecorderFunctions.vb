@@ -1,7 +1,7 @@
 Namespace Functions
 
     ''' <summary>
-    ''' Small helpers of the recorder window's wave editor (FrmAudioRecorder.8.vb imports this
+    ''' Small helpers of the recorder window's wave editor (FrmAudioRecorder.SelectionTime.vb imports this
     ''' namespace). They hand the work to the AudioSoundEditor control and its helper objects.
     ''' </summary>
     Public Module RecorderFunctions
@@ -111,7 +111,7 @@ Namespace Functions
 
 End Namespace
 
-''' <summary>Texts of the record button (FrmAudioRecorder.7.vb).</summary>
+''' <summary>Texts of the record button (FrmAudioRecorder.EditorEvents.vb).</summary>
 Public Enum LangKey
     Rec_Start
     Rec_Resume
