@@ -60,7 +60,7 @@ Public Class FrmFeedback
                         Next
                     End Using
                 Catch ex As System.Exception
-                    LogsForm_Add(ex.Message & My.Resources.GlobalString.Sub_MainForm_Shown_WDFWEFV_xCvqe_EmptyErrorMessageLirarasyRegTool, LogsSection.ErrorMsg)
+                    LogsForm_Add(ex.Message & My.Resources.GlobalString.ProcessorDetailsFailed, LogsSection.ErrorMsg)
                 End Try
                 Dim emailtext As String = My.Application.Info.ProductName & ":" & vbNewLine & _
                               My.Resources.GlobalString.ApplicationVersion & " " & My.Application.Info.Version.ToString & vbNewLine & _
@@ -77,10 +77,10 @@ Public Class FrmFeedback
                               My.Resources.GlobalString.ProcessorNumCores & " " & Environment.ProcessorCount.ToString & vbNewLine & _
                               My.Resources.GlobalString.ProcessorSpeed & " " & ProcessorSpeed() & " " & ProcessorMaxSpeed & vbNewLine & _
                               My.Resources.GlobalString.TotalRAM & " " & MediaTools.RoundObjectSize(MediaTools.BytesConvert(TotalRAMInstalled)) & vbNewLine & _
-                              My.Resources.GlobalString.Sub_MainForm_Shown_WDFWEFV_xCvqe_SystemDriveDetails17zu & " " & IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString & GetDriveFreeSize(IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString, ShowDiscSize.ConvertedSize) & vbNewLine & _
+                              My.Resources.GlobalString.SystemDrive & " " & IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString & GetDriveFreeSize(IO.Path.GetPathRoot(Environment.SystemDirectory & IO.Path.DirectorySeparatorChar).ToString, ShowDiscSize.ConvertedSize) & vbNewLine & _
                               My.Resources.GlobalString.TheyLikedIt & " " & Uri.EscapeDataString(TextBox_Like.Text) & vbNewLine & _
                               My.Resources.GlobalString.TheyDisLikedIt & " " & Uri.EscapeDataString(TextBox_Dislike.Text) & vbNewLine & _
-                              My.Resources.GlobalString.EmailAddress2fc & " " & Uri.EscapeDataString(TextBox_Email.Text) & vbNewLine
+                              My.Resources.GlobalString.EmailAddress & " " & Uri.EscapeDataString(TextBox_Email.Text) & vbNewLine
                 '
                 Using wc2 As New WebClient
                 ' GetTag upper-cases the tag name. With a default of "", a missing tag leaves only
@@ -88,7 +88,7 @@ Public Class FrmFeedback
                 Dim temp2 As String = GetTag(temp, My.Resources.GlobalString.LCase_FeedBack, "") & My.Resources.GlobalString.req 'The web address to send emails.
                 ' The whole report travels in the address, so line breaks are swapped for the
                 ' resource separator.
-                temp2 &= Replace(emailtext, vbNewLine, My.Resources.GlobalString.xvvxbnSC)
+                temp2 &= Replace(emailtext, vbNewLine, My.Resources.GlobalString.UrlLineBreak)
                 ' The response is ignored; only a thrown error counts as failure.
                 wc2.DownloadString(temp2)
                 End Using
@@ -96,7 +96,7 @@ Public Class FrmFeedback
         Catch ex As System.Exception
             ' A failure is shown and the form stays open with the text; a skipped post is still
             ' thanked below.
-            LogsForm_Add(ex.Message & My.Resources.GlobalString.Sub_uConvert_MP3_Tags_Load_WGWerGer1e1orrerTryAgain, LogsSection.ErrorMsg)
+            LogsForm_Add(ex.Message & My.Resources.GlobalString.FeedbackSendFailed, LogsSection.ErrorMsg)
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try

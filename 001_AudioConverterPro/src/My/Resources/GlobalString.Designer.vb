@@ -4001,9 +4001,9 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend Shared ReadOnly Property EmailAddress2fc() As String
+        Friend Shared ReadOnly Property EmailAddress() As String
             Get
-                Return ResourceManager.GetString("EmailAddress2fc", resourceCulture)
+                Return ResourceManager.GetString("EmailAddress", resourceCulture)
             End Get
         End Property
 
@@ -4193,21 +4193,21 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Sub_MainForm_Shown_WDFWEFV_xCvqe_EmptyErrorMessageLirarasyRegTool() As String
+        Friend Shared ReadOnly Property ProcessorDetailsFailed() As String
             Get
-                Return ResourceManager.GetString("Sub_MainForm_Shown_WDFWEFV_xCvqe_EmptyErrorMessageLirarasyRegTool", resourceCulture)
+                Return ResourceManager.GetString("ProcessorDetailsFailed", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Sub_MainForm_Shown_WDFWEFV_xCvqe_SystemDriveDetails17zu() As String
+        Friend Shared ReadOnly Property SystemDrive() As String
             Get
-                Return ResourceManager.GetString("Sub_MainForm_Shown_WDFWEFV_xCvqe_SystemDriveDetails17zu", resourceCulture)
+                Return ResourceManager.GetString("SystemDrive", resourceCulture)
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Sub_uConvert_MP3_Tags_Load_WGWerGer1e1orrerTryAgain() As String
+        Friend Shared ReadOnly Property FeedbackSendFailed() As String
             Get
-                Return ResourceManager.GetString("Sub_uConvert_MP3_Tags_Load_WGWerGer1e1orrerTryAgain", resourceCulture)
+                Return ResourceManager.GetString("FeedbackSendFailed", resourceCulture)
             End Get
         End Property
 
@@ -4277,9 +4277,9 @@ Namespace My.Resources
             End Get
         End Property
 
-        Friend Shared ReadOnly Property xvvxbnSC() As String
+        Friend Shared ReadOnly Property UrlLineBreak() As String
             Get
-                Return ResourceManager.GetString("xvvxbnSC", resourceCulture)
+                Return ResourceManager.GetString("UrlLineBreak", resourceCulture)
             End Get
         End Property
     End Class
