@@ -25,15 +25,15 @@ Public Class FrmFeedback
             '
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
             '
-            Dim temp As String
+            Dim SettingsData As String
             Using wc As New WebClient
-                temp = wc.DownloadString(My.Settings.SendEmailSettingLink)
+                SettingsData = wc.DownloadString(My.Settings.SendEmailSettingLink)
             End Using
             ' The first 20 characters of the response are the decryption key and the rest is the
             ' data; a response shorter than 20 characters throws and ends in the outer Catch.
-            temp = AudioConverterPro.Activate.GetDecryptedString(Strings.Right(temp, Len(temp) - 20), Strings.Left(temp, 20))
+            SettingsData = AudioConverterPro.Activate.GetDecryptedString(Strings.Right(SettingsData, Len(SettingsData) - 20), Strings.Left(SettingsData, 20))
             '
-            If Val(My.Settings.FeedBack_Time) <= 10 And Trim(temp) <> "" And GetTag(temp, "EmailAddress", "") = "feedback@example.com" Then
+            If Val(My.Settings.FeedBack_Time) <= 10 And Trim(SettingsData) <> "" And GetTag(SettingsData, "EmailAddress", "") = "feedback@example.com" Then
                 ' The counter rises before the post, so a failed post still counts. A non-numeric
                 ' stored value reads as 0, and a stored 10 still passes the check above.
                 My.Settings.FeedBack_Time = CStr(Val(My.Settings.FeedBack_Time) + 1)
@@ -85,12 +85,12 @@ Public Class FrmFeedback
                 Using wc2 As New WebClient
                 ' GetTag upper-cases the tag name. With a default of "", a missing tag leaves only
                 ' the resource suffix as the address.
-                Dim temp2 As String = GetTag(temp, My.Resources.GlobalString.LCase_FeedBack, "") & My.Resources.GlobalString.req 'The web address to send emails.
+                Dim FeedbackAddress As String = GetTag(SettingsData, My.Resources.GlobalString.LCase_FeedBack, "") & My.Resources.GlobalString.req 'The web address to send emails.
                 ' The whole report travels in the address, so line breaks are swapped for the
                 ' resource separator.
-                temp2 &= Replace(emailtext, vbNewLine, My.Resources.GlobalString.UrlLineBreak)
+                FeedbackAddress &= Replace(emailtext, vbNewLine, My.Resources.GlobalString.UrlLineBreak)
                 ' The response is ignored; only a thrown error counts as failure.
-                wc2.DownloadString(temp2)
+                wc2.DownloadString(FeedbackAddress)
                 End Using
             End If
         Catch ex As System.Exception
