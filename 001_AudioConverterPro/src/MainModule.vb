@@ -125,22 +125,22 @@ Module MainModule
             ' the first, so the response must be longer than 20 characters. For 50 characters that
             ' means 30 and 20.
             DInfo = Activate.GetDecryptedString(Right(DInfo, Len(DInfo) - 20), Left(DInfo, 20))
-            Dim AntiEmalRegV As Integer = 0
+            Dim ReportTagIndex As Integer = 0
             Dim WebsiteData As String = ""
-            Dim AntiEmalRegEx_Bool As Boolean = False
+            Dim ReportListed As Boolean = False
 
 ' This walks the numbered tags from 0 upward and stops at the first one that is missing or blank.
 ' The report is sent only if one of the tags equals this product's name and version.
-Return_To_AntiEmalRegEx_Err:
-            WebsiteData = GetTag(DInfo, Bf_Encrypted_Data(298200193) & AntiEmalRegV.ToString, "")
+NextReportTag:
+            WebsiteData = GetTag(DInfo, Bf_Encrypted_Data(298200193) & ReportTagIndex.ToString, "")
             If WebsiteData = My.Application.Info.ProductName & Bf_Encrypted_Data(1890113979) & My.Application.Info.Version.ToString Then
-                AntiEmalRegEx_Bool = True
+                ReportListed = True
             End If
-            AntiEmalRegV = AntiEmalRegV + 1
+            ReportTagIndex = ReportTagIndex + 1
             If WebsiteData <> "" Then
-                GoTo Return_To_AntiEmalRegEx_Err
+                GoTo NextReportTag
             End If
-            If AntiEmalRegEx_Bool = False Then
+            If ReportListed = False Then
                 Exit Sub
             End If
 
