@@ -98,21 +98,21 @@ Partial Public Class FrmAudioRecorder
     End Sub
 
     Private Sub Timer_CheckInputDevices_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_CheckInputDevices.Tick
-        Dim WmiObjectsProcessorQuery As ManagementObjectCollection = Nothing
+        Dim WmiObjectsSoundDeviceQuery As ManagementObjectCollection = Nothing
 
         Try
             'Check is an sound-card which can offer a recording device has been plugged
-            WmiObjectsProcessorQuery = WMI_GetObjects(WMI_CreateQuery("Win32_SoundDevice"))
+            WmiObjectsSoundDeviceQuery = WMI_GetObjects(WMI_CreateQuery("Win32_SoundDevice"))
             ' When the stored count is -1, this tick only records the baseline, so no rebuild
             ' happens on the same tick.
             If REC_TotalSoundDevices = -1 Then
-                REC_TotalSoundDevices = WMI_CountObjects(WmiObjectsProcessorQuery)
+                REC_TotalSoundDevices = WMI_CountObjects(WmiObjectsSoundDeviceQuery)
             End If
             ' Any change in the number of sound devices, whether one was added or removed,
             ' rebuilds the recorder.
-            If WMI_CountObjects(WmiObjectsProcessorQuery) <> REC_TotalSoundDevices Then
+            If WMI_CountObjects(WmiObjectsSoundDeviceQuery) <> REC_TotalSoundDevices Then
                 'A sound-card or USB sound-card has been plugged...we need to reinitialize sound-recorder
-                REC_TotalSoundDevices = WMI_CountObjects(WmiObjectsProcessorQuery)
+                REC_TotalSoundDevices = WMI_CountObjects(WmiObjectsSoundDeviceQuery)
                 ' The recorder is reset and closed before SetupRecorder enumerates the devices
                 ' again and recreates the meters.
                 AudioRecorder.Reset()
@@ -121,7 +121,7 @@ Partial Public Class FrmAudioRecorder
             End If
         Catch ex As Exception
         Finally
-            If WmiObjectsProcessorQuery IsNot Nothing Then WmiObjectsProcessorQuery.Dispose()
+            If WmiObjectsSoundDeviceQuery IsNot Nothing Then WmiObjectsSoundDeviceQuery.Dispose()
         End Try
     End Sub
 
