@@ -83,14 +83,14 @@ Public Class FrmFeedback
                               My.Resources.GlobalString.EmailAddress & " " & Uri.EscapeDataString(TextBox_Email.Text) & vbNewLine
                 '
                 Using wc2 As New WebClient
-                ' GetTag upper-cases the tag name. With a default of "", a missing tag leaves only
-                ' the resource suffix as the address.
-                Dim FeedbackAddress As String = GetTag(SettingsData, My.Resources.GlobalString.LCase_FeedBack, "") & My.Resources.GlobalString.req 'The web address to send emails.
-                ' The whole report travels in the address, so line breaks are swapped for the
-                ' resource separator.
-                FeedbackAddress &= Replace(emailtext, vbNewLine, My.Resources.GlobalString.UrlLineBreak)
-                ' The response is ignored; only a thrown error counts as failure.
-                wc2.DownloadString(FeedbackAddress)
+                    ' GetTag upper-cases the tag name. With a default of "", a missing tag leaves only
+                    ' the resource suffix as the address.
+                    Dim FeedbackAddress As String = GetTag(SettingsData, My.Resources.GlobalString.LCase_FeedBack, "") & My.Resources.GlobalString.req 'The web address to send emails.
+                    ' The whole report travels in the address, so line breaks are swapped for the
+                    ' resource separator.
+                    FeedbackAddress &= Replace(emailtext, vbNewLine, My.Resources.GlobalString.UrlLineBreak)
+                    ' The response is ignored; only a thrown error counts as failure.
+                    wc2.DownloadString(FeedbackAddress)
                 End Using
             End If
         Catch ex As System.Exception
