@@ -22,7 +22,7 @@ Partial Public Class ConverterControl
             Select Case ExeFile
                 Case MEncoder, MEncoderBD
                     If InStr(ProcessLine, "%") <> 0 Then
-                        Res = CInt(Val(Mid(ProcessLine, InStr(ProcessLine, "(") + 1, InStr(ProcessLine, "%") - 2 - InStr(ProcessLine, "("))))
+                        Res = CInt(Val(Mid(ProcessLine, InStr(ProcessLine, "(") + 1, InStr(ProcessLine, "%") - 1 - InStr(ProcessLine, "("))))
 
                         Percent = 0
                         ' A value of -1 in either trim field means that trim is not set.

@@ -161,7 +161,8 @@ Public Class DownloaderExtractorTests
 
     ' Add DVD → FrmBrowseDisc → Browse (the folder dialog opens on the remembered folder): the disc's
     ' title is read with MPlayer, and converted through MEncoder and ffmpeg. The title has no subtitles;
-    ' its row and the row of a video added after it are shown with their buttons.
+    ' its row and the row of a video added after it are shown with their buttons. MEncoder's percentages
+    ' ("(29%)") drive the progress.
     <Fact>
     Public Sub DvdFolderTitleIsAddedAndConverted()
         AudioConverterPro.My.MySettings.Default.History_OpenFolder = Path.Combine(Media, "disc")
@@ -187,7 +188,14 @@ Public Class DownloaderExtractorTests
                 Assert.True(FileListTests.Part(Of Button)("FilePanelEditButton", row).Visible)
                 Assert.True(FileListTests.Part(Of PictureBox)("FilePanelRemove", row).Visible)
             Next
+            Dim converter As ConverterControl = GetType(FrmMain).GetField("Converter", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(main)
+            Dim top As Integer = 0
+            AddHandler converter.Converter_Progress, Sub(s, e)
+                                                         If converter.Input_FormatType = ConverterControl.InputTypeName.IsDVD AndAlso converter.ConvertPassCurrent = 1 Then top = Math.Max(top, CType(e, ComponentModel.ProgressChangedEventArgs).ProgressPercentage)
+                                                     End Sub
             Assert.Empty(ConversionTests.Convert(main.Button_Output1, output))
+            ' MEncoder's first pass of the title (its 3 s kept by the trial) reaches its end.
+            Assert.InRange(top, 90, 200)
             Dim title As String = AudioConverterPro.My.Resources.GlobalString.AddDVD_Title_ & "1.mp3"
             Assert.Equal({"clip1.mp3", title}, Directory.GetFiles(output).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
             Assert.Equal("mp3", Codec(Path.Combine(output, title)))
