@@ -227,7 +227,7 @@ Partial Public Class FrmAudioRecorder
                     Else
                         Me.WaveEditor_Current.DisplayWaveformAnalyzer_SetCaretPositionInMs(0)
                     End If
-                    ErrCode = WaveEditor_Current.Wave_SetLoadingMode(AudioSoundEditor.enumLoadingModes.LOAD_MODE_MIX)
+                    ErrCode = WaveEditor_Current.Wave_SetLoadingMode(AudioSoundEditor.enumLoadingModes.LOAD_MODE_INSERT)
                     If WaveEditor_Current.Wave_LoadFromClipboard() <> AudioSoundEditor.enumErrorCodes.ERR_NOERROR Then
                         MessageBox.Show(My.Resources.GlobalString.FrmMain_WaveEdit_CannotPasteFromClipboard, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If

@@ -281,13 +281,14 @@ Namespace AudioSoundEditor
             End Get
         End Property
 
-        ''' <summary>Pastes the copied audio as set by Wave_SetLoadingMode: new sound, appended, or mixed in at the caret.</summary>
+        ''' <summary>Pastes the copied audio as set by Wave_SetLoadingMode: new sound, appended, or inserted at the caret.</summary>
         Public Function Wave_LoadFromClipboard() As enumErrorCodes
             If Wave_ClipboardIsEmpty Then Return enumErrorCodes.ERR_NOCLIPBOARD
             If m_Data.Length = 0 Then m_Data = s_Clip.Select(Function(x) New Single() {}).ToArray()
             Dim clip As Single()() = s_Clip
-            Dim at As Integer = If(m_LoadingMode = enumLoadingModes.LOAD_MODE_MIX, MsToFrame(m_Caret), If(m_LoadingMode = enumLoadingModes.LOAD_MODE_APPEND, Frames, 0))
+            Dim at As Integer = If(m_LoadingMode = enumLoadingModes.LOAD_MODE_INSERT, MsToFrame(m_Caret), If(m_LoadingMode = enumLoadingModes.LOAD_MODE_APPEND, Frames, 0))
             Return Edit(Function(d)
+                            If m_LoadingMode = enumLoadingModes.LOAD_MODE_INSERT Then Return d.Select(Function(x, c) x.Take(at).Concat(clip(Math.Min(c, clip.Length - 1))).Concat(x.Skip(at)).ToArray()).ToArray()
                             Dim n As Integer = If(m_LoadingMode = enumLoadingModes.LOAD_MODE_NEW, clip(0).Length, Math.Max(d(0).Length, at + clip(0).Length))
                             Dim result(d.Length - 1)() As Single
                             For c As Integer = 0 To d.Length - 1

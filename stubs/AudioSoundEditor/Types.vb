@@ -13,7 +13,7 @@ Namespace AudioSoundEditor
     Public Enum enumLoadingModes
         LOAD_MODE_NEW
         LOAD_MODE_APPEND
-        LOAD_MODE_MIX
+        LOAD_MODE_INSERT
     End Enum
 
     Public Enum enumPlaybackStatus

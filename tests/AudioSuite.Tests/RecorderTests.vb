@@ -257,8 +257,8 @@ Public Class RecorderTests
         End Try
     End Sub
 
-    ' Trial rules: the recording stops by itself at 60 s, and a longer sound (the recording mixed in
-    ' again from 30 s: 90 s) is saved with its first 60 s only. The stand-in writes what its clock
+    ' Trial rules: the recording stops by itself at 60 s, and a longer sound (the recording pasted in
+    ' again at 30 s, which inserts it: twice as long) is saved with its first 60 s only. The stand-in writes what its clock
     ' says is due at each 50 ms tick: at speed 20 that is 1 s of sound, more when a busy machine
     ' delays a tick, so the stop may come up to 3 s after 60 s.
     <Fact>
@@ -274,7 +274,7 @@ Public Class RecorderTests
             Click(main, "Button_Copy")
             TypeTime(main, "Start", "00:30.000")
             Click(main, "Button_Paste")
-            Assert.InRange(Editor(main).GetSoundDuration(), 30000 + length - 2, 30000 + length + 2)
+            Assert.InRange(Editor(main).GetSoundDuration(), 2 * length - 2, 2 * length + 2)
             Dim wav = Probe(Save(main, "trial", AudioSoundEditor.enumEncodingFormats.WAV))
             Assert.InRange(Val(wav("duration")), 59.99, 60.01)
         Finally
