@@ -86,7 +86,7 @@ Partial Public Class FrmEdit
                 Button_AudioApplyToAll.Enabled = True
             End If
 
-            Button_Mute.Tag = "Mute"
+            Button_Mute.Tag = "I"
 
             Tab_Select("Audio")
 

@@ -43,14 +43,19 @@ Partial Public Class ConversionTests
     Public Sub TrimVolumeAndEqualiserReachTheConversion()
         Dim main As FrmMain = StartWith("a.wav")
         Dim output As String = NewFolder()
+        Dim muted As Boolean = False
         Try
             Assert.Empty(Edit(0, Sub(e)
+                                     ' The mute button mutes the preview at its first click.
+                                     GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(e.Button_Mute, {EventArgs.Empty})
+                                     muted = CType(GetType(FrmEdit).GetField("Player", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(e), PlayerControl).Mute
                                      e.UpDown_TrimEnd.Value = 7
                                      e.UpDown_TrimStart.Value = 2
                                      e.TrackBar_EQ_0.Value = 20
                                      e.TrackBar_EQ_10.Value = 6
                                      e.Button_Apply.PerformClick()
                                  End Sub))
+            Assert.True(muted)
             Assert.Equal({"2", "5", "100", "0 0 0 0 0 0 0 0 0 6"}, {RowInfo(0, MediaTools.MediaInfoType.EDIT_TRIM_START), RowInfo(0, MediaTools.MediaInfoType.EDIT_TRIM_DURATION),
                                                                     RowInfo(0, MediaTools.MediaInfoType.EDIT_AUDIO_VOLUME), RowInfo(0, MediaTools.MediaInfoType.EDIT_AUDIO_EQ_VALUE)})
             Assert.Empty(Convert(main.Button_Output1, output))
