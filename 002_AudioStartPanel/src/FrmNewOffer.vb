@@ -157,9 +157,9 @@ Public Class FrmNewOffer
             For iloop = 0 To TAGS_V.Length - 1
 
                 TAGS_Val = TAGS_V(iloop)
-                If TAGS_Val.Contains(UCase(TagName) & "=") = True Then
+                If TAGS_Val.Contains(UCase(TagName)) = True Then
 
-                    GetTag = TAGS_Val.Replace(UCase(TagName) & "=", "")
+                    GetTag = TAGS_Val.Replace(UCase(TagName), "")
                 End If
             Next
         Catch ex As Exception
