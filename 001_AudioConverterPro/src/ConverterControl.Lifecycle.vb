@@ -154,6 +154,11 @@ Partial Public Class ConverterControl
                 PS.WaitForExit()
                 BW.CancelAsync()
 
+                ' WAIT WHILE THE BACKGROUNDWORKER IS STILL RUNNING
+                Do
+                    My.Application.DoEvents()
+                Loop While BW.IsBusy
+
                 Return DialogResult.Yes
             End If
 
@@ -183,6 +188,9 @@ Partial Public Class ConverterControl
                 End If
             Else
                 strOutputFolder = CreateOutputFolder(Output_DestFolder, "", True, False)
+                If strOutputFolder = "" Then
+                    Return False
+                End If
             End If
 
             Dim strOutputfFileName As String = MMfnameTitle(_Output_FileName)
