@@ -309,8 +309,8 @@ Partial Public Class FileListControl
                 AudioIDs = Split(AudioListID, ArraySeparator, -1, CompareMethod.Text)
                 For Each Item As String In AudioNames
                     If Trim(Item) <> "" Then
-                        ' Only non-blank audio names are added. If none are, setting SelectedIndex
-                        ' to 0 below throws.
+                        ' Only non-blank audio names are added. With none, the "Browse..." entry
+                        ' below is item 0.
                         .Items.Add(New MyList(Item, AudioIDs(.Items.Count).ToString))
                     End If
                 Next

@@ -49,7 +49,10 @@ Partial Public Class FileListControl
 
             Dim ImgSize = New Point(10, 10)
 
+            ' The drawing it replaces is released, so each redraw keeps one bitmap.
+            Dim LastBitmap As Image = PicBox.Image
             PicBox.Image = outerBitmap
+            If LastBitmap IsNot Nothing Then LastBitmap.Dispose()
 
         Catch ex As Exception
             LogsForm_Add(ex.Message & vbCrLf, LogsSection.ErrorMsg)
