@@ -287,20 +287,13 @@ Namespace AudioSoundEditor
             If m_Data.Length = 0 Then m_Data = s_Clip.Select(Function(x) New Single() {}).ToArray()
             Dim clip As Single()() = s_Clip
             Dim at As Integer = If(m_LoadingMode = enumLoadingModes.LOAD_MODE_INSERT, MsToFrame(m_Caret), If(m_LoadingMode = enumLoadingModes.LOAD_MODE_APPEND, Frames, 0))
-            Return Edit(Function(d)
-                            If m_LoadingMode = enumLoadingModes.LOAD_MODE_INSERT Then Return d.Select(Function(x, c) x.Take(at).Concat(clip(Math.Min(c, clip.Length - 1))).Concat(x.Skip(at)).ToArray()).ToArray()
-                            Dim n As Integer = If(m_LoadingMode = enumLoadingModes.LOAD_MODE_NEW, clip(0).Length, Math.Max(d(0).Length, at + clip(0).Length))
-                            Dim result(d.Length - 1)() As Single
-                            For c As Integer = 0 To d.Length - 1
-                                result(c) = New Single(n - 1) {}
-                                If m_LoadingMode <> enumLoadingModes.LOAD_MODE_NEW Then Array.Copy(d(c), result(c), d(c).Length)
-                                Dim src() As Single = clip(Math.Min(c, clip.Length - 1))
-                                For i As Integer = 0 To src.Length - 1
-                                    result(c)(at + i) = Math.Max(-1.0F, Math.Min(1.0F, result(c)(at + i) + src(i)))
-                                Next
-                            Next
-                            Return result
-                        End Function)
+            ' Each channel keeps its sound before and after `at` (a new sound keeps none); the pasted
+            ' samples are held within -1..1.
+            Return Edit(Function(d) d.Select(Function(x, c)
+                                                 Dim kept() As Single = If(m_LoadingMode = enumLoadingModes.LOAD_MODE_NEW, New Single() {}, x)
+                                                 Dim pasted = clip(Math.Min(c, clip.Length - 1)).Select(Function(v) Math.Max(-1.0F, Math.Min(1.0F, v)))
+                                                 Return kept.Take(at).Concat(pasted).Concat(kept.Skip(at)).ToArray()
+                                             End Function).ToArray())
         End Function
 
         Public Sub DisplayWaveformAnalyzer_SetCaretPositionInMs(nMs As Integer)

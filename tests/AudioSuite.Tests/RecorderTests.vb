@@ -258,9 +258,9 @@ Public Class RecorderTests
     End Sub
 
     ' Trial rules: the recording stops by itself at 60 s, and a longer sound (the recording pasted in
-    ' again at 30 s, which inserts it: twice as long) is saved with its first 60 s only. The stand-in writes what its clock
-    ' says is due at each 50 ms tick: at speed 20 that is 1 s of sound, more when a busy machine
-    ' delays a tick, so the stop may come up to 3 s after 60 s.
+    ' again at 30 s, which inserts it: twice as long) is saved with its first 60 s only. The stand-in
+    ' writes what its clock says is due at each 50 ms tick: at speed 20 that is 1 s of sound, more
+    ' when a busy machine delays a tick, so the stop may come up to 3 s after 60 s.
     <Fact>
     Public Sub TrialStopsRecordingAndSavingAt60Seconds()
         Dim main As FrmAudioRecorder = Start(20)
