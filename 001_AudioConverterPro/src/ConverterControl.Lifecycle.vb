@@ -131,36 +131,22 @@ Partial Public Class ConverterControl
                     If Paused = True Then Paused = False
                     Return DialogResult.No
                 End If
-
-                ' TERMINATE ALL PROCESS
-                Paused = False
-                ' If the encoder has already exited, this returns Yes without cancelling BW.
-                If PS.HasExited Then Return DialogResult.Yes
-                PS.Kill()
-                PS.WaitForExit()
-                BW.CancelAsync()
-
-                ' WAIT WHILE THE BACKGROUNDWORKER IS STILL RUNNING
-                Do
-                    My.Application.DoEvents()
-                Loop While BW.IsBusy
-
-                Return DialogResult.Yes
-            Else
-                ' TERMINATE ALL PROCESS
-                Paused = False
-                If PS.HasExited Then Return DialogResult.Yes
-                PS.Kill()
-                PS.WaitForExit()
-                BW.CancelAsync()
-
-                ' WAIT WHILE THE BACKGROUNDWORKER IS STILL RUNNING
-                Do
-                    My.Application.DoEvents()
-                Loop While BW.IsBusy
-
-                Return DialogResult.Yes
             End If
+
+            ' TERMINATE ALL PROCESS
+            Paused = False
+            ' If the encoder has already exited, this returns Yes without cancelling BW.
+            If PS.HasExited Then Return DialogResult.Yes
+            PS.Kill()
+            PS.WaitForExit()
+            BW.CancelAsync()
+
+            ' WAIT WHILE THE BACKGROUNDWORKER IS STILL RUNNING
+            Do
+                My.Application.DoEvents()
+            Loop While BW.IsBusy
+
+            Return DialogResult.Yes
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
